@@ -635,5 +635,33 @@ int eid);
         public virtual extern void SetToolpathT([In]
 int tp, [In]
 double t);
+
+        // Members the program calls that the imported declarations left out.
+        [DispId(0x2)]
+        public virtual extern double zoom { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(0x3)]
+        public virtual extern int mouse_mode { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(0x2a)]
+        public virtual extern int perspective { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(0x200), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern int getAxisCount();
+        [DispId(0x201), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        [return: MarshalAs(UnmanagedType.BStr)] public virtual extern string GetAxisName([In] int index);
+        [DispId(0x202), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern double GetAxisValue([In] int index);
+        [DispId(0x203), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern void SetAxisValue([In] int index, [In] double value);
+        [DispId(0x204), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern double getAxisMin([In] int index);
+        [DispId(0x205), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern double GetAxisMax([In] int index);
+        [DispId(0x206), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern int isAxisLinear([In] int index);
+        [DispId(0x207), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern double getAxisLinearDisplacement();
+        [DispId(0x208), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern void GetCurrentPosSetup(ref double x, ref double y, ref double z, ref double i, ref double j, ref double k);
+        [DispId(0x209), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern void InvalidateToolpaths();
     }
 }

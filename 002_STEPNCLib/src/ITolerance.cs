@@ -674,5 +674,9 @@ namespace STEPNCLib
         int GetWorkpieceOfTolerance([In] int tol_id);
         [MethodImpl(MethodImplOptions.InternalCall), DispId(300)]
         int GetWorkpieceOfDatum([In] int dat_id);
+
+        // Members the program calls that the imported declarations left out.
+        [DispId(0x200)]
+        void WorkplanSetupPlacementUsingFaces([In] int wp_id, [In] int face1_id, [In] int face2_id, [In] int face3_id);
     }
 }

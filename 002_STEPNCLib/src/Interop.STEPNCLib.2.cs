@@ -807,5 +807,19 @@ namespace STEPNCLib {
         /// </summary>
         [System.Runtime.InteropServices.DispIdAttribute(300)]
         int ImportWorkingstepOperationFromSTRL([System.Runtime.InteropServices.InAttribute()] int ws_id);
+
+        // Members the program calls that the imported declarations left out.
+        [DispId(0x200)]
+        int GetWorkpieceExecutableCount([In] int wp_id);
+        [DispId(0x201)]
+        int ImportToolParametersFromSTRL([In] int ws_id);
+        [DispId(0x202)]
+        int URLHas();
+        [DispId(0x203)]
+        [return: MarshalAs(UnmanagedType.BStr)] string URLGet();
+        [DispId(0x204)]
+        void DeleteToolParameters([In] int tl_id);
+        [DispId(0x205)]
+        int CompressTechnology();
     }
 }

@@ -766,5 +766,47 @@ namespace STEPNCLib
         int CursorDesignModifiedAt([In] int index);
         [DispId(0x143)]
         int CursorDesignAt();
+
+        // Members the program calls that the imported declarations left out.
+        [DispId(0x200)]
+        double GetToolFunctionalLength([In] int tool_id, out int value_set);
+        [DispId(0x201)]
+        double GetToolCuttingEdgeAngle([In] int tool_id, out int value_set);
+        [DispId(0x202)]
+        double GetToolFluteLength([In] int tool_id, out int value_set);
+        [DispId(0x203)]
+        double GetToolThreadPitch([In] int tool_id, out int value_set);
+        [DispId(0x204)]
+        double GetToolThreadSize([In] int tool_id, out int value_set);
+        [DispId(0x205)]
+        double GetToolThreadTaperCount([In] int tool_id, out int value_set);
+        [DispId(0x206)]
+        double GetToolRecommendedFeed([In] int tool_id, out int value_set);
+        [DispId(0x207)]
+        double GetToolRecommendedSpeed([In] int tool_id, out int value_set);
+        [DispId(0x208)]
+        int GetToolFluteNumber([In] int tool_id, out int value_set);
+        [DispId(0x209)]
+        int GetToolCoolantThroughTool([In] int tool_id, out int value_set);
+        [DispId(0x20a)]
+        [return: MarshalAs(UnmanagedType.BStr)] string GetToolHandOfCut([In] int tool_id, out int value_set);
+        [DispId(0x20b)]
+        [return: MarshalAs(UnmanagedType.BStr)] string GetToolMaterialStandard([In] int tool_id, out int value_set);
+        [DispId(0x20c)]
+        [return: MarshalAs(UnmanagedType.BStr)] string GetToolThreadFormType([In] int tool_id, out int value_set);
+        [DispId(0x20d)]
+        [return: MarshalAs(UnmanagedType.BStr)] string GetToolRecommendedFeedUnit([In] int tool_id, out int value_set);
+        [DispId(0x20e)]
+        [return: MarshalAs(UnmanagedType.BStr)] string GetToolRecommendedSpeedUnit([In] int tool_id, out int value_set);
+        [DispId(0x20f)]
+        [return: MarshalAs(UnmanagedType.BStr)] string GetToolType([In] int tool_id);
+        [DispId(0x210)]
+        int GetWorkpieceBlock([In] int wp_id, out double x, out double y, out double z, out double length, out double width, out double height);
+        [DispId(0x211)]
+        int GetWorkpieceCylinder([In] int wp_id, out double x, out double y, out double z, out double length, out double diameter);
+        [DispId(0x212)]
+        int GetWorkpieceShape([In] int wp_id, out double x, out double y, out double z, out double length, out double width, out double height);
+        [DispId(0x213)]
+        [return: MarshalAs(UnmanagedType.BStr)] string GetMachineParametersMachineName([In] int wp_id, out int value_set);
     }
 }

@@ -295,5 +295,33 @@ namespace STEPNCLib
         [DispId(0x4d)]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void SetToolpathT([In] int tp, [In] double t);
+
+        // Members the program calls that the imported declarations left out.
+        [DispId(0x2)]
+        double zoom { get; set; }
+        [DispId(0x3)]
+        int mouse_mode { get; set; }
+        [DispId(0x2a)]
+        int perspective { get; set; }
+        [DispId(0x200)]
+        int getAxisCount();
+        [DispId(0x201)]
+        [return: MarshalAs(UnmanagedType.BStr)] string GetAxisName([In] int index);
+        [DispId(0x202)]
+        double GetAxisValue([In] int index);
+        [DispId(0x203)]
+        void SetAxisValue([In] int index, [In] double value);
+        [DispId(0x204)]
+        double getAxisMin([In] int index);
+        [DispId(0x205)]
+        double GetAxisMax([In] int index);
+        [DispId(0x206)]
+        int isAxisLinear([In] int index);
+        [DispId(0x207)]
+        double getAxisLinearDisplacement();
+        [DispId(0x208)]
+        void GetCurrentPosSetup(ref double x, ref double y, ref double z, ref double i, ref double j, ref double k);
+        [DispId(0x209)]
+        void InvalidateToolpaths();
     }
 }

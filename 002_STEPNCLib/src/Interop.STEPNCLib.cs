@@ -1388,5 +1388,47 @@ namespace STEPNCLib {
         [MethodImplAttribute(MethodImplOptions.InternalCall)]
         [DispIdAttribute(323)]
         public virtual extern int CursorDesignAt();
+
+        // Members the program calls that the imported declarations left out.
+        [DispId(0x200), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern double GetToolFunctionalLength([In] int tool_id, out int value_set);
+        [DispId(0x201), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern double GetToolCuttingEdgeAngle([In] int tool_id, out int value_set);
+        [DispId(0x202), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern double GetToolFluteLength([In] int tool_id, out int value_set);
+        [DispId(0x203), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern double GetToolThreadPitch([In] int tool_id, out int value_set);
+        [DispId(0x204), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern double GetToolThreadSize([In] int tool_id, out int value_set);
+        [DispId(0x205), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern double GetToolThreadTaperCount([In] int tool_id, out int value_set);
+        [DispId(0x206), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern double GetToolRecommendedFeed([In] int tool_id, out int value_set);
+        [DispId(0x207), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern double GetToolRecommendedSpeed([In] int tool_id, out int value_set);
+        [DispId(0x208), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern int GetToolFluteNumber([In] int tool_id, out int value_set);
+        [DispId(0x209), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern int GetToolCoolantThroughTool([In] int tool_id, out int value_set);
+        [DispId(0x20a), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        [return: MarshalAs(UnmanagedType.BStr)] public virtual extern string GetToolHandOfCut([In] int tool_id, out int value_set);
+        [DispId(0x20b), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        [return: MarshalAs(UnmanagedType.BStr)] public virtual extern string GetToolMaterialStandard([In] int tool_id, out int value_set);
+        [DispId(0x20c), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        [return: MarshalAs(UnmanagedType.BStr)] public virtual extern string GetToolThreadFormType([In] int tool_id, out int value_set);
+        [DispId(0x20d), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        [return: MarshalAs(UnmanagedType.BStr)] public virtual extern string GetToolRecommendedFeedUnit([In] int tool_id, out int value_set);
+        [DispId(0x20e), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        [return: MarshalAs(UnmanagedType.BStr)] public virtual extern string GetToolRecommendedSpeedUnit([In] int tool_id, out int value_set);
+        [DispId(0x20f), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        [return: MarshalAs(UnmanagedType.BStr)] public virtual extern string GetToolType([In] int tool_id);
+        [DispId(0x210), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern int GetWorkpieceBlock([In] int wp_id, out double x, out double y, out double z, out double length, out double width, out double height);
+        [DispId(0x211), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern int GetWorkpieceCylinder([In] int wp_id, out double x, out double y, out double z, out double length, out double diameter);
+        [DispId(0x212), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern int GetWorkpieceShape([In] int wp_id, out double x, out double y, out double z, out double length, out double width, out double height);
+        [DispId(0x213), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        [return: MarshalAs(UnmanagedType.BStr)] public virtual extern string GetMachineParametersMachineName([In] int wp_id, out int value_set);
     }
 }

@@ -521,5 +521,57 @@ namespace STEPNCLib {
         void SetTechnologyFeed(
                     [InAttribute()] int tech_id, 
                     [InAttribute()] double Feedrate);
+
+        // Members the program calls that the imported declarations left out.
+        [DispId(0x200)]
+        void ReadCrossSectionData([In, MarshalAs(UnmanagedType.BStr)] string file_name, [In] int ws_id);
+        [DispId(0x201)]
+        void SetToolOverallAssemblyLength([In] int tl_id, [In] double value);
+        [DispId(0x202)]
+        void SetToolCuttingEdgeAngle([In] int tl_id, [In] double value);
+        [DispId(0x203)]
+        void SetToolTipAngle([In] int tl_id, [In] double value);
+        [DispId(0x204)]
+        void SetToolFluteLength([In] int tl_id, [In] double value);
+        [DispId(0x205)]
+        void SetToolExpectedLife([In] int tl_id, [In] double value);
+        [DispId(0x206)]
+        void SetToolThreadPitch([In] int tl_id, [In] double value);
+        [DispId(0x207)]
+        void SetToolThreadSize([In] int tl_id, [In] double value);
+        [DispId(0x208)]
+        void SetToolTaperThreadCount([In] int tl_id, [In] double value);
+        [DispId(0x209)]
+        void SetToolRecommendedFeed([In] int tl_id, [In] double value);
+        [DispId(0x20a)]
+        void SetToolRecommendedSpeed([In] int tl_id, [In] double value);
+        [DispId(0x20b)]
+        void SetToolHandOfCut([In] int tl_id, [In, MarshalAs(UnmanagedType.BStr)] string value);
+        [DispId(0x20c)]
+        void SetToolMaterial([In] int tl_id, [In, MarshalAs(UnmanagedType.BStr)] string value);
+        [DispId(0x20d)]
+        void SetToolMaterialStandard([In] int tl_id, [In, MarshalAs(UnmanagedType.BStr)] string value);
+        [DispId(0x20e)]
+        void SetToolThreadFormType([In] int tl_id, [In, MarshalAs(UnmanagedType.BStr)] string value);
+        [DispId(0x20f)]
+        void SetToolCoolantThroughTool([In] int tl_id, [In] bool value);
+        [DispId(0x210)]
+        void SetMachineParametersMachineName([In] int wp_id, [In, MarshalAs(UnmanagedType.BStr)] string name);
+        [DispId(0x211)]
+        void SetMachineParametersDelete([In] int wp_id);
+        [DispId(0x212)]
+        int SetTechnolgyConstChipModeIsOn();
+        [DispId(0x213)]
+        void SetTechnolgyConstChipModeOn();
+        [DispId(0x214)]
+        void SetTechnolgyConstChipModeOff();
+        [DispId(0x215)]
+        int SetTechnologyFeedInTool([In] int tl_id, [In] int tech_id, [In] double Feedrate);
+        [DispId(0x216)]
+        int SetTechnologyFeedInWorkingstep([In] int ws_id, [In] int tech_id, [In] double Feedrate);
+        [DispId(0x217)]
+        int SetTechnologySpeedInTool([In] int tl_id, [In] int tech_id, [In] double SpindleSpeed);
+        [DispId(0x218)]
+        int SetTechologySpeedInWorkingstep([In] int ws_id, [In] int tech_id, [In] double SpindleSpeed);
     }
 }

@@ -357,5 +357,57 @@ namespace STEPNCLib
         [MethodImpl(MethodImplOptions.InternalCall)]
         [DispId(73)]
         public virtual extern void SetTechnologyFeed([In] int tech_id, [In] double Feedrate);
+
+        // Members the program calls that the imported declarations left out.
+        [DispId(0x200), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern void ReadCrossSectionData([In, MarshalAs(UnmanagedType.BStr)] string file_name, [In] int ws_id);
+        [DispId(0x201), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern void SetToolOverallAssemblyLength([In] int tl_id, [In] double value);
+        [DispId(0x202), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern void SetToolCuttingEdgeAngle([In] int tl_id, [In] double value);
+        [DispId(0x203), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern void SetToolTipAngle([In] int tl_id, [In] double value);
+        [DispId(0x204), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern void SetToolFluteLength([In] int tl_id, [In] double value);
+        [DispId(0x205), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern void SetToolExpectedLife([In] int tl_id, [In] double value);
+        [DispId(0x206), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern void SetToolThreadPitch([In] int tl_id, [In] double value);
+        [DispId(0x207), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern void SetToolThreadSize([In] int tl_id, [In] double value);
+        [DispId(0x208), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern void SetToolTaperThreadCount([In] int tl_id, [In] double value);
+        [DispId(0x209), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern void SetToolRecommendedFeed([In] int tl_id, [In] double value);
+        [DispId(0x20a), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern void SetToolRecommendedSpeed([In] int tl_id, [In] double value);
+        [DispId(0x20b), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern void SetToolHandOfCut([In] int tl_id, [In, MarshalAs(UnmanagedType.BStr)] string value);
+        [DispId(0x20c), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern void SetToolMaterial([In] int tl_id, [In, MarshalAs(UnmanagedType.BStr)] string value);
+        [DispId(0x20d), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern void SetToolMaterialStandard([In] int tl_id, [In, MarshalAs(UnmanagedType.BStr)] string value);
+        [DispId(0x20e), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern void SetToolThreadFormType([In] int tl_id, [In, MarshalAs(UnmanagedType.BStr)] string value);
+        [DispId(0x20f), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern void SetToolCoolantThroughTool([In] int tl_id, [In] bool value);
+        [DispId(0x210), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern void SetMachineParametersMachineName([In] int wp_id, [In, MarshalAs(UnmanagedType.BStr)] string name);
+        [DispId(0x211), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern void SetMachineParametersDelete([In] int wp_id);
+        [DispId(0x212), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern int SetTechnolgyConstChipModeIsOn();
+        [DispId(0x213), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern void SetTechnolgyConstChipModeOn();
+        [DispId(0x214), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern void SetTechnolgyConstChipModeOff();
+        [DispId(0x215), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern int SetTechnologyFeedInTool([In] int tl_id, [In] int tech_id, [In] double Feedrate);
+        [DispId(0x216), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern int SetTechnologyFeedInWorkingstep([In] int ws_id, [In] int tech_id, [In] double Feedrate);
+        [DispId(0x217), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern int SetTechnologySpeedInTool([In] int tl_id, [In] int tech_id, [In] double SpindleSpeed);
+        [DispId(0x218), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern int SetTechologySpeedInWorkingstep([In] int ws_id, [In] int tech_id, [In] double SpindleSpeed);
     }
 }

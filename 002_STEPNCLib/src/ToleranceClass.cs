@@ -1525,5 +1525,9 @@ namespace STEPNCLib {
         [DispIdAttribute(300)]
         [MethodImplAttribute(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         public virtual extern int GetWorkpieceOfDatum([InAttribute()] int dat_id);
+
+        // Members the program calls that the imported declarations left out.
+        [DispId(0x200), MethodImpl(MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
+        public virtual extern void WorkplanSetupPlacementUsingFaces([In] int wp_id, [In] int face1_id, [In] int face2_id, [In] int face3_id);
     }
 }

@@ -1,0 +1,81 @@
+// Stand-in for System.Windows.Forms.AxHost, the ActiveX host, which Mono has not (its CreateHandle
+// throws off Windows). Compiled into 001 on non-Windows builds only: inside namespace AxSTEPNCLib
+// it is found before the System.Windows.Forms one, so AxGeomView runs unchanged over it. The
+// "control" it hosts is the managed stand-in view of stubs/STEPNCLib.
+namespace AxSTEPNCLib
+{
+    using System;
+    using System.ComponentModel;
+    using System.Runtime.InteropServices;
+    using System.Windows.Forms;
+
+    public class AxHost : Control, ISupportInitialize
+    {
+        private object ocx;
+
+        protected AxHost(string clsid) { }
+
+        /// <summary>The saved state of the control; the designer sets it, nothing reads it.</summary>
+        [Browsable(false), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
+        public System.Windows.Forms.AxHost.State OcxState { get; set; }
+
+        public void BeginInit() { }
+
+        public void EndInit() { }
+
+        /// <summary>The view is created with the window, as an ActiveX control is.</summary>
+        protected override void OnHandleCreated(EventArgs e)
+        {
+            base.OnHandleCreated(e);
+            if (ocx == null)
+            {
+                ocx = new STEPNCLib.GeomView();
+                AttachInterfaces();
+                CreateSink();
+            }
+        }
+
+        protected override void Dispose(bool disposing)
+        {
+            if (disposing && ocx != null) DetachSink();
+            base.Dispose(disposing);
+        }
+
+        protected object GetOcx() { return ocx; }
+
+        protected virtual void AttachInterfaces() { }
+
+        protected virtual void CreateSink() { }
+
+        protected virtual void DetachSink() { }
+
+        [AttributeUsage(AttributeTargets.Class)]
+        public sealed class ClsidAttribute : Attribute
+        {
+            public ClsidAttribute(string clsid) { Value = clsid; }
+            public string Value { get; }
+        }
+
+        public enum ActiveXInvokeKind { MethodInvoke, PropertyGet, PropertySet }
+
+        public class InvalidActiveXStateException : Exception
+        {
+            public InvalidActiveXStateException(string name, ActiveXInvokeKind kind)
+                : base(name + ": the control is not created yet (" + kind + ")") { }
+        }
+
+        /// <summary>Connects an event sink to the stand-in view, which raises its events on it.</summary>
+        public class ConnectionPointCookie
+        {
+            private readonly STEPNCLib.StandIn.GeomViewClass source;
+
+            public ConnectionPointCookie(object source, object sink, Type eventInterface)
+            {
+                this.source = (STEPNCLib.StandIn.GeomViewClass)source;
+                this.source.Sink = (STEPNCLib._IGeomViewEvents)sink;
+            }
+
+            public void Disconnect() { source.Sink = null; }
+        }
+    }
+}
