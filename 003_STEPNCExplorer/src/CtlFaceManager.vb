@@ -171,7 +171,7 @@ Public Class CtlFaceManager
         End Get
     End Property
 
-    Default Public ReadOnly Property ItemID(ByVal idx As Integer) As Integer
+    Default Public ReadOnly Property Item(ByVal idx As Integer) As Integer
         Get
             Try
                 ' Returns 0 when the lookup throws, for example when the index is out of range.

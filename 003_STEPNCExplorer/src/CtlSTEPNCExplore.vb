@@ -3844,3 +3844,12 @@ Public Class CtlSTEPNCExplore
 #End Region
 
 End Class
+
+''' <summary>
+''' The view's mouse modes under the names the dialogs use.
+''' </summary>
+Public Enum ViewModeEnum
+    stpncex_VIEWMODE_Rotate = CtlSTEPNCExplore.VIEW_ROTATE
+    stpncex_VIEWMODE_Pan = CtlSTEPNCExplore.VIEW_PAN
+    stpncex_VIEWMODE_PickFace = CtlSTEPNCExplore.VIEW_PICK_FACE
+End Enum

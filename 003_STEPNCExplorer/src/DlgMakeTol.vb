@@ -322,7 +322,7 @@ Friend Class DlgMakeTol
                 tid = oStp.oTol.AddToleranceSizeCurved(orig, v, max, min)
             Case 20
                 tid = oStp.oTol.AddToleranceDistanceLinear(orig, targ, v, max, min)
-            Case 921
+            Case 21
                 tid = oStp.oTol.AddToleranceDistanceLinear(orig, targ, v, max, min)
             Case 22
                 tid = oStp.oTol.AddToleranceDistanceCurved(orig, targ, v, max, min)

@@ -322,7 +322,7 @@ Partial Public Class Main
         Me.ctlExplore.ShowNCFuncs = False
         Me.ctlExplore.Size = New System.Drawing.Size(764, 406)
         Me.ctlExplore.TabIndex = 0
-        Me.ctlExplore.ViewMode = STEPNCExplorer.CtlSTEPNCExplore.tabStates.tabAll
+        Me.ctlExplore.ViewMode = STEPNCExplorer.CtlSTEPNCExplore.VIEW_ROTATE
         '
         'MenuStrip1
         '

@@ -10,6 +10,52 @@ Partial Public Class Main
 
 #End Region
 
+#Region "Form"
+
+    Private Sub Main_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ctlExplore.StatusLabel = status
+        ctlExplore.Initialize()
+        If My.Forms.DlgFreeNotice.ShowAtStartup() Then My.Forms.DlgFreeNotice.ShowDialog(Me)
+    End Sub
+
+    Private Sub Main_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
+        If ctlExplore.PromptToSaveChanges() = MsgBoxResult.Cancel Then e.Cancel = True
+    End Sub
+
+#End Region
+
+#Region "Status, Title and Palettes"
+
+    Public Sub DoStatus(ByVal strmsg As String)
+        status.Text = strmsg
+        ' Repainted at once so the message is seen during long synchronous work.
+        tb_statusbar.Refresh()
+    End Sub
+
+    Public Sub DoTitle(ByVal strName As String)
+        If strName = "" Then
+            Me.Text = My.Application.Info.Title
+        Else
+            Me.Text = strName & " - " & My.Application.Info.Title
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Called when a palette closes, so the toolbar buttons repaint their checked state.
+    ''' </summary>
+    Public Sub RefreshToolbar()
+        ToolStrip1.Refresh()
+    End Sub
+
+    Public ReadOnly Property PositionPalette() As PalPosition
+        Get
+            If oPosition Is Nothing OrElse oPosition.IsDisposed Then oPosition = New PalPosition
+            Return oPosition
+        End Get
+    End Property
+
+#End Region
+
 
 #Region "Import Menu"
 

@@ -3,7 +3,7 @@ Imports STEPNCLib
 Partial Public NotInheritable Class Splash
 
     Private Sub SplashScreen1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim oStepnc As StepncSystem = New StepncSystemClass()
+        Dim oStepnc As StepncSystem = New StepncSystem()
 
         ' The designer text holds the format pattern. For example, major 6 and minor 2 give
         ' "Version 6.2".

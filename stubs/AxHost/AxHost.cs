@@ -21,18 +21,21 @@ namespace AxSTEPNCLib
 
         public void BeginInit() { }
 
-        public void EndInit() { }
+        /// <summary>The view is created once the designer code has set the host up.</summary>
+        public void EndInit() { CreateOcx(); }
 
-        /// <summary>The view is created with the window, as an ActiveX control is.</summary>
         protected override void OnHandleCreated(EventArgs e)
         {
             base.OnHandleCreated(e);
-            if (ocx == null)
-            {
-                ocx = new STEPNCLib.GeomView();
-                AttachInterfaces();
-                CreateSink();
-            }
+            CreateOcx();
+        }
+
+        private void CreateOcx()
+        {
+            if (ocx != null) return;
+            ocx = new STEPNCLib.GeomView();
+            AttachInterfaces();
+            CreateSink();
         }
 
         protected override void Dispose(bool disposing)

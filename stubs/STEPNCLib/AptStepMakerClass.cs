@@ -7,21 +7,15 @@ namespace STEPNCLib.StandIn
 {
     public partial class AptStepMakerClass : STEPNCLib.AptStepMaker
     {
-        public void NewProject(string project_name) { throw new NotSupportedException(); }
-        public void Reset() { throw new NotSupportedException(); }
         public void SecondProject(string filename, int tool_mode) { throw new NotSupportedException(); }
         public void Workpiece(string filename) { throw new NotSupportedException(); }
         public void Rawpiece(string filename) { throw new NotSupportedException(); }
         public void PartNo(string partname) { throw new NotSupportedException(); }
-        public void Inches() { throw new NotSupportedException(); }
-        public void Millimeters() { throw new NotSupportedException(); }
         public void SetDirection(double i, double j, double k, double a, double b, double c) { throw new NotSupportedException(); }
         public void SetLocation(double x, double y, double z) { throw new NotSupportedException(); }
         public void ClearancePlane(double z_coordinate) { throw new NotSupportedException(); }
         public void NestWorkplan(string plan_name) { throw new NotSupportedException(); }
-        public int NestWorkplanAfter(string plan_name, int index, int wp_id) { throw new NotSupportedException(); }
         public void Workingstep(string label) { throw new NotSupportedException(); }
-        public int WorkingstepAfter(string label, int index, int plan_id) { throw new NotSupportedException(); }
         public void EndWorkplan() { throw new NotSupportedException(); }
         public void SpindleSpeed(double speed) { throw new NotSupportedException(); }
         public void Feedrate(double speed) { throw new NotSupportedException(); }
@@ -55,8 +49,6 @@ namespace STEPNCLib.StandIn
         public int GetCurrentToolpath() { throw new NotSupportedException(); }
         public int GetCurrentTech() { throw new NotSupportedException(); }
         public int GetCurrentFunction() { throw new NotSupportedException(); }
-        public void SaveAsModules(string file_name) { throw new NotSupportedException(); }
-        public void SaveAsP21(string file_name) { throw new NotSupportedException(); }
         public void GoHome(string label) { throw new NotSupportedException(); }
         public void Stop(string label) { throw new NotSupportedException(); }
         public void DefineTool2(double tool_diameter, double tool_radius, double horizontal_distance, double vertical_distance, double unused, double angle, double height, string identifier) { throw new NotSupportedException(); }
@@ -64,7 +56,6 @@ namespace STEPNCLib.StandIn
         public void Shutdown() { throw new NotSupportedException(); }
         public void RetractPlane(double z_value) { throw new NotSupportedException(); }
         public void Fixture(string filename) { throw new NotSupportedException(); }
-        public int GetCurrentProject() { throw new NotSupportedException(); }
         public int GetCurrentWorkpiece() { throw new NotSupportedException(); }
         public int GetCurrentRawpiece() { throw new NotSupportedException(); }
         public int GetCurrentFixture() { throw new NotSupportedException(); }
@@ -90,14 +81,12 @@ namespace STEPNCLib.StandIn
         public void ExportAll(string file_name) { throw new NotSupportedException(); }
         public void ReadCatiaAPTclfile(string filename) { throw new NotSupportedException(); }
         public void GeometryForToolNumber(string file_name, int number) { throw new NotSupportedException(); }
-        public void Open238(string file_name) { throw new NotSupportedException(); }
         public void ExportToolGeometry(string tool_identifier, string file_name) { throw new NotSupportedException(); }
         public void ReadUgsAPTclfile(string filename) { throw new NotSupportedException(); }
         public void ReadProeAPTclfile(string filename) { throw new NotSupportedException(); }
         public void DefaultToInches() { throw new NotSupportedException(); }
         public void DefaultToMillimeters() { throw new NotSupportedException(); }
         public void Clean() { throw new NotSupportedException(); }
-        public void Open224andMakeWorkingSteps(string file_name) { throw new NotSupportedException(); }
         public int GetWorkpieceProbeCount() { throw new NotSupportedException(); }
         public void ExportAsOkuma(string file_name) { throw new NotSupportedException(); }
         public void ExportAsMDSI(string file_name) { throw new NotSupportedException(); }
@@ -133,12 +122,7 @@ namespace STEPNCLib.StandIn
         public void ExportAsHeidenhainAC(string file_name) { throw new NotSupportedException(); }
         public void ExportAsHeidenhainBC(string file_name) { throw new NotSupportedException(); }
         public void SecondProjectTransform(double x, double y, double z, double i, double j, double k, double a, double b, double c) { throw new NotSupportedException(); }
-        public int GoHomeAfter(string label, int index, int plan_id) { throw new NotSupportedException(); }
-        public int StopAfter(string label, int index, int plan_id) { throw new NotSupportedException(); }
-        public int OptionalStopAfter(string label, int index, int plan_id) { throw new NotSupportedException(); }
-        public int PPrintAfter(string label, string message, int index, int plan_id) { throw new NotSupportedException(); }
         public void ExtendedNcFunction(string label, string description) { throw new NotSupportedException(); }
-        public int ExtendedNcFunctionAfter(string label, string description, int index, int plan_id) { throw new NotSupportedException(); }
         public void SetDefineArcUsingViaOn() { throw new NotSupportedException(); }
         public void SetDefineArcUsingViaOff() { throw new NotSupportedException(); }
         public void LoadISO13399Data(string directory) { throw new NotSupportedException(); }
@@ -158,14 +142,12 @@ namespace STEPNCLib.StandIn
         public void ExecutableReuseAfter(int exe_id, int index, int plan_id) { throw new NotSupportedException(); }
         public void WorkplanSetupReuse(int old_plan_id) { throw new NotSupportedException(); }
         public void ReadMax5APTclfile(string filename, int tool_num) { throw new NotSupportedException(); }
-        public void DeleteExecutable(int exe_id) { throw new NotSupportedException(); }
         public void DeleteToolGeometry(string tool_identifier) { throw new NotSupportedException(); }
         public void DeleteFixture() { throw new NotSupportedException(); }
         public void DeleteRawpiece() { throw new NotSupportedException(); }
         public void DeleteWorkpiece(int wp_id) { throw new NotSupportedException(); }
         public void ExportAsAPT(string file_name) { throw new NotSupportedException(); }
         public void ProbeOperation(double x, double y, double z, double i, double j, double k) { throw new NotSupportedException(); }
-        public void SetName(int ent_id, string name) { throw new NotSupportedException(); }
         public string SetNameGet(int ent_id) { throw new NotSupportedException(); }
         public string SetNameType(int ent_id) { throw new NotSupportedException(); }
         public void ExecutableWorkpieceAsIs(int ws_id, string file_name) { throw new NotSupportedException(); }
@@ -186,9 +168,6 @@ namespace STEPNCLib.StandIn
         public void WorkingstepOperationReuse(int ws_id) { throw new NotSupportedException(); }
         public void WorkingstepOperationReuseAfter(int ws_id, int index, int plan_id) { throw new NotSupportedException(); }
         public void WorkingstepToolpathOrientationSet(int ws_id, double x, double y, double z, double i, double j, double k, double a, double b, double c) { throw new NotSupportedException(); }
-        public void SetCNCexportExecEnabled(int ws_id) { throw new NotSupportedException(); }
-        public void SetCNCexportExecDisabled(int ws_id) { throw new NotSupportedException(); }
-        public int GetCNCexportExecIsEnabled(int ws_id) { throw new NotSupportedException(); }
         public void SetCNCexportExecSpeedprofileActive(int ws_id, int yn) { throw new NotSupportedException(); }
         public int GetCNCexportExecSpeedprofileActive(int ws_id) { throw new NotSupportedException(); }
         public void ReplaceMax5APTclfile(string filename, int ws_id) { throw new NotSupportedException(); }
@@ -218,36 +197,11 @@ namespace STEPNCLib.StandIn
         public void SetCNCexportActualFlutes(int tl_id, int flts) { throw new NotSupportedException(); }
         public int GetCNCexportActualFlutes(int tl_id) { throw new NotSupportedException(); }
         public void SetCNCexportToolOpts(int yn) { throw new NotSupportedException(); }
-        public void ExecutableMoveAfter(int exe_id, int index, int plan_id) { throw new NotSupportedException(); }
-        public void WorkplanSetup(int plan_id, double x, double y, double z, double i, double j, double k, double a, double b, double c) { throw new NotSupportedException(); }
-        public void WorkplanSetupDelete(int plan_id) { throw new NotSupportedException(); }
-        public void WorkplanSetupPut(int plan_id, double x, double y, double z, double i, double j, double k, double a, double b, double c) { throw new NotSupportedException(); }
-        public void WorkplanSetupGet(int plan_id, out double x, out double y, out double z, out double i, out double j, out double k, out double a, out double b, out double c) { throw new NotSupportedException(); }
-        public int UsingFrenchUnits() { throw new NotSupportedException(); }
-        public int UsingEnglishUnits() { throw new NotSupportedException(); }
         public void SetCNCexportComments(int level) { throw new NotSupportedException(); }
-        public int WorkplanToSelective(int wp_id) { throw new NotSupportedException(); }
-        public int WorkplanFromSelective(int sel_id) { throw new NotSupportedException(); }
         public void ImportWorkingstepPaths(int ws_id, string file_name) { throw new NotSupportedException(); }
-        public void SaveAsModulesWithSTRL(string filename, int wp_id, int ws_id, int tp_id, double d) { throw new NotSupportedException(); }
-        public void SaveAsP21WithSTRL(string file_name, int wp_id, int ws_id, int tp_id, double d) { throw new NotSupportedException(); }
-        public void SetNameSTRL(int ent_id, string strl) { throw new NotSupportedException(); }
-        public string SetNameGetSTRL(int ent_id) { throw new NotSupportedException(); }
-        public int SetNameHasSTRL(int ent_id) { throw new NotSupportedException(); }
-        public int STRLCapture(int wp_id, int ws_id, int tp_id, double d) { throw new NotSupportedException(); }
-        public int STRLRestore(out int wp_id, out int ws_id, out int tp_id, out double d) { throw new NotSupportedException(); }
-        public int SetNameHitSTRL(int ent_id) { throw new NotSupportedException(); }
-        public int SetNameCheckSTRL(int ent_id) { throw new NotSupportedException(); }
-        public string SetNameCreateSTRL(int wp_id, int ws_id, int tp_id, double d) { throw new NotSupportedException(); }
         public int OpenCheckSTRL(string strl) { throw new NotSupportedException(); }
-        public void OpenUsingSTRL(string strl) { throw new NotSupportedException(); }
-        public int ImportWorkpiecesFromSTRL(int exe_id, out int asis_id) { throw new NotSupportedException(); }
         public void OpenSTEP(string file_name) { throw new NotSupportedException(); }
-        public int ImportWorkingstepOperationFromSTRL(int ws_id) { throw new NotSupportedException(); }
         public int GetWorkpieceExecutableCount(int wp_id) { throw new NotSupportedException(); }
-        public int ImportToolParametersFromSTRL(int ws_id) { throw new NotSupportedException(); }
-        public int URLHas() { throw new NotSupportedException(); }
-        public string URLGet() { throw new NotSupportedException(); }
         public void DeleteToolParameters(int tl_id) { throw new NotSupportedException(); }
         public int CompressTechnology() { throw new NotSupportedException(); }
     }

@@ -7,12 +7,8 @@ namespace STEPNCLib.StandIn
 {
     public partial class FinderClass : STEPNCLib.Finder
     {
-        public void Open238(string file_name) { throw new NotSupportedException(); }
-        public string GetProjectName() { throw new NotSupportedException(); }
         public string GetWorkpieceName(int wp_id) { throw new NotSupportedException(); }
-        public int GetMainWorkplan() { throw new NotSupportedException(); }
         public string GetWorkplanName(int wp_id) { throw new NotSupportedException(); }
-        public int GetWorkplanSize(int wp_id) { throw new NotSupportedException(); }
         public int GetWorkingstep(int wp_id, int index) { throw new NotSupportedException(); }
         public string GetWorkingstepName(int wp_id, int index) { throw new NotSupportedException(); }
         public int GetWorkingstepPathCount(int ws_id) { throw new NotSupportedException(); }
@@ -57,7 +53,6 @@ namespace STEPNCLib.StandIn
         public double GetToolVerticalDistance(int ws_id, out int value_set) { throw new NotSupportedException(); }
         public double GetToolAngle(int ws_id, out int value_set) { throw new NotSupportedException(); }
         public double GetToolLength(int ws_id, out int value_set) { throw new NotSupportedException(); }
-        public void Reset() { throw new NotSupportedException(); }
         public void OpenNewProject(string file_name) { throw new NotSupportedException(); }
         public double GetProcessRetractPlane(int ws_id) { throw new NotSupportedException(); }
         public int GetRawpieceBlock(out double x, out double y, out double z, out double length, out double width, out double height) { throw new NotSupportedException(); }
@@ -147,12 +142,8 @@ namespace STEPNCLib.StandIn
         public double GetPathDepth(int path_id) { throw new NotSupportedException(); }
         public double GetPathOvercut(int path_id) { throw new NotSupportedException(); }
         public string GetWorkingstepType(int ws_id) { throw new NotSupportedException(); }
-        public string GetExecutableType(int exe_id) { throw new NotSupportedException(); }
         public void APIUnitsMM() { throw new NotSupportedException(); }
         public void APIUnitsInch() { throw new NotSupportedException(); }
-        public int GetNestedExecutableNext(int wp_id, int index) { throw new NotSupportedException(); }
-        public string GetExecutableName(int exe_id) { throw new NotSupportedException(); }
-        public string GetFunctionDisplayMessage(int exe_id) { throw new NotSupportedException(); }
         public void APIUnitsNative() { throw new NotSupportedException(); }
         public int GetWorkplanProcessFeatureCount(int wp_id) { throw new NotSupportedException(); }
         public int GetWorkplanProcessFeatureNext(int wp_id, int index) { throw new NotSupportedException(); }
@@ -170,10 +161,6 @@ namespace STEPNCLib.StandIn
         public int GetWorkingstepProcessFeature(int ws_id) { throw new NotSupportedException(); }
         public int GetWorkingstepFinalFeatureCount(int ws_id) { throw new NotSupportedException(); }
         public int GetWorkingstepFinalFeatureNext(int ws_id, int index) { throw new NotSupportedException(); }
-        public int IsWorkingstep(int exe_id) { throw new NotSupportedException(); }
-        public int IsNcFunction(int exe_id) { throw new NotSupportedException(); }
-        public int IsProgramStructure(int exe_id) { throw new NotSupportedException(); }
-        public int IsWorkplan(int exe_id) { throw new NotSupportedException(); }
         public string GetWorkpieceUnits(int wp_id) { throw new NotSupportedException(); }
         public int GetWorkpieceShape(out double x, out double y, out double z, out double length, out double width, out double height) { throw new NotSupportedException(); }
         public string GetFeatureName(int ws_or_fe_id) { throw new NotSupportedException(); }
@@ -182,11 +169,9 @@ namespace STEPNCLib.StandIn
         public void SetUseStixExportTransformOn() { throw new NotSupportedException(); }
         public void SetUseStixExportTransformOff() { throw new NotSupportedException(); }
         public int GetStixExportTransformAvailable() { throw new NotSupportedException(); }
-        public string GetFunctionExtendedNcDescription(int eid) { throw new NotSupportedException(); }
         public void GetPathArcAxis(int curve_id, out double x, out double y, out double z, out double i, out double j, out double k) { throw new NotSupportedException(); }
         public string GetFeaturePocketBottomType(int pocket_id) { throw new NotSupportedException(); }
         public string GetFeatureBossType(int feature_id, int index) { throw new NotSupportedException(); }
-        public int GetNestedExecutableCount(int exe_id) { throw new NotSupportedException(); }
         public int GetWorkplanExecutableCount(int wp_id) { throw new NotSupportedException(); }
         public int GetSelectiveExecutableCount(int sl_id) { throw new NotSupportedException(); }
         public int GetWorkplanExecutableNext(int wp_id, int index) { throw new NotSupportedException(); }
@@ -204,7 +189,6 @@ namespace STEPNCLib.StandIn
         public int GetPathRapid(int path_id) { throw new NotSupportedException(); }
         public string GetPathCurveType(int path_id) { throw new NotSupportedException(); }
         public int GetWorkingstepTechnologyMain(int ws_id) { throw new NotSupportedException(); }
-        public int IsSelective(int exe_id) { throw new NotSupportedException(); }
         public int IsProbingWorkingstep(int exe_id) { throw new NotSupportedException(); }
         public int GetPathAreaCurveCount(int path_id) { throw new NotSupportedException(); }
         public int GetPathAreaCurveNext(int path_id, int index) { throw new NotSupportedException(); }
@@ -288,7 +272,6 @@ namespace STEPNCLib.StandIn
         public int GetWorkpieceImmediateSubAssemblyCount(int wp_id) { throw new NotSupportedException(); }
         public int GetWorkpieceImmediateSubAssemblyNext(int wp_id, int index) { throw new NotSupportedException(); }
         public int GetToolFluteCount(int ws_id) { throw new NotSupportedException(); }
-        public int IsWorkplanWithSetup(int exe_id) { throw new NotSupportedException(); }
         public int GetTechnologyWorkingstepCount(int tech_id) { throw new NotSupportedException(); }
         public int GetTechnologyWorkingstepNext(int tech_id, int index) { throw new NotSupportedException(); }
         public int GetWorkplanTechnologyCount(int wp_id) { throw new NotSupportedException(); }
@@ -298,18 +281,6 @@ namespace STEPNCLib.StandIn
         public int GetToolTechnologyCount(int tl_id) { throw new NotSupportedException(); }
         public int GetToolTechnologyNext(int tl_id, int index) { throw new NotSupportedException(); }
         public int GetWorkpieceOfFeature(int fea_id) { throw new NotSupportedException(); }
-        public int Opened238Strl(out int wp_id, out int ws_id, out int tp_id, out double d) { throw new NotSupportedException(); }
-        public string CursorDesignFileName() { throw new NotSupportedException(); }
-        public int CursorGoLeft() { throw new NotSupportedException(); }
-        public int CursorGoRight() { throw new NotSupportedException(); }
-        public int CursorHasLeft() { throw new NotSupportedException(); }
-        public int CursorHasRight() { throw new NotSupportedException(); }
-        public void CursorRefreshDesign() { throw new NotSupportedException(); }
-        public int CursorDesignCount() { throw new NotSupportedException(); }
-        public int CursorGoToDesignAt(int index) { throw new NotSupportedException(); }
-        public string CursorDesignNameAt(int index) { throw new NotSupportedException(); }
-        public int CursorDesignModifiedAt(int index) { throw new NotSupportedException(); }
-        public int CursorDesignAt() { throw new NotSupportedException(); }
         public double GetToolFunctionalLength(int tool_id, out int value_set) { throw new NotSupportedException(); }
         public double GetToolCuttingEdgeAngle(int tool_id, out int value_set) { throw new NotSupportedException(); }
         public double GetToolFluteLength(int tool_id, out int value_set) { throw new NotSupportedException(); }

@@ -18,8 +18,5 @@ namespace STEPNCLib.StandIn
         public void StripFile(string in_name, string out_name) { throw new NotSupportedException(); }
         public void ReportWinconsole() { throw new NotSupportedException(); }
         public void ExitWait() { throw new NotSupportedException(); }
-        public string GetKeyOwner() { throw new NotSupportedException(); }
-        public string GetKeyCompany() { throw new NotSupportedException(); }
-        public int GetKeyPresent() { throw new NotSupportedException(); }
     }
 }
