@@ -1221,7 +1221,7 @@ Public Class CtlExecTree
         If ContextNode Is Nothing OrElse oStp Is Nothing Then Exit Sub
         Dim nID As Integer = Utilities.EntityStringToNumber(ContextNode.Name)
         If nID = 0 Then Exit Sub
-        Main.ctlExplore.ImportWorkstepFromSTRL(nID)
+        Main.ctlExplore.ImportToolParamsFromSTRL(nID)
     End Sub
 
     Private Sub pop_optimize_feeds_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles pop_optimize_feeds.Click

@@ -320,6 +320,21 @@ Public Class CtlSTEPNCExplore
     End Property
 
     ''' <summary>
+    ''' if the simulation controls (play, step and speed) show
+    ''' </summary>
+    Public Property ShowSimulation() As Boolean
+        Get
+            Return Me.cmd_play.Visible
+        End Get
+        Set(ByVal fShow As Boolean)
+            Me.cmd_rev.Visible = fShow
+            Me.cmd_play.Visible = fShow
+            Me.cmd_fwd.Visible = fShow
+            Me.slideSpeed.Visible = fShow
+        End Set
+    End Property
+
+    ''' <summary>
     ''' if workingsteps should show NC function graphics or not
     ''' </summary>
     ''' <value></value>

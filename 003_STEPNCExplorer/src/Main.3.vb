@@ -13,13 +13,19 @@ Partial Public Class Main
 #Region "Form"
 
     Private Sub Main_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        MruMenu = New MRU.MruStripMenu(mnu_mru_files, AddressOf MruFile_Click)
+        MruMenu.LoadFromRegistry(UserSettings.KeyName("Recent Files"))
         ctlExplore.StatusLabel = status
         ctlExplore.Initialize()
         If My.Forms.DlgFreeNotice.ShowAtStartup() Then My.Forms.DlgFreeNotice.ShowDialog(Me)
     End Sub
 
     Private Sub Main_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If ctlExplore.PromptToSaveChanges() = MsgBoxResult.Cancel Then e.Cancel = True
+        If ctlExplore.PromptToSaveChanges() = MsgBoxResult.Cancel Then
+            e.Cancel = True
+        Else
+            MruMenu.SaveToRegistry(UserSettings.KeyName("Recent Files"))
+        End If
     End Sub
 
 #End Region
@@ -56,6 +62,461 @@ Partial Public Class Main
 
 #End Region
 
+
+#Region "File Menu"
+
+    Private oContact As PalContact
+
+    Private Sub New_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_file_new.Click, tb_new.Click
+        ctlExplore.NewProject()
+        Me.DoTitle(ctlExplore.Data.strFileName)
+    End Sub
+
+    Private Sub Open_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_file_open.Click, tb_open.Click
+        Utilities.ConfigOpen(dlgOpen, "stepnc")
+        If dlgOpen.ShowDialog() = DialogResult.OK Then
+            Refresh()
+            OpenFile(dlgOpen.FileName)
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Opens a design and puts it first in Recent Files.
+    ''' </summary>
+    Public Sub OpenFile(ByVal strFile As String)
+        ctlExplore.OpenAsSTEPNC(strFile)
+        MruMenu.AddFile(strFile)
+        Me.DoTitle(Path.GetFileNameWithoutExtension(ctlExplore.Data.strFileName))
+    End Sub
+
+    Private Sub MruFile_Click(ByVal number As Integer, ByVal filename As String)
+        OpenFile(filename)
+    End Sub
+
+    Private Sub Refresh_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles RefreshToolStripMenuItem.Click
+        ctlExplore.OpenRefresh()
+    End Sub
+
+    Private Sub Save_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_file_save.Click, tb_save.Click
+        If Not ctlExplore.HasData Then Exit Sub
+        ' A project that was never saved has no file yet, so it is saved under a new name.
+        If ctlExplore.Data.IsNewProject() Then
+            SaveAs_Click(sender, e)
+        Else
+            ctlExplore.Save()
+        End If
+    End Sub
+
+    Private Sub SaveAs_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_file_saveas.Click
+        If Not ctlExplore.HasData Then Exit Sub
+        Utilities.ConfigSave(dlgSave, "stepnc")
+        If dlgSave.ShowDialog() = DialogResult.OK Then
+            Refresh()
+            ctlExplore.SaveAs(dlgSave.FileName)
+            MruMenu.AddFile(dlgSave.FileName)
+            Me.DoTitle(Path.GetFileNameWithoutExtension(dlgSave.FileName))
+        End If
+    End Sub
+
+    Private Sub SaveSTRL_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_file_savestrl.Click
+        If Not ctlExplore.HasData Then Exit Sub
+        Utilities.ConfigSave(dlgSave, "stepnc", "Save with Position as STRL")
+        If dlgSave.ShowDialog() = DialogResult.OK Then
+            Refresh()
+            ctlExplore.SaveSTRL(dlgSave.FileName)
+        End If
+    End Sub
+
+    Private Sub CopySTRL_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_file_copystrl.Click
+        Dim strl As String = ctlExplore.STRLCaptureAsText()
+        If strl <> "" Then Clipboard.SetText(strl)
+    End Sub
+
+    Private Sub Exit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_file_exit.Click
+        Me.Close()
+    End Sub
+
+#End Region
+
+#Region "Export Menu"
+
+    Private Sub mnu_export_DropDownOpening(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_export.DropDownOpening
+        Dim haveData As Boolean = ctlExplore.HasData
+        For Each i As ToolStripItem In mnu_export.DropDownItems
+            i.Enabled = haveData
+        Next
+    End Sub
+
+    Private Sub mnu_export_other_DropDownOpening(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_export_other.DropDownOpening
+        Dim haveData As Boolean = ctlExplore.HasData
+        mnu_export_workpiece.Enabled = ctlExplore.HasWorkpiece()
+        mnu_export_rawpiece.Enabled = ctlExplore.HasRawpiece()
+        mnu_export_fixture.Enabled = ctlExplore.HasFixture()
+        mnu_export_tool.Enabled = ctlExplore.HasTool()
+        mnu_export_toolstatus.Enabled = haveData
+        mnu_export_iso13399.Enabled = haveData
+        mnu_export_using_script.Enabled = haveData
+        mnu_export_ap238cc1.Enabled = haveData
+    End Sub
+
+    Private Sub ExportCode_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_code_fanuc.Click, mnu_code_siemens.Click, mnu_code_siemens810.Click, mnu_code_siemens_traori.Click, mnu_code_okuma.Click, mnu_code_mdsi.Click, mnu_code_haas.Click, mnu_code_esab.Click, mnu_code_dmis.Click, mnu_code_dmis_manual.Click, mnu_code_heidenhain_ac.Click, mnu_code_heidenhain_bc.Click, mnu_code_apt.Click, mnu_code_custom.Click
+        If Not ctlExplore.HasData Then Exit Sub
+        ' The item name gives the style: mnu_code_siemens810 exports "siemens-810"; the custom
+        ' style is the empty one, which the dialog asks for.
+        Dim style As String = CType(sender, ToolStripItem).Name.Substring("mnu_code_".Length).Replace("_", "-")
+        If style = "siemens810" Then style = "siemens-810"
+        If style = "custom" Then style = ""
+        ctlExplore.ExportCode(style)
+    End Sub
+
+    Private Sub ExportWorkpiece_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_export_workpiece.Click
+        ExportWorkpiece(ctlExplore.Data.oFind.GetWorkpieceToBeOfMain(), "Save Workpiece as STEP File")
+    End Sub
+
+    Private Sub ExportRawpiece_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_export_rawpiece.Click
+        ExportWorkpiece(ctlExplore.Data.oFind.GetWorkpieceAsIsOfMain(), "Save Rawpiece as STEP File")
+    End Sub
+
+    Private Sub ExportFixture_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_export_fixture.Click
+        ExportWorkpiece(ctlExplore.Data.oFind.GetWorkpieceFixtureOfMain(), "Save Fixture as STEP File")
+    End Sub
+
+    Private Sub ExportWorkpiece(ByVal nWP As Integer, ByVal title As String)
+        If nWP = 0 Then Exit Sub
+        Utilities.ConfigSave(dlgSave, "step", title)
+        dlgSave.FileName = ctlExplore.Data.oFind.GetWorkpieceName(nWP)
+        If dlgSave.ShowDialog() = DialogResult.OK Then
+            Refresh()
+            ctlExplore.Data.oApt.ExportWorkpiece(nWP, dlgSave.FileName)
+        End If
+    End Sub
+
+    Private Sub ExportTool_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_export_tool.Click
+        ctlExplore.ExportTool()
+    End Sub
+
+    Private Sub ExportToolStatus_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_export_toolstatus.Click
+        dlgSave.Title = "Export Tool Status As"
+        dlgSave.Filter = "XML Files (*.xml)|*.xml|All Files (*.*)|*.*"
+        If dlgSave.ShowDialog() = DialogResult.OK Then
+            Refresh()
+            CType(ctlExplore.Data.oTol, STEPNCLib.ITolerance).ExportToolStatus(dlgSave.FileName)
+        End If
+    End Sub
+
+    Private Sub Export13399_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_export_iso13399.Click
+        Dim dlgBrowse As New FolderBrowserDialog
+        dlgBrowse.Description = "Select Directory for the Tool Data"
+        dlgBrowse.SelectedPath = ctlExplore.Data.strISO13399Dir
+        If dlgBrowse.ShowDialog() = DialogResult.OK Then
+            Refresh()
+            CType(ctlExplore.Data.oApt, STEPNCLib.IAptStepMaker).SaveISO13399Data(dlgBrowse.SelectedPath)
+        End If
+    End Sub
+
+    Private Sub ExportScript_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_export_using_script.Click
+        dlgSave.Title = "Save Creation Script As"
+        dlgSave.Filter = "Script Files (*.xml)|*.xml|All Files (*.*)|*.*"
+        If dlgSave.ShowDialog() = DialogResult.OK Then
+            Refresh()
+            ' The script names the design file and the directory its parts are written to.
+            CType(ctlExplore.Data.oTol, STEPNCLib.ITolerance).ExportConfiguration(dlgSave.FileName, ctlExplore.Data.strFileName, Path.GetDirectoryName(dlgSave.FileName))
+        End If
+    End Sub
+
+    Private Sub ExportCC1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_export_ap238cc1.Click
+        Utilities.ConfigSave(dlgSave, "stepnc", "Export AP238 CC1 As")
+        If dlgSave.ShowDialog() = DialogResult.OK Then
+            Refresh()
+            CType(ctlExplore.Data.oApt, STEPNCLib.IAptStepMaker).ExportAP238CC1(dlgSave.FileName)
+        End If
+    End Sub
+
+#End Region
+
+#Region "View Menu"
+
+    Private Sub ZoomIn_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_view_zoomin.Click, tb_zoomin.Click
+        ctlExplore.Zoom(2)
+    End Sub
+
+    Private Sub ZoomOut_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_view_zoomout.Click, tb_zoomout.Click
+        ctlExplore.Zoom(0.5)
+    End Sub
+
+    Private Sub ZoomAll_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_view_zoomall.Click, tb_zoomall.Click
+        ctlExplore.ZoomAll()
+    End Sub
+
+    Private Sub ZoomTool_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_view_zoomtool.Click, tb_zoomtool.Click
+        ctlExplore.ZoomTool()
+    End Sub
+
+    Private Sub ViewMode_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tb_orbit.Click, tb_pan.Click, tb_pickbody.Click, tb_pickface.Click, tb_pickedge.Click, tb_movetool.Click
+        If sender Is tb_orbit Then ctlExplore.ViewMode = CtlSTEPNCExplore.VIEW_ROTATE
+        If sender Is tb_pan Then ctlExplore.ViewMode = CtlSTEPNCExplore.VIEW_PAN
+        If sender Is tb_pickbody Then ctlExplore.ViewMode = CtlSTEPNCExplore.VIEW_PICK_SHAPE
+        If sender Is tb_pickface Then ctlExplore.ViewMode = CtlSTEPNCExplore.VIEW_PICK_FACE
+        If sender Is tb_pickedge Then ctlExplore.ViewMode = CtlSTEPNCExplore.VIEW_PICK_EDGE
+        If sender Is tb_movetool Then ctlExplore.ViewMode = CtlSTEPNCExplore.VIEW_MOVE_TOOL
+    End Sub
+
+    Private Sub ctlExplore_ViewModeChanged(ByVal sender As Object) Handles ctlExplore.ViewModeChanged
+        Dim nMode As Integer = ctlExplore.ViewMode
+        tb_orbit.Checked = (nMode = CtlSTEPNCExplore.VIEW_ROTATE)
+        tb_pan.Checked = (nMode = CtlSTEPNCExplore.VIEW_PAN)
+        tb_pickbody.Checked = (nMode = CtlSTEPNCExplore.VIEW_PICK_SHAPE)
+        tb_pickface.Checked = (nMode = CtlSTEPNCExplore.VIEW_PICK_FACE)
+        tb_pickedge.Checked = (nMode = CtlSTEPNCExplore.VIEW_PICK_EDGE)
+        tb_movetool.Checked = (nMode = CtlSTEPNCExplore.VIEW_MOVE_TOOL)
+    End Sub
+
+    Private Sub ViewToolbar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_view_toolbar.Click
+        ToolStrip1.Visible = Not ToolStrip1.Visible
+    End Sub
+
+    Private Sub ViewToolbar_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles mnu_view_toolbar.Paint
+        Utilities.CheckToolStripObject(sender, ToolStrip1.Visible)
+    End Sub
+
+    Private Sub ViewFileToolbar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_view_filetb.Click
+        NavStrip.Visible = Not NavStrip.Visible
+    End Sub
+
+    Private Sub ViewFileToolbar_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles mnu_view_filetb.Paint
+        Utilities.CheckToolStripObject(sender, NavStrip.Visible)
+    End Sub
+
+    Private Sub ViewStatusbar_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_view_statusbar.Click
+        tb_statusbar.Visible = Not tb_statusbar.Visible
+    End Sub
+
+    Private Sub ViewStatusbar_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles mnu_view_statusbar.Paint
+        Utilities.CheckToolStripObject(sender, tb_statusbar.Visible)
+    End Sub
+
+    Private Sub ViewNCFuncs_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_view_ncfuncs.Click
+        ctlExplore.ShowNCFuncs = Not ctlExplore.ShowNCFuncs
+    End Sub
+
+    Private Sub ViewNCFuncs_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles mnu_view_ncfuncs.Paint
+        Utilities.CheckToolStripObject(sender, ctlExplore.ShowNCFuncs)
+    End Sub
+
+    Private Sub ViewSim_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_view_sim.Click, tb_view_sim.Click
+        ctlExplore.ShowSimulation = Not ctlExplore.ShowSimulation
+    End Sub
+
+    Private Sub ViewSim_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles mnu_view_sim.Paint, tb_view_sim.Paint
+        Utilities.CheckToolStripObject(sender, ctlExplore.ShowSimulation)
+    End Sub
+
+    ''' <summary>
+    ''' Shows a palette, made anew once an earlier one was closed, or closes it when it shows.
+    ''' </summary>
+    Private Sub TogglePalette(Of T As {Palette, New})(ByRef pal As T)
+        If PaletteShown(pal) Then
+            pal.ClosePalette()
+        Else
+            If pal Is Nothing OrElse pal.IsDisposed Then pal = New T
+            pal.ShowPalette(ctlExplore)
+        End If
+    End Sub
+
+    Private Shared Function PaletteShown(ByVal pal As Palette) As Boolean
+        Return pal IsNot Nothing AndAlso Not pal.IsDisposed AndAlso pal.Visible
+    End Function
+
+    Private Sub ViewToolPos_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_view_toolpos.Click, tb_view_toolpos.Click
+        TogglePalette(oPosition)
+    End Sub
+
+    Private Sub ViewToolPos_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles mnu_view_toolpos.Paint, tb_view_toolpos.Paint
+        Utilities.CheckToolStripObject(sender, PaletteShown(oPosition))
+    End Sub
+
+    Private Sub ViewFeeds_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_view_feeds.Click, tb_view_feeds.Click
+        TogglePalette(oFeeds)
+    End Sub
+
+    Private Sub ViewFeeds_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles mnu_view_feeds.Paint, tb_view_feeds.Paint
+        Utilities.CheckToolStripObject(sender, PaletteShown(oFeeds))
+    End Sub
+
+    Private Sub ViewCrossSection_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_view_cross_section.Click, tb_view_csect.Click
+        TogglePalette(oCSect)
+    End Sub
+
+    Private Sub ViewCrossSection_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles mnu_view_cross_section.Paint, tb_view_csect.Paint
+        Utilities.CheckToolStripObject(sender, PaletteShown(oCSect))
+    End Sub
+
+    Private Sub ViewExecProps_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_view_execprops.Click
+        TogglePalette(oExecProps)
+    End Sub
+
+    Private Sub ViewExecProps_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles mnu_view_execprops.Paint
+        Utilities.CheckToolStripObject(sender, PaletteShown(oExecProps))
+    End Sub
+
+    Private Sub ViewContact_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tb_view_collide.Click
+        TogglePalette(oContact)
+    End Sub
+
+    Private Sub ViewContact_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles tb_view_collide.Paint
+        Utilities.CheckToolStripObject(sender, PaletteShown(oContact))
+    End Sub
+
+#End Region
+
+#Region "Setup Menu"
+
+    Private Sub DfltUnitInch_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_dflt_unit_inch.Click
+        ctlExplore.DfltUnit = CtlSTEPNCExplore.UNIT_INCH
+    End Sub
+
+    Private Sub DfltUnitInch_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles mnu_dflt_unit_inch.Paint
+        Utilities.CheckToolStripObject(sender, ctlExplore.DfltUnit = CtlSTEPNCExplore.UNIT_INCH)
+    End Sub
+
+    Private Sub DfltUnitMM_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_dflt_unit_mm.Click
+        ctlExplore.DfltUnit = CtlSTEPNCExplore.UNIT_MM
+    End Sub
+
+    Private Sub DfltUnitMM_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles mnu_dflt_unit_mm.Paint
+        Utilities.CheckToolStripObject(sender, ctlExplore.DfltUnit = CtlSTEPNCExplore.UNIT_MM)
+    End Sub
+
+    Private Sub PlacementWorkpiece_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_setup_placement_workpiece.Click
+        EditPlacement(DlgPlacement.GeomType.Workpiece)
+    End Sub
+
+    Private Sub PlacementRawpiece_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_setup_placement_rawpiece.Click
+        EditPlacement(DlgPlacement.GeomType.Rawpiece)
+    End Sub
+
+    Private Sub PlacementFixture_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_setup_placement_fixture.Click
+        EditPlacement(DlgPlacement.GeomType.Fixture)
+    End Sub
+
+    Private Sub EditPlacement(ByVal type As DlgPlacement.GeomType)
+        Dim dlg As New DlgPlacement
+        dlg.InitializePlacement(ctlExplore.Data, type)
+        If dlg.ShowDialog(Me) = DialogResult.OK Then
+            dlg.CommitPlacement(ctlExplore.Data, type)
+            ctlExplore.Data.NotifyGeometryReload(Me)
+        End If
+        dlg.Dispose()
+    End Sub
+
+    Private Sub PlacementWorkpiece_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles mnu_setup_placement_workpiece.Paint
+        mnu_setup_placement_workpiece.Enabled = ctlExplore.HasWorkpiece()
+    End Sub
+
+    Private Sub PlacementRawpiece_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles mnu_setup_placement_rawpiece.Paint
+        mnu_setup_placement_rawpiece.Enabled = ctlExplore.HasRawpiece()
+    End Sub
+
+    Private Sub PlacementFixture_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles mnu_setup_placement_fixture.Paint
+        mnu_setup_placement_fixture.Enabled = ctlExplore.HasFixture()
+    End Sub
+
+    Private Sub AlignFace_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_setup_placement_alignface.Click
+        Dim dlg As New DlgAlignByFace
+        If dlg.Initialize(ctlExplore) Then dlg.ShowDialog(Me)
+        dlg.Dispose()
+    End Sub
+
+    Private Sub AlignDatum_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_setup_placement_aligndatum.Click
+        Dim dlg As New DlgAlignByDatum
+        If dlg.Initialize(ctlExplore) Then dlg.ShowDialog(Me)
+        dlg.Dispose()
+    End Sub
+
+    Private Sub StartPoint_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_setup_startpoint.Click
+        Dim dlg As New DlgStartPoint
+        dlg.Initialize(ctlExplore.Data)
+        dlg.ShowDialog(Me)
+        dlg.Dispose()
+    End Sub
+
+    Private Sub StartPoint_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles mnu_setup_startpoint.Paint
+        mnu_setup_startpoint.Enabled = ctlExplore.HasData
+    End Sub
+
+    Private Sub WorkpieceProps_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_setup_wpprops.Click
+        Dim dlg As New DlgWorkpiece
+        dlg.Initialize(ctlExplore.Data)
+        dlg.ShowDialog(Me)
+        dlg.Dispose()
+    End Sub
+
+    Private Sub WorkpieceProps_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles mnu_setup_wpprops.Paint
+        mnu_setup_wpprops.Enabled = ctlExplore.HasData
+    End Sub
+
+    Private Sub MachineParams_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_setup_params.Click
+        If Not ctlExplore.HasData Then Exit Sub
+        Dim dlg As New DlgMachineParams
+        dlg.Initialize(ctlExplore.Data)
+        dlg.ShowDialog(Me)
+        dlg.Dispose()
+    End Sub
+
+    Private Sub ToolCustom_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_setup_toolcust.Click
+        If Not ctlExplore.HasData Then Exit Sub
+        Dim dlg As New DlgCustomTools
+        dlg.Initialize(ctlExplore.Data)
+        dlg.ShowDialog(Me)
+        dlg.Dispose()
+    End Sub
+
+    Private Sub SetupSheetShow_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_setup_sheet_show.Click
+        Dim str As String = Path.Combine(Path.GetTempPath(), "setup_sheet.txt")
+        SetupSheet.WriteSetup(ctlExplore.Data.oFind, str)
+        Dim dlg As New DlgTextView
+        dlg.Text = "Setup Sheet"
+        dlg.DisplayFile(str)
+        dlg.ShowDialog(Me)
+    End Sub
+
+    Private Sub SetupSheetSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_setup_sheet_save.Click
+        Utilities.ConfigSave(dlgSave, "txt", "Save Setup Sheet As")
+        If dlgSave.ShowDialog() = DialogResult.OK Then
+            Refresh()
+            SetupSheet.WriteSetup(ctlExplore.Data.oFind, dlgSave.FileName)
+        End If
+    End Sub
+
+    Private Sub SetupSheet_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles mnu_setup_sheet_show.Paint, mnu_setup_sheet_save.Paint
+        CType(sender, ToolStripItem).Enabled = ctlExplore.HasData
+    End Sub
+
+#End Region
+
+#Region "Simulate Menu"
+
+    Private Sub SimStart_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_sim_start.Click
+        ctlExplore.DoMoveSim(Not ctlExplore.MoveSimRunning())
+    End Sub
+
+    Private Sub SimForward_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_sim_forward.Click
+        ctlExplore.MoveSimFwd()
+    End Sub
+
+    Private Sub SimBackward_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_sim_backward.Click
+        ctlExplore.MoveSimBkwd()
+    End Sub
+
+#End Region
+
+#Region "Probing Menu State"
+
+    Private Sub Probe_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles mnu_probe_create.Paint, mnu_probe_clear_results.Paint
+        CType(sender, ToolStripItem).Enabled = ctlExplore.HasData
+    End Sub
+
+#End Region
 
 #Region "Import Menu"
 

@@ -7,7 +7,7 @@ Public Class ToolStripSpringTextBox
     Public Overrides Function GetPreferredSize(ByVal constrainingSize As Size) As Size
         'If we are potentially in the overflow menu, return the default size
         'also return the default size if our owner is vertical.
-        If Me.IsOnOverflow Or Me.Owner.Orientation = Orientation.Vertical Then
+        If Me.IsOnOverflow OrElse Me.Owner.Orientation = Orientation.Vertical Then
             Return DefaultSize
         End If
 

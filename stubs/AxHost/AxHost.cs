@@ -1,11 +1,13 @@
 // Stand-in for System.Windows.Forms.AxHost, the ActiveX host, which Mono has not (its CreateHandle
 // throws off Windows). Compiled into 001 on non-Windows builds only: inside namespace AxSTEPNCLib
 // it is found before the System.Windows.Forms one, so AxGeomView runs unchanged over it. The
-// "control" it hosts is the managed stand-in view of stubs/STEPNCLib.
+// "control" it hosts is the managed stand-in view of stubs/STEPNCLib: the host paints the view's
+// face tiles and hands it its mouse clicks.
 namespace AxSTEPNCLib
 {
     using System;
     using System.ComponentModel;
+    using System.Drawing;
     using System.Runtime.InteropServices;
     using System.Windows.Forms;
 
@@ -13,7 +15,9 @@ namespace AxSTEPNCLib
     {
         private object ocx;
 
-        protected AxHost(string clsid) { }
+        protected AxHost(string clsid) { SetStyle(ControlStyles.ResizeRedraw | ControlStyles.OptimizedDoubleBuffer, true); }
+
+        private STEPNCLib.StandIn.GeomViewClass View { get { return ocx as STEPNCLib.StandIn.GeomViewClass; } }
 
         /// <summary>The saved state of the control; the designer sets it, nothing reads it.</summary>
         [Browsable(false), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
@@ -34,6 +38,7 @@ namespace AxSTEPNCLib
         {
             if (ocx != null) return;
             ocx = new STEPNCLib.GeomView();
+            View.Repaint = Invalidate;
             AttachInterfaces();
             CreateSink();
         }
@@ -45,6 +50,31 @@ namespace AxSTEPNCLib
         }
 
         protected object GetOcx() { return ocx; }
+
+        protected override void OnPaint(PaintEventArgs e)
+        {
+            base.OnPaint(e);
+            if (View == null) return;
+            foreach (var t in View.Tiles(ClientSize.Width, ClientSize.Height))
+            {
+                var r = new Rectangle(t.X, t.Y, t.Width, t.Height);
+                using (var fill = new SolidBrush(Color.FromArgb(t.Transparent ? 64 : 255, Color.FromArgb(t.Rgb))))
+                    e.Graphics.FillRectangle(fill, r);
+                using (var edge = new Pen(t.Selected ? Color.Red : Color.Black, t.Selected ? 3 : 1))
+                    e.Graphics.DrawRectangle(edge, r);
+                TextRenderer.DrawText(e.Graphics, t.Label, Font, r, ForeColor, TextFormatFlags.HorizontalCenter | TextFormatFlags.VerticalCenter);
+            }
+        }
+
+        /// <summary>A left click picks in the view; a right one raises RButtonDown (keys as the MK_ flags).</summary>
+        protected override void OnMouseDown(MouseEventArgs e)
+        {
+            base.OnMouseDown(e);
+            if (View == null) return;
+            if (e.Button == MouseButtons.Left) View.Pick(e.X, e.Y, ClientSize.Width, ClientSize.Height);
+            else if (e.Button == MouseButtons.Right)
+                View.RButtonDown(e.X, e.Y, 2 | ((ModifierKeys & Keys.Shift) != 0 ? 4 : 0) | ((ModifierKeys & Keys.Control) != 0 ? 8 : 0));
+        }
 
         protected virtual void AttachInterfaces() { }
 

@@ -8,8 +8,6 @@ namespace STEPNCLib.StandIn
     public partial class AptStepMakerClass : STEPNCLib.AptStepMaker
     {
         public void SecondProject(string filename, int tool_mode) { throw new NotSupportedException(); }
-        public void Workpiece(string filename) { throw new NotSupportedException(); }
-        public void Rawpiece(string filename) { throw new NotSupportedException(); }
         public void PartNo(string partname) { throw new NotSupportedException(); }
         public void SetDirection(double i, double j, double k, double a, double b, double c) { throw new NotSupportedException(); }
         public void SetLocation(double x, double y, double z) { throw new NotSupportedException(); }
@@ -30,7 +28,6 @@ namespace STEPNCLib.StandIn
         public void Right() { throw new NotSupportedException(); }
         public void DefineTool(double tool_diameter, double tool_radius, double horizontal_distance, double vertical_distance, double unused, double angle, double height) { throw new NotSupportedException(); }
         public int IsToolDefined(int tool_number) { throw new NotSupportedException(); }
-        public void SetToolNumber(string old_id, string new_id) { throw new NotSupportedException(); }
         public void LoadTool(int tool_number) { throw new NotSupportedException(); }
         public void SELCTLTool(int selctl_number) { throw new NotSupportedException(); }
         public void GoToXYZ(string label, double x, double y, double z) { throw new NotSupportedException(); }
@@ -55,37 +52,24 @@ namespace STEPNCLib.StandIn
         public void CoolantMist() { throw new NotSupportedException(); }
         public void Shutdown() { throw new NotSupportedException(); }
         public void RetractPlane(double z_value) { throw new NotSupportedException(); }
-        public void Fixture(string filename) { throw new NotSupportedException(); }
         public int GetCurrentWorkpiece() { throw new NotSupportedException(); }
         public int GetCurrentRawpiece() { throw new NotSupportedException(); }
         public int GetCurrentFixture() { throw new NotSupportedException(); }
         public void ToolGeometry(string file_name, string tool_identifier) { throw new NotSupportedException(); }
         public int GetToolShapeID(string nme) { throw new NotSupportedException(); }
-        public void SetToolIdentifier(string tool_number, string identifier) { throw new NotSupportedException(); }
         public string GetToolGeometryTag(int pd_id) { throw new NotSupportedException(); }
         public void ExportAsSiemens(string file_name) { throw new NotSupportedException(); }
         public void ExportAsFanuc(string file_name) { throw new NotSupportedException(); }
-        public void FirstPathStartPoint(double x, double y, double z) { throw new NotSupportedException(); }
         public void FirstPathStartAxis(double i, double j, double k) { throw new NotSupportedException(); }
-        public void PutWorkpiecePlacement(int wp_id, double x, double y, double z, double i, double j, double k, double a, double b, double c) { throw new NotSupportedException(); }
-        public void GetWorkpiecePlacement(int wp_id, out double x, out double y, out double z, out double i, out double j, out double k, out double a, out double b, out double c) { throw new NotSupportedException(); }
         public void MoveAllPartGeometry(double x, double y, double z) { throw new NotSupportedException(); }
         public void WorkpieceAndRawpiece(string file_name) { throw new NotSupportedException(); }
         public void Open224(string file_name) { throw new NotSupportedException(); }
         public object GetWorkpiecePlacementM2(int wp_id) { throw new NotSupportedException(); }
         public void PutWorkpiecePlacementM2(int wp_id, object pvar) { throw new NotSupportedException(); }
-        public void ExportWorkpiece(int wp_id, string file_name) { throw new NotSupportedException(); }
         public double GetCurrentFeed() { throw new NotSupportedException(); }
         public double GetCurrentSpeed() { throw new NotSupportedException(); }
         public void GetCurrentLocation(out double x, out double y, out double z, out double i, out double j, out double k) { throw new NotSupportedException(); }
         public void ExportAll(string file_name) { throw new NotSupportedException(); }
-        public void ReadCatiaAPTclfile(string filename) { throw new NotSupportedException(); }
-        public void GeometryForToolNumber(string file_name, int number) { throw new NotSupportedException(); }
-        public void ExportToolGeometry(string tool_identifier, string file_name) { throw new NotSupportedException(); }
-        public void ReadUgsAPTclfile(string filename) { throw new NotSupportedException(); }
-        public void ReadProeAPTclfile(string filename) { throw new NotSupportedException(); }
-        public void DefaultToInches() { throw new NotSupportedException(); }
-        public void DefaultToMillimeters() { throw new NotSupportedException(); }
         public void Clean() { throw new NotSupportedException(); }
         public int GetWorkpieceProbeCount() { throw new NotSupportedException(); }
         public void ExportAsOkuma(string file_name) { throw new NotSupportedException(); }
@@ -96,26 +80,13 @@ namespace STEPNCLib.StandIn
         public void SpindleSpeedUnit(string unit) { throw new NotSupportedException(); }
         public void FeedrateCSS(double value, double max) { throw new NotSupportedException(); }
         public void OptionalStop(string label) { throw new NotSupportedException(); }
-        public void ImportHaas(string file_name) { throw new NotSupportedException(); }
-        public void ImportFanuc(string file_name) { throw new NotSupportedException(); }
         public void ExportAsHaas(string file_name) { throw new NotSupportedException(); }
         public void RunConfiguration(string file_name) { throw new NotSupportedException(); }
         public int GetCurrentTool() { throw new NotSupportedException(); }
-        public void SetCNCexportUnits(string new_unit) { throw new NotSupportedException(); }
-        public void SetCNCexportWorkoffset(int offset_register) { throw new NotSupportedException(); }
-        public void SetCNCexportNumberOfDigits(int num_digits) { throw new NotSupportedException(); }
-        public void SetCNCexportInsertStopAfterWorkingstep(int yn) { throw new NotSupportedException(); }
         public void SetCNCexportProgramId(string id) { throw new NotSupportedException(); }
-        public int SetCNCexportMatrixOn() { throw new NotSupportedException(); }
-        public void SetCNCexportMatrixOff() { throw new NotSupportedException(); }
-        public void SetCNCexportUsingTCP(int yn) { throw new NotSupportedException(); }
-        public void SetCNCexportUsingBlocknumbers(int yn) { throw new NotSupportedException(); }
         public void SetToolAutoNumberOn() { throw new NotSupportedException(); }
         public void SetToolAutoNumberOff() { throw new NotSupportedException(); }
-        public void ExportCNC(string file_name, string style) { throw new NotSupportedException(); }
-        public void ReadCatiaAptPlateClfile(string filename) { throw new NotSupportedException(); }
         public int ConvertWorkplanToSelective(int wp_id, string sname) { throw new NotSupportedException(); }
-        public void ImportSiemens(string file_name) { throw new NotSupportedException(); }
         public void ExportAsESAB(string file_name) { throw new NotSupportedException(); }
         public void ExportAsDmisManual(string file_name) { throw new NotSupportedException(); }
         public void ExportAsDmisCNC(string file_name) { throw new NotSupportedException(); }
@@ -125,10 +96,6 @@ namespace STEPNCLib.StandIn
         public void ExtendedNcFunction(string label, string description) { throw new NotSupportedException(); }
         public void SetDefineArcUsingViaOn() { throw new NotSupportedException(); }
         public void SetDefineArcUsingViaOff() { throw new NotSupportedException(); }
-        public void LoadISO13399Data(string directory) { throw new NotSupportedException(); }
-        public void SaveISO13399Data(string out_directory) { throw new NotSupportedException(); }
-        public void SetCNCexportTraceability(int yn) { throw new NotSupportedException(); }
-        public void SetCNCexportSpeedOverride(int yn) { throw new NotSupportedException(); }
         public void SetDebuggingNamesOn() { throw new NotSupportedException(); }
         public void SetDebuggingNamesOff() { throw new NotSupportedException(); }
         public int WorkpieceSecondPlacement(int wp_id, string name, double x, double y, double z, double i, double j, double k, double a, double b, double c) { throw new NotSupportedException(); }
@@ -141,23 +108,15 @@ namespace STEPNCLib.StandIn
         public void ExecutableReuse(int exe_id) { throw new NotSupportedException(); }
         public void ExecutableReuseAfter(int exe_id, int index, int plan_id) { throw new NotSupportedException(); }
         public void WorkplanSetupReuse(int old_plan_id) { throw new NotSupportedException(); }
-        public void ReadMax5APTclfile(string filename, int tool_num) { throw new NotSupportedException(); }
         public void DeleteToolGeometry(string tool_identifier) { throw new NotSupportedException(); }
         public void DeleteFixture() { throw new NotSupportedException(); }
         public void DeleteRawpiece() { throw new NotSupportedException(); }
-        public void DeleteWorkpiece(int wp_id) { throw new NotSupportedException(); }
         public void ExportAsAPT(string file_name) { throw new NotSupportedException(); }
-        public void ProbeOperation(double x, double y, double z, double i, double j, double k) { throw new NotSupportedException(); }
         public string SetNameGet(int ent_id) { throw new NotSupportedException(); }
         public string SetNameType(int ent_id) { throw new NotSupportedException(); }
-        public void ExecutableWorkpieceAsIs(int ws_id, string file_name) { throw new NotSupportedException(); }
-        public void ExecutableWorkpieceToBe(int ws_id, string file_name) { throw new NotSupportedException(); }
-        public void ExecutableWorkpieceRemoval(int ws_id, string file_name) { throw new NotSupportedException(); }
         public int GetExecutableWorkpieceAsIs(int ex_id) { throw new NotSupportedException(); }
         public int GetExecutableWorkpieceToBe(int ex_id) { throw new NotSupportedException(); }
         public int GetExecutableWorkpieceRemoval(int ex_id) { throw new NotSupportedException(); }
-        public int GetWorkpieceShapeCount(int wp_id) { throw new NotSupportedException(); }
-        public int GetWorkpieceShapeNext(int wp_id, int index) { throw new NotSupportedException(); }
         public int GetExecutableWorkpieceTool(int ws_id) { throw new NotSupportedException(); }
         public void CamModeOn() { throw new NotSupportedException(); }
         public void CamModeOff() { throw new NotSupportedException(); }
@@ -168,16 +127,11 @@ namespace STEPNCLib.StandIn
         public void WorkingstepOperationReuse(int ws_id) { throw new NotSupportedException(); }
         public void WorkingstepOperationReuseAfter(int ws_id, int index, int plan_id) { throw new NotSupportedException(); }
         public void WorkingstepToolpathOrientationSet(int ws_id, double x, double y, double z, double i, double j, double k, double a, double b, double c) { throw new NotSupportedException(); }
-        public void SetCNCexportExecSpeedprofileActive(int ws_id, int yn) { throw new NotSupportedException(); }
-        public int GetCNCexportExecSpeedprofileActive(int ws_id) { throw new NotSupportedException(); }
-        public void ReplaceMax5APTclfile(string filename, int ws_id) { throw new NotSupportedException(); }
         public int GetExecutableWorkpieceFixture(int ex_id) { throw new NotSupportedException(); }
-        public void ExecutableWorkpieceFixture(int ws_id, string file_name) { throw new NotSupportedException(); }
         public void ExecutableWorkpieceReuseAsIs(int ws_id, int wp_id) { throw new NotSupportedException(); }
         public void ExecutableWorkpieceReuseToBe(int ws_id, int wp_id) { throw new NotSupportedException(); }
         public void ExecutableWorkpieceReuseRemoval(int ws_id, int wp_id) { throw new NotSupportedException(); }
         public void ExecutableWorkpieceReuseFixture(int ws_id, int wp_id) { throw new NotSupportedException(); }
-        public void ExportAP238CC1(string file_name) { throw new NotSupportedException(); }
         public void SaveFastAsModules(string file_name) { throw new NotSupportedException(); }
         public void SaveFastAsP21(string file_name) { throw new NotSupportedException(); }
         public void ArcYZPlane(string label, double new_x, double new_y, double new_z, double cx, double cy, double cz, double radius, int ccw) { throw new NotSupportedException(); }
@@ -188,21 +142,12 @@ namespace STEPNCLib.StandIn
         public void CircleZXPlane(string label, double cx, double cy, double cz, double radius, int ccw) { throw new NotSupportedException(); }
         public void CircleGeneralPlane(string label, double cx, double cy, double cz, double ci, double cj, double ck, double ca, double cb, double cc, double radius, int ccw) { throw new NotSupportedException(); }
         public void EmptyOperation() { throw new NotSupportedException(); }
-        public void EstimateDepths(int wp_or_sh_id, out double top, out double bot, out double front, out double back, out double Left, out double Right, out int top_id, out int bot_id, out int front_id, out int back_id, out int left_id, out int right_id) { throw new NotSupportedException(); }
         public void ExternalOperation(string file_name) { throw new NotSupportedException(); }
         public void GoToXYZ_IJK_REF_ABC(string label, double x, double y, double z, double i, double j, double k, double a, double b, double c) { throw new NotSupportedException(); }
         public void ArcRefABC(string label, double x, double y, double z, double cx, double cy, double cz, double radius, int ccw, double a, double b, double c) { throw new NotSupportedException(); }
         public void GetCurrentNormals(out double sa, out double sb, out double sc, out double rda, out double rdb, out double rdc) { throw new NotSupportedException(); }
         public void LoadToolWithLength(int tool_number, double length) { throw new NotSupportedException(); }
-        public void SetCNCexportActualFlutes(int tl_id, int flts) { throw new NotSupportedException(); }
-        public int GetCNCexportActualFlutes(int tl_id) { throw new NotSupportedException(); }
-        public void SetCNCexportToolOpts(int yn) { throw new NotSupportedException(); }
-        public void SetCNCexportComments(int level) { throw new NotSupportedException(); }
-        public void ImportWorkingstepPaths(int ws_id, string file_name) { throw new NotSupportedException(); }
         public int OpenCheckSTRL(string strl) { throw new NotSupportedException(); }
         public void OpenSTEP(string file_name) { throw new NotSupportedException(); }
-        public int GetWorkpieceExecutableCount(int wp_id) { throw new NotSupportedException(); }
-        public void DeleteToolParameters(int tl_id) { throw new NotSupportedException(); }
-        public int CompressTechnology() { throw new NotSupportedException(); }
     }
 }

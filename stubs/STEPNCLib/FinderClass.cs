@@ -7,102 +7,48 @@ namespace STEPNCLib.StandIn
 {
     public partial class FinderClass : STEPNCLib.Finder
     {
-        public string GetWorkpieceName(int wp_id) { throw new NotSupportedException(); }
         public string GetWorkplanName(int wp_id) { throw new NotSupportedException(); }
         public int GetWorkingstep(int wp_id, int index) { throw new NotSupportedException(); }
         public string GetWorkingstepName(int wp_id, int index) { throw new NotSupportedException(); }
-        public int GetWorkingstepPathCount(int ws_id) { throw new NotSupportedException(); }
-        public int GetWorkingstepPathNext(int ws_id, int index, out int is_contact) { throw new NotSupportedException(); }
         public int GetPathCurveCount(int path_id) { throw new NotSupportedException(); }
         public int GetPathCurveNext(int path_id, int index, out int is_arc) { throw new NotSupportedException(); }
         public int GetPathPolylinePointCount(int curve_id) { throw new NotSupportedException(); }
         public void GetPathPolylinePointNext(int curve_id, int index, out double x, out double y, out double z) { throw new NotSupportedException(); }
         public void GetPathArc(int curve_id, out double x, out double y, out double z, out double cx, out double cy, out double cz, out double radius, out int ccw) { throw new NotSupportedException(); }
-        public void GetPathProcess(int path_id, out double feed, out double RPM, out int is_rapid, out int is_coolant_on) { throw new NotSupportedException(); }
-        public int GetFeatureFaceCount(int ws_id) { throw new NotSupportedException(); }
-        public int GetFeatureFaceNext(int wp_id, int index) { throw new NotSupportedException(); }
-        public void GetFeatureAxisOrigin(int feature_id, out double x, out double y, out double z) { throw new NotSupportedException(); }
-        public int GetFeaturePocketClosedRectangular(int feature_id, out int profile_id, out double depth, out double length, out double width, out double orthogonal_radius, out double x, out double y, out double z) { throw new NotSupportedException(); }
-        public int GetFeaturePocketClosedCircular(int feature_id, out int profile_id, out double depth, out double diameter, out double x, out double y, out double z) { throw new NotSupportedException(); }
-        public int GetFeaturePocketClosedGeneral(int feature_id, out int profile_id, out double depth, out double x, out double y, out double z) { throw new NotSupportedException(); }
-        public int GetFeaturePocketBottomFlat(int feature_id, out int bottom_id, out double planar_radius) { throw new NotSupportedException(); }
-        public int GetFeaturePocketBottomRadiused(int feature_id, out int bottom_id, out double radius, out double x, out double y, out double z) { throw new NotSupportedException(); }
-        public int GetFeaturePocketBottomThrough(int feature_id, out int bottom_id) { throw new NotSupportedException(); }
-        public int GetFeaturePocketOpenGeneral(int feature_id, out int path_id, out double depth, out double x, out double y, out double z) { throw new NotSupportedException(); }
-        public int GetFeaturePocketOpenCircular(int feature_id, out int path_id, out double depth, out double radius, out double sweep_angle, out double x, out double y, out double z) { throw new NotSupportedException(); }
-        public int GetFeatureHole(int feature_id, out int hole_id, out double depth, out double diameter, out double x, out double y, out double z) { throw new NotSupportedException(); }
         public int GetFeatureHoleBottomThrough(int feature_id, out int bottom_id) { throw new NotSupportedException(); }
         public int GetFeatureHoleBottomFlat(int feature_id, out int bottom_id) { throw new NotSupportedException(); }
-        public int GetFeatureHoleBottomFlatWithRadius(int feature_id, out int bottom_id, out double corner_radius) { throw new NotSupportedException(); }
-        public int GetFeatureHoleBottomSpherical(int feature_id, out int bottom_id, out double radius) { throw new NotSupportedException(); }
-        public int GetFeatureHoleBottomConical(int feature_id, out int bottom_id, out double tip_angle, out double tip_radius) { throw new NotSupportedException(); }
-        public int GetFeatureOutsideProfileClosedRectangular(int feature_id, out int profile_id, out double depth, out double length, out double width, out double x, out double y, out double z) { throw new NotSupportedException(); }
-        public int GetFeatureOutsideProfileClosedCircular(int feature_id, out int profile_id, out double depth, out double diameter, out double x, out double y, out double z) { throw new NotSupportedException(); }
-        public int GetFeatureOutsideProfileClosedGeneral(int feature_id, out int profile_id, out double depth, out double x, out double y, out double z) { throw new NotSupportedException(); }
-        public int GetFeatureOutsideProfileOpenGeneral(int feature_id, out int profile_id, out double depth, out double x, out double y, out double z) { throw new NotSupportedException(); }
-        public int GetFeatureOutsideProfileOpenLinear(int feature_id, out int profile_id, out double depth, out double length, out double x, out double y, out double z) { throw new NotSupportedException(); }
-        public int GetFeatureOutsideProfileOpenCircular(int feature_id, out int profile_id, out double depth, out double radius, out double sweep_angle, out double x, out double y, out double z) { throw new NotSupportedException(); }
-        public int GetFeaturePlanarFace(int feature_id, out int profile_id, out double depth, out double length, out double width, out double x, out double y, out double z) { throw new NotSupportedException(); }
         public int GetFeatureBossRectangular(int feature_id, int index, out int profile_id, out double height, out double length, out double width, out double x, out double y, out double z) { throw new NotSupportedException(); }
         public int GetFeatureBossCircular(int feature_id, int index, out int profile_id, out double height, out double diameter, out double x, out double y, out double z) { throw new NotSupportedException(); }
         public int GetFeatureBossGeneral(int feature_id, int index, out int profile_id, out double height, out double x, out double y, out double z) { throw new NotSupportedException(); }
-        public string GetToolNumber(int ws_id) { throw new NotSupportedException(); }
-        public double GetToolDiameter(int ws_id, out int value_set) { throw new NotSupportedException(); }
-        public double GetToolCornerRadius(int ws_id, out int value_set) { throw new NotSupportedException(); }
-        public double GetToolHorizontalDistance(int ws_id, out int value_set) { throw new NotSupportedException(); }
-        public double GetToolVerticalDistance(int ws_id, out int value_set) { throw new NotSupportedException(); }
         public double GetToolAngle(int ws_id, out int value_set) { throw new NotSupportedException(); }
-        public double GetToolLength(int ws_id, out int value_set) { throw new NotSupportedException(); }
         public void OpenNewProject(string file_name) { throw new NotSupportedException(); }
         public double GetProcessRetractPlane(int ws_id) { throw new NotSupportedException(); }
-        public int GetRawpieceBlock(out double x, out double y, out double z, out double length, out double width, out double height) { throw new NotSupportedException(); }
-        public int GetRawpieceCylinder(out double x, out double y, out double z, out double length, out double diameter) { throw new NotSupportedException(); }
-        public string GetMaterialName(int wp_id) { throw new NotSupportedException(); }
-        public int GetOperationDrilling(int ws_id, out double cutting_depth, out double dwell_time_bottom, out double feed_on_retract, out double previous_diameter) { throw new NotSupportedException(); }
-        public int GetOperationMultistepDrilling(int ws_id, out double cutting_depth, out double dwell_time_bottom, out double feed_on_retract, out double previous_diameter, out double depth_of_step, out double first_depth, out double retract_distance, out double dwell_time_step) { throw new NotSupportedException(); }
-        public int GetOperationTapping(int ws_id, out double cutting_depth, out int chuck_required, out double dwell_time_bottom, out double feed_on_retract, out double previous_diameter) { throw new NotSupportedException(); }
         public double GetProcessClearancePlane(int ws_id) { throw new NotSupportedException(); }
-        public double GetProcessFeed(int ws_id) { throw new NotSupportedException(); }
-        public string GetToolIdentifier(int ws_id) { throw new NotSupportedException(); }
         public string GetWorkingstepName2(int ws_id) { throw new NotSupportedException(); }
-        public int GetToolAllCount() { throw new NotSupportedException(); }
-        public int GetToolAllNext(int index) { throw new NotSupportedException(); }
         public int GetToolUsingNumber(string id) { throw new NotSupportedException(); }
         public int GetToolUsingIdentifier(string identifier) { throw new NotSupportedException(); }
         public int GetDrillPointCount(int ws_id) { throw new NotSupportedException(); }
         public void GetDrillPoint(int ws_id, int index, out double x, out double y, out double z) { throw new NotSupportedException(); }
-        public double GetProcessSpeed(int ws_id) { throw new NotSupportedException(); }
         public string GetProcessCoolant(int ws_id) { throw new NotSupportedException(); }
         public string GetRawpieceUnits() { throw new NotSupportedException(); }
         public int GetFeatureProfileSegmentCount(int profile_id) { throw new NotSupportedException(); }
         public int GetFeatureProfileSegmentNext(int profile_id, int index, out int is_arc) { throw new NotSupportedException(); }
         public void Shutdown() { throw new NotSupportedException(); }
-        public string GetFeatureType(int feature_id) { throw new NotSupportedException(); }
         public int GetCompoundFeatureCount(int compound_id) { throw new NotSupportedException(); }
         public int GetCompoundFeatureNext(int compound_id, int index) { throw new NotSupportedException(); }
         public void GetPathCurveStartPoint(int curve_id, out double x, out double y, out double z) { throw new NotSupportedException(); }
-        public void GetFeatureAxisDirection(int ws_id, out double i, out double j, out double k) { throw new NotSupportedException(); }
-        public void GetFeatureAxisRefDirection(int ws_id, out double a, out double b, out double c) { throw new NotSupportedException(); }
         public int GetFeatureBossCount(int ws_id) { throw new NotSupportedException(); }
-        public double GetFeatureDepth(int ws_id) { throw new NotSupportedException(); }
         public int IsRough(int ws_id) { throw new NotSupportedException(); }
         public int IsFinish(int ws_id) { throw new NotSupportedException(); }
-        public int GetOperationMilling(int ws_id, out double bottom_allowance, out double side_allowance, out double axial_depth, out double radial_depth) { throw new NotSupportedException(); }
         public int GetFeatureProfile(int ws_id) { throw new NotSupportedException(); }
         public double GetFeatureProfileZcoordinate(int profile_id) { throw new NotSupportedException(); }
-        public int GetFeatureID(int ws_id) { throw new NotSupportedException(); }
         public int GetFeatureProfileAtStart(int ws_id) { throw new NotSupportedException(); }
         public int GetFeatureAllCount() { throw new NotSupportedException(); }
         public int GetFeatureAllNext(int index) { throw new NotSupportedException(); }
         public void Open224(string file_name) { throw new NotSupportedException(); }
-        public int GetFeatureProfileSquareU(int profile_id, out double width, out double first_radius, out double first_angle, out double second_radius, out double second_angle) { throw new NotSupportedException(); }
-        public int GetFeaturePocketOpenRectangular(int feature_id, out int profile_id, out double depth, out double length, out double width, out double orthogonal_radius, out double x, out double y, out double z) { throw new NotSupportedException(); }
-        public int GetFeatureSlot(int feature_id, out int profile_id, out int start_id, out int end_id, out double depth, out double x, out double y, out double z) { throw new NotSupportedException(); }
         public int GetPathDirection(int fe_id, out double i, out double j, out double k) { throw new NotSupportedException(); }
-        public int GetFeatureStep(int fe_id, out int profile_id, out double profile_angle, out double profile_radius, out double tilt_angle, out double depth, out double x, out double y, out double z) { throw new NotSupportedException(); }
         public string GetMaterialByIndex(int index) { throw new NotSupportedException(); }
         public int GetMaterialCount() { throw new NotSupportedException(); }
-        public string GetFeatureSlotEnd(int end_id, out double first_radius, out double second_radius) { throw new NotSupportedException(); }
         public int GetPathAxisNext(int path_id, int index) { throw new NotSupportedException(); }
         public int GetPathAxisCount(int path_id) { throw new NotSupportedException(); }
         public int GetFeatureRoundedEnd(int feature_id, out int profile_id, out double depth, out double radius, out double sweep_angle, out double x, out double y, out double z) { throw new NotSupportedException(); }
@@ -112,80 +58,37 @@ namespace STEPNCLib.StandIn
         public void SaveAsModules(string file_name) { throw new NotSupportedException(); }
         public void SaveAsP21(string file_name) { throw new NotSupportedException(); }
         public int GetFeatureProfileAtEnd(int ws_id) { throw new NotSupportedException(); }
-        public int GetFeatureProfileRoundedU(int profile_id, out double width) { throw new NotSupportedException(); }
         public int GetFeatureEdgeRound(int feature_id, out double radius, out double x, out double y, out double z, out double i, out double j, out double k, out double a, out double b, out double c) { throw new NotSupportedException(); }
         public int GetCylindricalFaceEdgePoints(int face_id, double radius, out double x1, out double y1, out double z1, out double x2, out double y2, out double z2, out double x3, out double y3, out double z3, out double x4, out double y4, out double z4) { throw new NotSupportedException(); }
         public int GetPathPolylinePointNextID(int curve_id, int index) { throw new NotSupportedException(); }
         public int GetPathTechnologyID(int path_id) { throw new NotSupportedException(); }
         public object GetDesign() { throw new NotSupportedException(); }
-        public int GetTechnologyAllCount() { throw new NotSupportedException(); }
-        public int GetTechnologyAllNext(int index, out double feed, out double speed) { throw new NotSupportedException(); }
-        public int GetRawpieceShape(out double x, out double y, out double z, out double length, out double width, out double height) { throw new NotSupportedException(); }
-        public int GetWorkingstepTool(int ws_id) { throw new NotSupportedException(); }
         public int GetFeatureHoleCountersunk(int feature_id, out int constant_hole_id, out int taper_hole_id) { throw new NotSupportedException(); }
-        public int GetWorkingstepTechnologyCount(int ws_id) { throw new NotSupportedException(); }
-        public int GetWorkingstepTechnologyNext(int ws_id, int index) { throw new NotSupportedException(); }
-        public double GetFeatureHoleTaperAngle(int hole_id) { throw new NotSupportedException(); }
         public int GetFeatureHoleCounterbore(int feature_id, out int small_hole_id, out int large_hole_id) { throw new NotSupportedException(); }
-        public string GetFeatureHoleBottomType(int hole_id) { throw new NotSupportedException(); }
         public int GetRawpieceCylinderAsBlock(out double x, out double y, out double z, out double length, out double width, out double height) { throw new NotSupportedException(); }
         public int GetTechnologyByValue(double feed, double speed) { throw new NotSupportedException(); }
         public string GetSurfacePropertyForWorkpiece() { throw new NotSupportedException(); }
         public string GetSurfacePropertyForWorkingstep(int ws_id) { throw new NotSupportedException(); }
-        public double GetMachineParametersFeedrate(int wp_id) { throw new NotSupportedException(); }
-        public double GetMachineParametersSpindlePower(int wp_id) { throw new NotSupportedException(); }
-        public double GetMachineParametersSpindleSpeed(int wp_id) { throw new NotSupportedException(); }
-        public double GetMachineParametersSpindleTorque(int wp_id) { throw new NotSupportedException(); }
-        public double GetToolExpectedLife(int ws_id, out int value_set) { throw new NotSupportedException(); }
-        public string GetToolMaterial(int ws_id, out int value_set) { throw new NotSupportedException(); }
-        public double GetToolOverallAssemblyLength(int tl_id, out int value_set) { throw new NotSupportedException(); }
         public double GetPathDepth(int path_id) { throw new NotSupportedException(); }
         public double GetPathOvercut(int path_id) { throw new NotSupportedException(); }
-        public string GetWorkingstepType(int ws_id) { throw new NotSupportedException(); }
         public void APIUnitsMM() { throw new NotSupportedException(); }
         public void APIUnitsInch() { throw new NotSupportedException(); }
         public void APIUnitsNative() { throw new NotSupportedException(); }
-        public int GetWorkplanProcessFeatureCount(int wp_id) { throw new NotSupportedException(); }
-        public int GetWorkplanProcessFeatureNext(int wp_id, int index) { throw new NotSupportedException(); }
-        public int GetWorkplanFinalFeatureCount(int wp_id) { throw new NotSupportedException(); }
-        public int GetWorkplanFinalFeatureNext(int wp_id, int index) { throw new NotSupportedException(); }
         public string GetPathTrajectoryType(int path_id) { throw new NotSupportedException(); }
         public void APIUnitsFeed(string units) { throw new NotSupportedException(); }
         public void APIUnitsSpeed(string units) { throw new NotSupportedException(); }
         public int ContainsMilling() { throw new NotSupportedException(); }
         public int ContainsTurning() { throw new NotSupportedException(); }
-        public string GetProcessFeedUnit(int ws_id) { throw new NotSupportedException(); }
-        public string GetProcessSpeedUnit(int ws_id) { throw new NotSupportedException(); }
-        public int GetWorkplanToolCount(int wp_id) { throw new NotSupportedException(); }
-        public int GetWorkplanToolNext(int wp_id, int index) { throw new NotSupportedException(); }
-        public int GetWorkingstepProcessFeature(int ws_id) { throw new NotSupportedException(); }
-        public int GetWorkingstepFinalFeatureCount(int ws_id) { throw new NotSupportedException(); }
-        public int GetWorkingstepFinalFeatureNext(int ws_id, int index) { throw new NotSupportedException(); }
-        public string GetWorkpieceUnits(int wp_id) { throw new NotSupportedException(); }
-        public int GetWorkpieceShape(out double x, out double y, out double z, out double length, out double width, out double height) { throw new NotSupportedException(); }
-        public string GetFeatureName(int ws_or_fe_id) { throw new NotSupportedException(); }
         public int GetToolNumberAsNumber(int ws_id) { throw new NotSupportedException(); }
-        public double GetToolTipAngle(int ws_id, out int value_set) { throw new NotSupportedException(); }
         public void SetUseStixExportTransformOn() { throw new NotSupportedException(); }
         public void SetUseStixExportTransformOff() { throw new NotSupportedException(); }
         public int GetStixExportTransformAvailable() { throw new NotSupportedException(); }
         public void GetPathArcAxis(int curve_id, out double x, out double y, out double z, out double i, out double j, out double k) { throw new NotSupportedException(); }
-        public string GetFeaturePocketBottomType(int pocket_id) { throw new NotSupportedException(); }
         public string GetFeatureBossType(int feature_id, int index) { throw new NotSupportedException(); }
         public int GetWorkplanExecutableCount(int wp_id) { throw new NotSupportedException(); }
         public int GetSelectiveExecutableCount(int sl_id) { throw new NotSupportedException(); }
         public int GetWorkplanExecutableNext(int wp_id, int index) { throw new NotSupportedException(); }
         public int GetSelectiveExecutableNext(int sl_id, int index) { throw new NotSupportedException(); }
-        public string GetMachineParamatersFeedrateUnit(int wp_id) { throw new NotSupportedException(); }
-        public string GetMachineParametersSpindlePowerUnit(int wp_id) { throw new NotSupportedException(); }
-        public string GetMachineParametersSpindleSpeedUnit(int wp_id) { throw new NotSupportedException(); }
-        public string GetMachineParametersSpindleTorqueUnit(int wp_id) { throw new NotSupportedException(); }
-        public int GetOperationBoring(int ws_id, out double cutting_depth, out double dwell_time_bottom, out double feed_on_retract, out double previous_diameter, out double waiting_x, out double waiting_y, out double waiting_z, out double depth_of_test_cut) { throw new NotSupportedException(); }
-        public int GetOperationReaming(int ws_id, out double cutting_depth, out double dwell_time_bottom, out double feed_on_retract, out double previous_diameter, out double waiting_x, out double waiting_y, out double waiting_z, out double depth_of_test_cut) { throw new NotSupportedException(); }
-        public int GetOperationMillingBottom(int ws_id, out double bottom_allowance, out double axial_depth) { throw new NotSupportedException(); }
-        public int GetOperationMillingSide(int ws_id, out double side_allowance, out double axial_depth, out double radial_depth) { throw new NotSupportedException(); }
-        public int GetOperationMillingBottomAndSide(int ws_id, out double bottom_allowance, out double side_allowance, out double axial_depth, out double radial_depth) { throw new NotSupportedException(); }
-        public int GetOperationMillingFreeform(int ws_id) { throw new NotSupportedException(); }
         public int GetPathRapid(int path_id) { throw new NotSupportedException(); }
         public string GetPathCurveType(int path_id) { throw new NotSupportedException(); }
         public int GetWorkingstepTechnologyMain(int ws_id) { throw new NotSupportedException(); }
@@ -200,24 +103,10 @@ namespace STEPNCLib.StandIn
         public double GetPathSpeedOverridePolylinePointNext(int curve_id, int index) { throw new NotSupportedException(); }
         public int GetPathAxisPolylinePointCount(int curve_id) { throw new NotSupportedException(); }
         public void GetPathAxisPolylinePointNext(int curve_id, int index, out double i, out double j, out double k) { throw new NotSupportedException(); }
-        public double GetToolCurrentDiameter(int tl_id, out int nominal_set, out int current_set, out double nominal_value) { throw new NotSupportedException(); }
-        public double GetToolCurrentCornerRadius(int tl_id, out int nominal_set, out int current_set, out double nominal_value) { throw new NotSupportedException(); }
-        public double GetToolCurrentLength(int tl_id, out int nominal_set, out int current_set, out double nominal_value) { throw new NotSupportedException(); }
-        public int GetToolISO13399NumericAttributeCount(int tool_id, string directory) { throw new NotSupportedException(); }
-        public int GetToolISO13399StringAttributeCount(int tool_id, string directory) { throw new NotSupportedException(); }
-        public string GetToolISO13399NumericAttributeNext(int tool_id, int index, string directory, out string value, out string type) { throw new NotSupportedException(); }
-        public string GetToolISO13399StringAttributeNext(int tool_id, int index, string directory, out string value) { throw new NotSupportedException(); }
-        public string GetToolPartName(int ws_id) { throw new NotSupportedException(); }
-        public int GetToolProductID(int tl_id) { throw new NotSupportedException(); }
         public int GetWorkplanWorkpieceCount(int plan_id, out string name) { throw new NotSupportedException(); }
         public int GetWorkplanWorkpieceNext(int plan_id, int index, out double x, out double y, out double z, out double i, out double j, out double k, out double a, out double b, out double c) { throw new NotSupportedException(); }
         public int GetRawpieceOfWorkpiece(int wp_id) { throw new NotSupportedException(); }
         public int GetFunctionIndexTable(int exe_id) { throw new NotSupportedException(); }
-        public double GetExecutableBaseTime(int exe_id) { throw new NotSupportedException(); }
-        public double GetExecutableOptimizedTime(int exe_id) { throw new NotSupportedException(); }
-        public double GetExecutableDistance(int exe_id) { throw new NotSupportedException(); }
-        public string GetExecutableTimeUnit(int exe_id) { throw new NotSupportedException(); }
-        public string GetExecutableDistanceUnit(int exe_id) { throw new NotSupportedException(); }
         public int NavigateExecutableToWorkplanCount(int ex_id) { throw new NotSupportedException(); }
         public int NavigateExecutableToWorkplanNext(int ex_id, int index) { throw new NotSupportedException(); }
         public int GetOperationDrillingStrategy(int ws_id, out double reduced_cut_at_start, out double reduced_feed_at_start, out double depth_of_start, out double reduced_cut_at_end, out double reduced_feed_at_end, out double depth_of_end) { throw new NotSupportedException(); }
@@ -250,19 +139,9 @@ namespace STEPNCLib.StandIn
         public int GetOperationDrillingStrategyStart(int ws_id, out double reduced_cut_at_start, out double reduced_feed_at_start, out double depth_of_start) { throw new NotSupportedException(); }
         public int GetOperationDrillingStrategyEnd(int ws_id, out double reduced_cut_at_end, out double reduced_feed_at_end, out double depth_of_end) { throw new NotSupportedException(); }
         public int GetWorkingstepToolpathOrientation(int ws_id, out double x, out double y, out double z, out double i, out double j, out double k, out double a, out double b, out double c) { throw new NotSupportedException(); }
-        public int GetWorkpieceCount() { throw new NotSupportedException(); }
-        public int GetWorkpieceNext(int index) { throw new NotSupportedException(); }
-        public string GetWorkpieceType(int wp_id) { throw new NotSupportedException(); }
         public int GetFinalpieceCount() { throw new NotSupportedException(); }
         public int GetFinalpieceNext(int index) { throw new NotSupportedException(); }
-        public int GetWorkpieceAsIsOfMain() { throw new NotSupportedException(); }
-        public int GetWorkpieceToBeOfMain() { throw new NotSupportedException(); }
-        public int GetWorkpieceFixtureOfMain() { throw new NotSupportedException(); }
         public int GetWorkpieceDeltaOfMain() { throw new NotSupportedException(); }
-        public int GetExecutableWorkpieceAsIs(int exe_id) { throw new NotSupportedException(); }
-        public int GetExecutableWorkpieceToBe(int exe_id) { throw new NotSupportedException(); }
-        public int GetExecutableWorkpieceFixture(int exe_id) { throw new NotSupportedException(); }
-        public int GetExecutableWorkpieceRemoval(int exe_id) { throw new NotSupportedException(); }
         public int GetPathReferenceDirectionCount(int path_id) { throw new NotSupportedException(); }
         public int GetPathReferenceDirectionNext(int path_id, int index) { throw new NotSupportedException(); }
         public int GetPathReferenceDirectionPolylinePointCount(int curve_id) { throw new NotSupportedException(); }
@@ -272,34 +151,8 @@ namespace STEPNCLib.StandIn
         public int GetWorkpieceImmediateSubAssemblyCount(int wp_id) { throw new NotSupportedException(); }
         public int GetWorkpieceImmediateSubAssemblyNext(int wp_id, int index) { throw new NotSupportedException(); }
         public int GetToolFluteCount(int ws_id) { throw new NotSupportedException(); }
-        public int GetTechnologyWorkingstepCount(int tech_id) { throw new NotSupportedException(); }
-        public int GetTechnologyWorkingstepNext(int tech_id, int index) { throw new NotSupportedException(); }
-        public int GetWorkplanTechnologyCount(int wp_id) { throw new NotSupportedException(); }
-        public int GetWorkplanTechnologyNext(int wp_id, int index) { throw new NotSupportedException(); }
         public int GetExecutableTechnologyCount(int exe_id) { throw new NotSupportedException(); }
         public int GetExecutableTechnologyNext(int exe_id, int index) { throw new NotSupportedException(); }
-        public int GetToolTechnologyCount(int tl_id) { throw new NotSupportedException(); }
-        public int GetToolTechnologyNext(int tl_id, int index) { throw new NotSupportedException(); }
         public int GetWorkpieceOfFeature(int fea_id) { throw new NotSupportedException(); }
-        public double GetToolFunctionalLength(int tool_id, out int value_set) { throw new NotSupportedException(); }
-        public double GetToolCuttingEdgeAngle(int tool_id, out int value_set) { throw new NotSupportedException(); }
-        public double GetToolFluteLength(int tool_id, out int value_set) { throw new NotSupportedException(); }
-        public double GetToolThreadPitch(int tool_id, out int value_set) { throw new NotSupportedException(); }
-        public double GetToolThreadSize(int tool_id, out int value_set) { throw new NotSupportedException(); }
-        public double GetToolThreadTaperCount(int tool_id, out int value_set) { throw new NotSupportedException(); }
-        public double GetToolRecommendedFeed(int tool_id, out int value_set) { throw new NotSupportedException(); }
-        public double GetToolRecommendedSpeed(int tool_id, out int value_set) { throw new NotSupportedException(); }
-        public int GetToolFluteNumber(int tool_id, out int value_set) { throw new NotSupportedException(); }
-        public int GetToolCoolantThroughTool(int tool_id, out int value_set) { throw new NotSupportedException(); }
-        public string GetToolHandOfCut(int tool_id, out int value_set) { throw new NotSupportedException(); }
-        public string GetToolMaterialStandard(int tool_id, out int value_set) { throw new NotSupportedException(); }
-        public string GetToolThreadFormType(int tool_id, out int value_set) { throw new NotSupportedException(); }
-        public string GetToolRecommendedFeedUnit(int tool_id, out int value_set) { throw new NotSupportedException(); }
-        public string GetToolRecommendedSpeedUnit(int tool_id, out int value_set) { throw new NotSupportedException(); }
-        public string GetToolType(int tool_id) { throw new NotSupportedException(); }
-        public int GetWorkpieceBlock(int wp_id, out double x, out double y, out double z, out double length, out double width, out double height) { throw new NotSupportedException(); }
-        public int GetWorkpieceCylinder(int wp_id, out double x, out double y, out double z, out double length, out double diameter) { throw new NotSupportedException(); }
-        public int GetWorkpieceShape(int wp_id, out double x, out double y, out double z, out double length, out double width, out double height) { throw new NotSupportedException(); }
-        public string GetMachineParametersMachineName(int wp_id, out int value_set) { throw new NotSupportedException(); }
     }
 }

@@ -25,7 +25,6 @@ namespace STEPNCLib.StandIn
         public void SaveAsP21(string file_name) { throw new NotSupportedException(); }
         public void Reset() { throw new NotSupportedException(); }
         public void OpenNewProject(string file_name) { throw new NotSupportedException(); }
-        public void material(int wp_id, string name) { throw new NotSupportedException(); }
         public void BlockRawpiece(string name, double x, double y, double z, double length, double width, double height) { throw new NotSupportedException(); }
         public void CylinderRawpiece(string name, double x, double y, double z, double length, double diameter) { throw new NotSupportedException(); }
         public void RetractPlane(int ws_id, double z) { throw new NotSupportedException(); }
@@ -42,19 +41,11 @@ namespace STEPNCLib.StandIn
         public void SetTechnologyForPath(int path_id, int tech_id) { throw new NotSupportedException(); }
         public void SetSurfacePropertyForWorkpiece(int wp_id, string value) { throw new NotSupportedException(); }
         public void SetSurfacePropertyForWorkingstep(int ws_id, string val) { throw new NotSupportedException(); }
-        public void SetMachineParametersSpeedFeed(int wp_id, double feed, double spindle_power, double spindle_speed, double spindle_torque) { throw new NotSupportedException(); }
         public void SetCuttingComponentParametersLifeMaterial(int tl_id, double life, string material) { throw new NotSupportedException(); }
-        public void SetToolLength(int tl_id, double length) { throw new NotSupportedException(); }
-        public void SetToolDiameter(int tl_id, double diameter) { throw new NotSupportedException(); }
         public void SetPathDepth(int path_id, double depth) { throw new NotSupportedException(); }
         public void SetPathOvercut(int path_id, double overcut) { throw new NotSupportedException(); }
         public int FindOrMakeTechologyCSS(double feed, double speed, double max_speed) { throw new NotSupportedException(); }
         public void SetOverride(int pt_id, double value) { throw new NotSupportedException(); }
-        public void InitializeOverrides(int wp_ws_tp_id, double initial_value, int only_cross) { throw new NotSupportedException(); }
-        public void SetToolCornerRadius(int tl_id, double radius) { throw new NotSupportedException(); }
-        public void SetToolCurrentLength(int tl_id, double current_length) { throw new NotSupportedException(); }
-        public void SetToolCurrentDiameter(int tl_id, double current_diameter) { throw new NotSupportedException(); }
-        public void SetToolCurrentCornerRadius(int tl_id, double current_corner_radius) { throw new NotSupportedException(); }
         public void DrillingStrategy(int ws_id, double reduced_cut_at_start, double reduced_feed_at_start, double depth_of_start, double reduced_cut_at_end, double reduced_feed_at_end, double depth_of_end) { throw new NotSupportedException(); }
         public void MillingStrategyApproachPlungeToolaxis(int ws_id) { throw new NotSupportedException(); }
         public void MillingStrategyApproachPlungeRamp(int ws_id, double angle) { throw new NotSupportedException(); }
@@ -76,33 +67,5 @@ namespace STEPNCLib.StandIn
         public void MillingStrategyTwo5dBidirectional(int ws_id, string stepover_direction, string stroke_connection_strategy, double fi, double fj, double fk) { throw new NotSupportedException(); }
         public void MillingStrategyTwo5dBidirectionalContour(int ws_id, string spiral_cutmode, string rotation_direction, string stepover_direction, double fi, double fj, double fk) { throw new NotSupportedException(); }
         public void MillingStrategyTwo5dUnidirectional(int ws_id, string cutmode, double fi, double fj, double fk) { throw new NotSupportedException(); }
-        public void SetToolFluteCount(int tl_id, int flute_count) { throw new NotSupportedException(); }
-        public void SetTechnologySpeed(int tech_id, double spindle_speed) { throw new NotSupportedException(); }
-        public void SetTechnologyFeed(int tech_id, double Feedrate) { throw new NotSupportedException(); }
-        public void ReadCrossSectionData(string file_name, int ws_id) { throw new NotSupportedException(); }
-        public void SetToolOverallAssemblyLength(int tl_id, double value) { throw new NotSupportedException(); }
-        public void SetToolCuttingEdgeAngle(int tl_id, double value) { throw new NotSupportedException(); }
-        public void SetToolTipAngle(int tl_id, double value) { throw new NotSupportedException(); }
-        public void SetToolFluteLength(int tl_id, double value) { throw new NotSupportedException(); }
-        public void SetToolExpectedLife(int tl_id, double value) { throw new NotSupportedException(); }
-        public void SetToolThreadPitch(int tl_id, double value) { throw new NotSupportedException(); }
-        public void SetToolThreadSize(int tl_id, double value) { throw new NotSupportedException(); }
-        public void SetToolTaperThreadCount(int tl_id, double value) { throw new NotSupportedException(); }
-        public void SetToolRecommendedFeed(int tl_id, double value) { throw new NotSupportedException(); }
-        public void SetToolRecommendedSpeed(int tl_id, double value) { throw new NotSupportedException(); }
-        public void SetToolHandOfCut(int tl_id, string value) { throw new NotSupportedException(); }
-        public void SetToolMaterial(int tl_id, string value) { throw new NotSupportedException(); }
-        public void SetToolMaterialStandard(int tl_id, string value) { throw new NotSupportedException(); }
-        public void SetToolThreadFormType(int tl_id, string value) { throw new NotSupportedException(); }
-        public void SetToolCoolantThroughTool(int tl_id, bool value) { throw new NotSupportedException(); }
-        public void SetMachineParametersMachineName(int wp_id, string name) { throw new NotSupportedException(); }
-        public void SetMachineParametersDelete(int wp_id) { throw new NotSupportedException(); }
-        public int SetTechnolgyConstChipModeIsOn() { throw new NotSupportedException(); }
-        public void SetTechnolgyConstChipModeOn() { throw new NotSupportedException(); }
-        public void SetTechnolgyConstChipModeOff() { throw new NotSupportedException(); }
-        public int SetTechnologyFeedInTool(int tl_id, int tech_id, double Feedrate) { throw new NotSupportedException(); }
-        public int SetTechnologyFeedInWorkingstep(int ws_id, int tech_id, double Feedrate) { throw new NotSupportedException(); }
-        public int SetTechnologySpeedInTool(int tl_id, int tech_id, double SpindleSpeed) { throw new NotSupportedException(); }
-        public int SetTechologySpeedInWorkingstep(int ws_id, int tech_id, double SpindleSpeed) { throw new NotSupportedException(); }
     }
 }

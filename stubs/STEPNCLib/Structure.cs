@@ -19,12 +19,15 @@ namespace STEPNCLib.StandIn
         public static readonly string[] Containers = { "WORKPLAN", "SELECTIVE" };
         public static readonly string[] Functions = { "DISPLAY_MESSAGE", "EXTENDED_NC_FUNCTION", "PROGRAM_STOP", "OPTIONAL_STOP", "RETURN_HOME" };
 
+        /// <summary>The units a new project gets.</summary>
+        public static string DefaultUnits = "inch";
+
         public static Design New(string name)
         {
             var d = new Design { FileName = name };
             var project = d.Add("PROJECT");
             project.Set("name", name);
-            project.Set("units", "inch");
+            project.Set("units", DefaultUnits);
             var main = d.Add("WORKPLAN");
             main.Set("name", "Main Workplan");
             project.Children.Add(main.Id);
@@ -191,6 +194,14 @@ namespace STEPNCLib.StandIn
         public void SaveAsP21(string file_name) { Store.Design.SaveP21(file_name); }
         public void SaveAsModules(string file_name) { Store.Design.SaveXml(file_name); }
         public int GetCurrentProject() { return Store.Design == null ? 0 : Store.Design.Project; }
+        public void DefaultToInches() { Structure.DefaultUnits = "inch"; }
+        public void DefaultToMillimeters() { Structure.DefaultUnits = "mm"; }
+        public void FirstPathStartPoint(double x, double y, double z)
+        {
+            if (Structure.Project == null) return;
+            Structure.Project.Set("start_point", string.Join(" ", new[] { x, y, z }.Select(v => v.ToString("R", CultureInfo.InvariantCulture))));
+            Store.Touch();
+        }
         public void Inches() { Structure.Project.Set("units", "inch"); }
         public void Millimeters() { Structure.Project.Set("units", "mm"); }
         public int UsingEnglishUnits() { var p = Structure.Project; return p != null && p.Get("units") == "inch" ? 1 : 0; }
@@ -236,6 +247,8 @@ namespace STEPNCLib.StandIn
         public void SetCNCexportExecEnabled(int ws_id) { var e = Store.Get(ws_id); if (e != null) { e.Set("disabled", null); Store.Touch(); } }
         public void SetCNCexportExecDisabled(int ws_id) { var e = Store.Get(ws_id); if (e != null) { e.Set("disabled", "1"); Store.Touch(); } }
         public int GetCNCexportExecIsEnabled(int ws_id) { var e = Store.Get(ws_id); return e != null && !e.Has("disabled") ? 1 : 0; }
+        public void SetCNCexportExecSpeedprofileActive(int ws_id, int yn) { var e = Store.Get(ws_id); if (e != null) { e.Set("speed_profile", yn != 0 ? "1" : null); Store.Touch(); } }
+        public int GetCNCexportExecSpeedprofileActive(int ws_id) { var e = Store.Get(ws_id); return e != null && e.Has("speed_profile") ? 1 : 0; }
 
         public void WorkplanSetup(int plan_id, double x, double y, double z, double i, double j, double k, double a, double b, double c) { WorkplanSetupPut(plan_id, x, y, z, i, j, k, a, b, c); }
         public void WorkplanSetupPut(int plan_id, double x, double y, double z, double i, double j, double k, double a, double b, double c)

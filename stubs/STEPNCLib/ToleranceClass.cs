@@ -11,33 +11,12 @@ namespace STEPNCLib.StandIn
         public string GetFaceStatus(int face_id) { throw new NotSupportedException(); }
         public int GetFaceMeasureGeometry(int face_id) { throw new NotSupportedException(); }
         public int GetFaceAllNext(int index) { throw new NotSupportedException(); }
-        public string GetFaceMeasureGeometryType(int face_id) { throw new NotSupportedException(); }
         public int GetMeasureGeometryFaceCount(int geometry_id) { throw new NotSupportedException(); }
         public int GetMeasureGeometryFaceNext(int geometry_id, int index) { throw new NotSupportedException(); }
-        public int GetToleranceProbeCount(int tol_id) { throw new NotSupportedException(); }
-        public int GetToleranceProbeNext(int tol_id, int index) { throw new NotSupportedException(); }
-        public string GetProbeInitialData(int probe_or_ws_id, out double x, out double y, out double z, out double i, out double j, out double k) { throw new NotSupportedException(); }
-        public double GetProbeResultData(int probe_or_ws_id, out double expected_value) { throw new NotSupportedException(); }
-        public int GetProbeAllCount() { throw new NotSupportedException(); }
-        public void PutProbeResult(int index, double value) { throw new NotSupportedException(); }
-        public string GetProbeGrade(int probe_or_ws_id) { throw new NotSupportedException(); }
-        public string GetToleranceGrade(int tol_id) { throw new NotSupportedException(); }
-        public int GetProbeAllNext(int index) { throw new NotSupportedException(); }
-        public int ToleranceOn() { throw new NotSupportedException(); }
-        public int GetToleranceAllCount() { throw new NotSupportedException(); }
-        public int GetToleranceAllNext(int index) { throw new NotSupportedException(); }
-        public string GetToleranceType(int tol_id) { throw new NotSupportedException(); }
-        public int GetWorkingstepToleranceCount(int ws_id) { throw new NotSupportedException(); }
-        public int GetWorkingstepToleranceNext(int ws_id, int index) { throw new NotSupportedException(); }
-        public int GetWorkplanToleranceCount(int wp_id) { throw new NotSupportedException(); }
-        public int GetWorkplanToleranceNext(int wp_id, int index) { throw new NotSupportedException(); }
         public double GetToleranceValue(int tol_id) { throw new NotSupportedException(); }
         public int GetToleranceAppliedTo(int tol_id) { throw new NotSupportedException(); }
         public int GetDatumSurface(int datum_id) { throw new NotSupportedException(); }
         public string GetFeatureGrade(int fe_id) { throw new NotSupportedException(); }
-        public int AddTolerancePosition(int fea_id, double value, string datums) { throw new NotSupportedException(); }
-        public int AddToleranceFlatness(int fea_id, double value) { throw new NotSupportedException(); }
-        public int PlanPlaneProbing(int wp_id, int index, string wp_name, int face_id, int num_u_points, int num_v_points) { throw new NotSupportedException(); }
         public int GetFaceTop() { throw new NotSupportedException(); }
         public int GetFaceBottom() { throw new NotSupportedException(); }
         public int GetFaceFront() { throw new NotSupportedException(); }
@@ -50,46 +29,19 @@ namespace STEPNCLib.StandIn
         public int GetEdgeBack(int face_id) { throw new NotSupportedException(); }
         public int GetEdgeLeft(int face_id) { throw new NotSupportedException(); }
         public int GetEdgeRight(int face_id) { throw new NotSupportedException(); }
-        public int PlanBSplineProbing(int wp_id, int index, string wp_name, int face_id, int num_u_points, int num_v_points) { throw new NotSupportedException(); }
-        public void PlanSetStartClear(double start, double clear) { throw new NotSupportedException(); }
-        public void PlanUsingZAxis() { throw new NotSupportedException(); }
-        public void PlanUsingNormal() { throw new NotSupportedException(); }
         public void PlanSetDeltaUandV(double u, double v) { throw new NotSupportedException(); }
-        public void PutProbeResultXYZPos(int index, double x, double y, double z) { throw new NotSupportedException(); }
         public void PutProbeResultXPos(int index, double x) { throw new NotSupportedException(); }
         public void PutProbeResultYPos(int index, double y) { throw new NotSupportedException(); }
         public void PutProbeResultZPos(int index, double z) { throw new NotSupportedException(); }
-        public void WorkpieceCompleteProbing() { throw new NotSupportedException(); }
         public int PlanPlane3PointProbing(int wp_id, int index, string wp_nme, int face_id, double space_a, double space_b, int reverse_ab) { throw new NotSupportedException(); }
         public string GetProbeSurfacePosition(int probe_or_ws_id, out double x, out double y, out double z, out double i, out double j, out double k) { throw new NotSupportedException(); }
-        public int PlanCylinderProbing(int wp_id, int index, string wp_name, int face_id, int num_u_points, int num_v_points) { throw new NotSupportedException(); }
-        public int AddTolerancePerpendicularity(int fea_id, double value, string datums) { throw new NotSupportedException(); }
-        public int AddToleranceAngularity(int fea_id, double value, string datums) { throw new NotSupportedException(); }
-        public int AddToleranceSurfaceProfile(int fea_id, double value, string datums) { throw new NotSupportedException(); }
-        public int GetTolerancePlusMinus(int tol_id, out double lower, out double upper) { throw new NotSupportedException(); }
-        public int AddToleranceSizeDiameter(int fea_id, double value, double plus, double minus) { throw new NotSupportedException(); }
-        public int AddToleranceDistanceLinear(int fea1_id, int fea2_id, double value, double plus, double minus) { throw new NotSupportedException(); }
         public void PlanUsingXandY() { throw new NotSupportedException(); }
         public void PlanUsingXorY() { throw new NotSupportedException(); }
-        public int GetToleranceDatumCount(int tol_id) { throw new NotSupportedException(); }
-        public string GetToleranceDatumNextLabel(int tol_id, int index) { throw new NotSupportedException(); }
-        public string GetToleranceDatumNextModifier(int tol_id, int index) { throw new NotSupportedException(); }
-        public int GetFacePlacement(int face_id, out double x, out double y, out double z) { throw new NotSupportedException(); }
         public int GetToleranceDatumNext(int tol_id, int index) { throw new NotSupportedException(); }
         public int GetToleranceDatumNextPrecedence(int tol_id, int index) { throw new NotSupportedException(); }
-        public int GetToleranceFaceCount(int tol_id) { throw new NotSupportedException(); }
-        public int GetToleranceFaceNext(int tol_id, int index) { throw new NotSupportedException(); }
         public int GetToleranceGeometryCount(int tol_id) { throw new NotSupportedException(); }
         public int GetToleranceGeometryNext(int tol_id, int index) { throw new NotSupportedException(); }
-        public int AddSurfaceTextureParameter(int face_id, string parameter_name, double value, string measuring_method) { throw new NotSupportedException(); }
-        public string GetSurfaceTextureParameterName(int face_id) { throw new NotSupportedException(); }
         public double GetSurfaceTextureParameterValue(int face_id) { throw new NotSupportedException(); }
-        public string GetSurfaceTextureParameterValueUnit(int face_id) { throw new NotSupportedException(); }
-        public string GetSurfaceTextureParameterMeasuringMethod(int face_id) { throw new NotSupportedException(); }
-        public int GetWorkpieceToleranceCount(int wp_id) { throw new NotSupportedException(); }
-        public int GetWorkpieceToleranceNext(int wp_id, int index) { throw new NotSupportedException(); }
-        public void AddFaceToCalloutAdd(int id, int face_id) { throw new NotSupportedException(); }
-        public void AddFaceToCalloutRemove(int id, int face_id) { throw new NotSupportedException(); }
         public int GetWorkpieceToleranceFaceCount(int wp_id) { throw new NotSupportedException(); }
         public int GetWorkpieceToleranceFaceNext(int wp_id, int index) { throw new NotSupportedException(); }
         public int GetMeasureGeometryCount() { throw new NotSupportedException(); }
@@ -97,71 +49,23 @@ namespace STEPNCLib.StandIn
         public string GetMeasureGeometryType(int geo_id) { throw new NotSupportedException(); }
         public int GetMeasureGeometryPlacement(int geo_id, out double x, out double y, out double z, out double i, out double j, out double k, out double a, out double b, out double c) { throw new NotSupportedException(); }
         public double GetMeasureGeometryRadius(int geo_id) { throw new NotSupportedException(); }
-        public int NavigateToolToToleranceCount(int tool_id) { throw new NotSupportedException(); }
-        public int NavigateToolToToleranceNext(int tool_id, int index) { throw new NotSupportedException(); }
-        public int NavigateToleranceToToolCount(int tol_id) { throw new NotSupportedException(); }
-        public int NavigateToleranceToToolNext(int tol_id, int index) { throw new NotSupportedException(); }
         public int FindPlanarFace(int wp_id, double x, double y, double z, double i, double j, double k, out int count, out int surface_id) { throw new NotSupportedException(); }
         public int FindCylindricalFace(int wp_id, double x, double y, double z, double i, double j, double k, double radius, out int count, out int surface_id) { throw new NotSupportedException(); }
         public int FindFeature(double x, double y, double z, double i, double j, double k, string type) { throw new NotSupportedException(); }
-        public double GetToleranceMeasuredValue(int tol_id, out int nominal_set, out int current_set, out double nominal_value) { throw new NotSupportedException(); }
-        public void PutToleranceMeasuredValue(int tol_id, double current_value) { throw new NotSupportedException(); }
-        public int NavigateToolToWorkingstepCount(int tool_id) { throw new NotSupportedException(); }
-        public int NavigateToolToWorkingstepNext(int tool_id, int index) { throw new NotSupportedException(); }
-        public int NavigateToleranceAndToolToWorkingstepCount(int tol_id, int tool_id) { throw new NotSupportedException(); }
-        public int NavigateToleranceAndToolToWorkingstepNext(int tol_id, int tool_id, int index) { throw new NotSupportedException(); }
         public int NavigateToleranceToWorkingstepCount(int tol_id) { throw new NotSupportedException(); }
         public int NavigateToleranceToWorkingstepNext(int tol_id, int index) { throw new NotSupportedException(); }
-        public string ImportUsingConfiguration(string config_file_name) { throw new NotSupportedException(); }
-        public void ExportConfiguration(string config_file_name, string stepnc_file_name, string directory_name) { throw new NotSupportedException(); }
-        public string GetFaceStatusTolerance(int face_id, int tol_id) { throw new NotSupportedException(); }
-        public string GetFaceStatusTool(int face_id, int tool_id) { throw new NotSupportedException(); }
-        public int GetToleranceAndToolFaceCount(int tol_id, int tool_id) { throw new NotSupportedException(); }
-        public int GetToleranceAndToolFaceNext(int tol_id, int tool_id, int index) { throw new NotSupportedException(); }
         public int GetDatumCount() { throw new NotSupportedException(); }
         public int GetDatumNext(int index, out string label, out string modifier) { throw new NotSupportedException(); }
-        public int GetDatumFaceCount(int dat_id) { throw new NotSupportedException(); }
-        public int GetDatumFaceNext(int dat_id, int index) { throw new NotSupportedException(); }
-        public double GetToolLengthAdvice(int tool_id, out int advice_given) { throw new NotSupportedException(); }
-        public double GetToolDiameterAdvice(int tool_id, out int advice_given) { throw new NotSupportedException(); }
-        public double GetToolRadiusAdvice(int tool_id, out int advice_given) { throw new NotSupportedException(); }
-        public void ResetTool() { throw new NotSupportedException(); }
-        public void ResetTolerance() { throw new NotSupportedException(); }
-        public string GetToolLengthAdviceStatus(int tool_id) { throw new NotSupportedException(); }
-        public string GetToolDiameterAdviceStatus(int tool_id) { throw new NotSupportedException(); }
-        public string GetToolRadiusAdviceStatus(int tool_id) { throw new NotSupportedException(); }
-        public void TakeToolAdvice() { throw new NotSupportedException(); }
-        public void AddFaceToCalloutRemoveAll(int id) { throw new NotSupportedException(); }
-        public void AddFacesWithinThresholdToWorkingstep(int ws_id, double fudge_factor) { throw new NotSupportedException(); }
-        public void ExportToolStatus(string xml_file_name) { throw new NotSupportedException(); }
         public int GetToleranceFaceOriginCount(int tol_id) { throw new NotSupportedException(); }
         public int GetToleranceFaceOriginNext(int tol_id, int index) { throw new NotSupportedException(); }
         public int GetToleranceFaceTargetCount(int tol_id) { throw new NotSupportedException(); }
         public int GetToleranceFaceTargetNext(int tol_id, int index) { throw new NotSupportedException(); }
         public int AddToleranceCircularRunout(int fea_id, double value, string datums) { throw new NotSupportedException(); }
         public int AddToleranceCoaxiality(int fea_id, double value, string datums) { throw new NotSupportedException(); }
-        public int AddToleranceConcentricity(int fea_id, double value, string datums) { throw new NotSupportedException(); }
-        public int AddToleranceLineProfile(int fea_id, double value, string datums) { throw new NotSupportedException(); }
-        public int AddToleranceParallelism(int fea_id, double value, string datums) { throw new NotSupportedException(); }
-        public int AddToleranceSymmetry(int fea_id, double value, string datums) { throw new NotSupportedException(); }
         public int AddToleranceTotalRunout(int fea_id, double value, string datums) { throw new NotSupportedException(); }
-        public int AddToleranceCylindricity(int fea_id, double value) { throw new NotSupportedException(); }
-        public int AddToleranceRoundness(int fea_id, double value) { throw new NotSupportedException(); }
-        public int AddToleranceStraightness(int fea_id, double value) { throw new NotSupportedException(); }
-        public int AddToleranceSizeAngular(int fea_id, double value, double plus, double minus) { throw new NotSupportedException(); }
-        public int AddToleranceSizeLength(int fea_id, double value, double plus, double minus) { throw new NotSupportedException(); }
-        public int AddToleranceSizeHeight(int fea_id, double value, double plus, double minus) { throw new NotSupportedException(); }
-        public int AddToleranceSizeWidth(int fea_id, double value, double plus, double minus) { throw new NotSupportedException(); }
-        public int AddToleranceSizeThickness(int fea_id, double value, double plus, double minus) { throw new NotSupportedException(); }
-        public int AddToleranceSizeRadial(int fea_id, double value, double plus, double minus) { throw new NotSupportedException(); }
-        public int AddToleranceSizeCurved(int fea_id, double value, double plus, double minus) { throw new NotSupportedException(); }
-        public int AddToleranceDistanceCurved(int fea1_id, int fea2_id, double value, double plus, double minus) { throw new NotSupportedException(); }
         public int AddToleranceDistanceAngularLocation(int fea1_id, int fea2_id, double value, double plus, double minus) { throw new NotSupportedException(); }
         public int GetWorkpieceFaceCount(int wp_id) { throw new NotSupportedException(); }
         public int GetWorkpieceFaceNext(int wp_id, int index) { throw new NotSupportedException(); }
-        public int AddDatum(string label, int face_id) { throw new NotSupportedException(); }
-        public int AddDatumMax(string label, int face_id) { throw new NotSupportedException(); }
-        public int GetDatumUsingLabel(string label, out string modifier) { throw new NotSupportedException(); }
         public void AddDatumToTolerance(int tol_id, int dat_id, int precedence) { throw new NotSupportedException(); }
         public double GetToolCurrentDiameter(int tl_id, out int nominal_set, out int current_set, out double nominal_value) { throw new NotSupportedException(); }
         public double GetToolCurrentRadius(int tl_id, out int nominal_set, out int current_set, out double nominal_value) { throw new NotSupportedException(); }
@@ -169,8 +73,6 @@ namespace STEPNCLib.StandIn
         public void PutToolCurrentLength(int tl_id, double current_length) { throw new NotSupportedException(); }
         public void PutToolCurrentDiameter(int tl_id, double current_diameter) { throw new NotSupportedException(); }
         public void PutToolCurrentRadius(int tl_id, double current_corner_radius) { throw new NotSupportedException(); }
-        public int NavigateToolToFaceCount(int tool_id) { throw new NotSupportedException(); }
-        public int NavigateToolToFaceNext(int tool_id, int index) { throw new NotSupportedException(); }
         public int NavigateFaceToToleranceCount(int face_id) { throw new NotSupportedException(); }
         public int NavigateFaceToToleranceNext(int face_id, int index) { throw new NotSupportedException(); }
         public int NavigateFaceToToolCount(int face_id) { throw new NotSupportedException(); }
@@ -195,20 +97,10 @@ namespace STEPNCLib.StandIn
         public void PlanUsingClearAlways() { throw new NotSupportedException(); }
         public void PlanUsingClearAtStartEndOnly() { throw new NotSupportedException(); }
         public int PlanProbingAddPoint(int wp_id, int index, string ws_name, int face_id, double x, double y, double z, double i, double j, double k) { throw new NotSupportedException(); }
-        public int GetFeatureAllCount() { throw new NotSupportedException(); }
-        public int GetFeatureAllNext(int index) { throw new NotSupportedException(); }
         public int GetFeatureFaceCount(int fea_id) { throw new NotSupportedException(); }
         public int GetFeatureFaceNext(int fea_id, int index) { throw new NotSupportedException(); }
         public int NavigateToleranceToFeatureCount(int tol_id) { throw new NotSupportedException(); }
         public void NavigateToleranceToFeatureNext(int tol_id, int index, ref int fea_id) { throw new NotSupportedException(); }
-        public int NavigateFeatureToToleranceCount(int fea_id) { throw new NotSupportedException(); }
-        public int NavigateFeatureToToleranceNext(int fea_id, int index) { throw new NotSupportedException(); }
-        public int NavigateFeatureToWorkingstepCount(int fea_id) { throw new NotSupportedException(); }
-        public int NavigateFeatureToWorkingstepNext(int fea_id, int index) { throw new NotSupportedException(); }
-        public int NavigateFeatureToToolCount(int fea_id) { throw new NotSupportedException(); }
-        public int NavigateFeatureToToolNext(int fea_id, int index) { throw new NotSupportedException(); }
-        public void AddFaceToCalloutAddTarget(int loc_id, int face_id) { throw new NotSupportedException(); }
-        public void AddFaceToCalloutAddOrigin(int loc_id, int face_id) { throw new NotSupportedException(); }
         public void AddFaceToCalloutRemoveOrigin(int loc_id, int face_id) { throw new NotSupportedException(); }
         public void AddFaceToCalloutRemoveTarget(int loc_id, int face_id) { throw new NotSupportedException(); }
         public void AddFaceToCalloutRemoveAllTarget(int loc_id) { throw new NotSupportedException(); }
@@ -219,14 +111,6 @@ namespace STEPNCLib.StandIn
         public int GetCalloutFaceNextTarget(int loc_id, int index) { throw new NotSupportedException(); }
         public void AddDatumToToleranceRemove(int tol_id, int dat_id) { throw new NotSupportedException(); }
         public void AddDatumToToleranceRemoveAll(int tol_id) { throw new NotSupportedException(); }
-        public string GetDatumType(int dat_id) { throw new NotSupportedException(); }
-        public int GetDatumTargetCount(int dat_id) { throw new NotSupportedException(); }
-        public int GetDatumTargetNext(int dat_id, int index) { throw new NotSupportedException(); }
-        public string GetDatumTargetType(int target_id) { throw new NotSupportedException(); }
-        public int GetDatumTargetPoint(int target_id, out double x, out double y, out double z) { throw new NotSupportedException(); }
-        public int GetDatumTargetStraightLine(int target_id, out double length, out double x, out double y, out double z, out double i, out double j, out double k) { throw new NotSupportedException(); }
-        public int GetDatumTargetCircle(int target_id, out double diameter, out double x, out double y, out double z, out double i, out double j, out double k) { throw new NotSupportedException(); }
-        public int GetDatumTargetRectangle(int target_id, out double length, out double width, out double x, out double y, out double z, out double i, out double j, out double k, out double a, out double b, out double c) { throw new NotSupportedException(); }
         public int AddDatumTarget(string label, int target_id) { throw new NotSupportedException(); }
         public int AddDatumMaxTarget(string label, int target_id) { throw new NotSupportedException(); }
         public void AddTargetToDatumAdd(int dat_id, int target_id) { throw new NotSupportedException(); }
@@ -236,31 +120,12 @@ namespace STEPNCLib.StandIn
         public int AddTargetStraightLine(int wp_id, double length, double x, double y, double z, double i, double j, double k) { throw new NotSupportedException(); }
         public int AddTargetCircle(int wp_id, double diameter, double x, double y, double z, double i, double j, double k) { throw new NotSupportedException(); }
         public int AddTargetRectangle(int wp_id, double length, double width, double x, double y, double z, double i, double j, double k, double a, double b, double c) { throw new NotSupportedException(); }
-        public void EvaluateToleranceUsingProbeResults(int tol_id) { throw new NotSupportedException(); }
-        public void ExportProbeInitialData(string filename, string unit) { throw new NotSupportedException(); }
-        public void ImportProbeResultData(string filename, string unit) { throw new NotSupportedException(); }
-        public void ExportProbeResultData(string filename, string unit) { throw new NotSupportedException(); }
-        public string GetToleranceUnit(int tol_id) { throw new NotSupportedException(); }
-        public void DeleteTolerance(int tol_id) { throw new NotSupportedException(); }
-        public void DeleteDatum(int dat_id) { throw new NotSupportedException(); }
         public void DeleteDatumTarget(int tag_id) { throw new NotSupportedException(); }
-        public int GetFaceStatusCount() { throw new NotSupportedException(); }
-        public string GetFaceStatusNext(int index, out int face_id) { throw new NotSupportedException(); }
-        public int GetWorkpieceDatumCount(int wp_id) { throw new NotSupportedException(); }
-        public int GetWorkpieceDatumNext(int wp_id, int index) { throw new NotSupportedException(); }
-        public string GetDatumLabel(int dat_id) { throw new NotSupportedException(); }
-        public string GetDatumModifier(int dat_id) { throw new NotSupportedException(); }
-        public int AddDatumLeast(string label, int face_id) { throw new NotSupportedException(); }
         public int AddDatumLeastTarget(string label, int target_id) { throw new NotSupportedException(); }
-        public void WorkpiecePlacementUsingDatum(int reference_wp_id, string datum_select_1, int move_wp_id, string datum_select_2) { throw new NotSupportedException(); }
-        public void WorkpiecePlacementUsingFaces(int wp_id, int face1a_id, int face1b_id, int face1c_id, int face2a_id, int face2b_id, int face2c_id) { throw new NotSupportedException(); }
         public int GetWorkpieceGeometricSetCount(int wp_id) { throw new NotSupportedException(); }
         public int GetWorkpieceGeometricSetNext(int wp_id, int index) { throw new NotSupportedException(); }
         public int GetWorkpieceGeometricSetPointCount(int set_id) { throw new NotSupportedException(); }
         public string GetWorkpieceGeometricSetPointNext(int set_id, int index, out double x, out double y, out double z) { throw new NotSupportedException(); }
         public void PickToolpath(int ws_id, int tp_id, double ws_param, double tp_param, double x, double y, double z) { throw new NotSupportedException(); }
-        public int GetWorkpieceOfTolerance(int tol_id) { throw new NotSupportedException(); }
-        public int GetWorkpieceOfDatum(int dat_id) { throw new NotSupportedException(); }
-        public void WorkplanSetupPlacementUsingFaces(int wp_id, int face1_id, int face2_id, int face3_id) { throw new NotSupportedException(); }
     }
 }

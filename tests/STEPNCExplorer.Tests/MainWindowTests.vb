@@ -23,7 +23,7 @@ Public Class MainWindowTests
                           Ui.WithModals(Sub() Ui.Item(m, "mnu_help_history").PerformClick(),
                                         Sub(f) text = CType(f, DlgTextView).txtView.Text)
                       End Sub)
-        Assert.Equal(System.IO.File.ReadAllText(System.IO.Path.Combine(Application.StartupPath, "NEWS.txt")).Trim(), text.Trim())
+        Assert.Equal(System.IO.File.ReadAllText(System.IO.Path.Combine(Application.StartupPath, "NEWS.txt")).Trim(), text.Replace(vbCrLf, vbLf).Trim())
     End Sub
 
 End Class

@@ -7,31 +7,37 @@ Imports STEPNCExplorer
 ''' </summary>
 Public Module Ui
 
+    Private ReadOnly answers As New Stack(Of Action(Of Form))
+    Private ReadOnly seen As New Stack(Of List(Of String))
+    Private WithEvents modalTimer As New Timer With {.Interval = 50}
+
     ''' <summary>
-    ''' Runs the action with a timer that hands every modal window it opens to answer (which may
-    ''' read it) and then closes it. Returns the captions of the windows it closed.
+    ''' Runs the action and hands every modal window it opens to answer, which may read it or
+    ''' press its buttons, then closes it. Returns the captions of the windows it met. An inner
+    ''' call answers the windows while it runs.
     ''' </summary>
     Public Function WithModals(ByVal action As Action, Optional ByVal answer As Action(Of Form) = Nothing) As List(Of String)
-        Dim seen As New List(Of String)
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-                                   If f.Modal AndAlso f.Visible Then
-                                       seen.Add(f.Text)
-                                       If answer IsNot Nothing Then answer(f)
-                                       If f.Visible Then f.Close()
-                                   End If
-                               Next
-                           End Sub
-        t.Start()
+        answers.Push(answer)
+        seen.Push(New List(Of String))
+        modalTimer.Start()
         Try
             action()
         Finally
-            t.Stop()
-            t.Dispose()
+            answers.Pop()
+            If answers.Count = 0 Then modalTimer.Stop()
         End Try
-        Return seen
+        Return seen.Pop()
     End Function
+
+    Private Sub modalTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles modalTimer.Tick
+        For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+            If f.Modal AndAlso f.Visible Then
+                seen.Peek().Add(f.Text)
+                If answers.Peek() IsNot Nothing Then answers.Peek()(f)
+                If f.Visible Then f.Close()
+            End If
+        Next
+    End Sub
 
     ''' <summary>
     ''' Starts the program through its application framework and calls check with the main
@@ -39,13 +45,13 @@ Public Module Ui
     ''' </summary>
     Public Function RunProgram(ByVal check As Action(Of Main)) As List(Of String)
         Dim app As New STEPNCExplorer.My.MyApplication
-        Dim done As Boolean = False
+        ' The framework shows the default instance, so its Shown event can be awaited.
+        Dim m As Main = STEPNCExplorer.My.MyProject.Forms.Main
+        Dim shown As Boolean = False
+        AddHandler m.Shown, Sub() shown = True
         Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
-                               Dim m As Main = Application.OpenForms.OfType(Of Main)().FirstOrDefault()
-                               If done OrElse m Is Nothing OrElse Not m.Visible Then Return
-                               If Application.OpenForms.Cast(Of Form)().Any(Function(f) f.Modal) Then Return
-                               done = True
+                               If Not shown OrElse Application.OpenForms.Cast(Of Form)().Any(Function(f) f.Modal) Then Return
                                t.Stop()
                                Try
                                    check(m)
@@ -59,18 +65,9 @@ Public Module Ui
                           End Sub)
     End Function
 
-    ''' <summary>A menu or toolbar item of the form, found by its name.</summary>
+    ''' <summary>A menu or toolbar item of the form or control, by its name.</summary>
     Public Function Item(ByVal f As Control, ByVal name As String) As ToolStripItem
-        For Each c As Control In f.Controls
-            Dim ts As ToolStrip = TryCast(c, ToolStrip)
-            If ts IsNot Nothing Then
-                Dim found As ToolStripItem() = ts.Items.Find(name, True)
-                If found.Length > 0 Then Return found(0)
-            End If
-            Dim inner As ToolStripItem = Item(c, name)
-            If inner IsNot Nothing Then Return inner
-        Next
-        Return Nothing
+        Return Field(Of ToolStripItem)(f, name)
     End Function
 
     ''' <summary>A field of the form that code outside it cannot reach, such as a child control.</summary>
@@ -86,6 +83,23 @@ Public Module Ui
             ty = ty.BaseType
         End While
         Throw New MissingMemberException(o.GetType().Name, name)
+    End Function
+
+    ''' <summary>Clicks the button of a modal window whose text, without its mnemonic, is text.</summary>
+    Public Function Press(ByVal f As Control, ByVal text As String) As Boolean
+        For Each c As Control In f.Controls
+            If TypeOf c Is Button AndAlso c.Text.Replace("&", "") = text Then
+                CType(c, Button).PerformClick()
+                Return True
+            End If
+            If Press(c, text) Then Return True
+        Next
+        Return False
+    End Function
+
+    ''' <summary>The entity id a tree node stands for ("#12" gives 12).</summary>
+    Public Function Id(ByVal n As TreeNode) As Integer
+        Return Integer.Parse(n.Name.TrimStart("#"c))
     End Function
 
 End Module

@@ -1,0 +1,142 @@
+Imports System.Reflection
+Imports STEPNCExplorer
+
+''' <summary>
+''' The workplan tree (CtlExecTree) of a running program: structure edits, names, order,
+''' enabling, saving, reopening and moving between opened designs.
+''' </summary>
+Public Class WorkplanTreeTests
+
+    Friend Shared Function Tree(ByVal m As Main) As CtlExecTree
+        Return Ui.Field(Of CtlExecTree)(m.ctlExplore, "treeWorkplans")
+    End Function
+
+    Friend Shared Function Nodes(ByVal m As Main) As TreeView
+        Return Ui.Field(Of TreeView)(Tree(m), "treeVals")
+    End Function
+
+    ''' <summary>The tree as lines of "  " per level and the node text.</summary>
+    Friend Shared Function Outline(ByVal tv As TreeView) As String
+        Dim sb As New System.Text.StringBuilder
+        Dim walk As Action(Of TreeNodeCollection, Integer) = Nothing
+        walk = Sub(ns, depth)
+                   For Each n As TreeNode In ns
+                       sb.Append(New String(" "c, depth * 2)).Append(n.Text).Append(vbLf)
+                       walk(n.Nodes, depth + 1)
+                   Next
+               End Sub
+        walk(tv.Nodes, 0)
+        Return sb.ToString()
+    End Function
+
+    Private Shared Sub Click(ByVal m As Main, ByVal node As TreeNode, ByVal item As String)
+        Nodes(m).SelectedNode = node
+        Ui.Item(Tree(m), item).PerformClick()
+    End Sub
+
+    ''' <summary>Renames a node as a user does: starts the edit, types the name and ends it.</summary>
+    Private Shared Sub Rename(ByVal m As Main, ByVal node As TreeNode, ByVal name As String)
+        GetType(CtlExecTree).GetMethod("BeginNameEdit", BindingFlags.Instance Or BindingFlags.NonPublic) _
+            .Invoke(Tree(m), New Object() {node})
+        Nodes(m).Controls.OfType(Of TextBox)().Single(Function(t) t.Visible).Text = name
+        node.EndEdit(False)
+    End Sub
+
+    ''' <summary>A new project with a workplan holding two workingsteps and a display message.</summary>
+    Friend Shared Sub BuildProject(ByVal m As Main)
+        Ui.Item(m, "mnu_file_new").PerformClick()
+        m.ctlExplore.ShowNCFuncs = True
+        Dim tv As TreeView = Nodes(m)
+        Ui.Item(Tree(m), "tb_editable").PerformClick()
+        Click(m, tv.Nodes(0), "tb_new_wkplan")
+        Dim plan As TreeNode = tv.Nodes(0).Nodes(0).Nodes(0)
+        Rename(m, plan, "Roughing")
+        Click(m, plan, "tb_new_ws")
+        Rename(m, plan.Nodes(0), "Face top")
+        Click(m, plan.Nodes(0), "tb_new_ws")
+        Rename(m, plan.Nodes(1), "Pocket")
+        Nodes(m).SelectedNode = plan.Nodes(1)
+        Ui.Item(Tree(m), "tb_new_ncfunc").PerformClick()
+        Dim dlg As DlgMakeNCFunc = Application.OpenForms.OfType(Of DlgMakeNCFunc)().Single()
+        dlg.optPPrint.Checked = True
+        dlg.txtPPrint.Text = "Check the clamps"
+        Ui.Field(Of ComboBox)(dlg, "pickInsert").SelectedIndex = 1
+        dlg.OK_Button.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub NewProjectGetsWorkplanWorkingstepsAndFunctionInTheTree()
+        Dim outline As String = Nothing
+        Dim plan, last As String
+        Ui.RunProgram(Sub(m)
+                          BuildProject(m)
+                          outline = WorkplanTreeTests.Outline(Nodes(m))
+                          Dim find As STEPNCLib.Finder = m.ctlExplore.Data.oFind
+                          Dim nPlan As Integer = find.GetNestedExecutableNext(find.GetMainWorkplan(), 0)
+                          plan = find.GetExecutableType(nPlan)
+                          last = find.GetFunctionDisplayMessage(find.GetNestedExecutableNext(nPlan, 2))
+                      End Sub)
+        Assert.Equal("New Project" & vbLf & "  Main Workplan" & vbLf & "    Roughing" & vbLf & "      Face top" & vbLf &
+                     "      Pocket" & vbLf & "      Check the clamps" & vbLf, outline)
+        Assert.Equal("WORKPLAN", plan)
+        Assert.Equal("Check the clamps", last)
+    End Sub
+
+    <Fact>
+    Public Sub MovesDeletesAndDisablesExecutables()
+        Dim afterMoves As String = Nothing, afterDelete As String = Nothing
+        Dim enabled As Integer = -1
+        Ui.RunProgram(Sub(m)
+                          BuildProject(m)
+                          Dim plan As TreeNode = Nodes(m).Nodes(0).Nodes(0).Nodes(0)
+                          Click(m, plan.Nodes(1), "tb_up")
+                          afterMoves = String.Join(",", plan.Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text))
+                          Ui.WithModals(Sub() Click(m, plan.Nodes(2), "tb_delete"), Sub(f) Ui.Press(f, "Yes"))
+                          Dim find As STEPNCLib.Finder = m.ctlExplore.Data.oFind
+                          afterDelete = String.Join(",", Enumerable.Range(0, find.GetNestedExecutableCount(Ui.Id(plan))) _
+                                                    .Select(Function(i) find.GetExecutableName(find.GetNestedExecutableNext(Ui.Id(plan), i))))
+                          Ui.Item(Tree(m), "tb_enable").PerformClick()
+                          plan.Nodes(0).Checked = False
+                          enabled = m.ctlExplore.Data.oApt.GetCNCexportExecIsEnabled(Ui.Id(plan.Nodes(0)))
+                      End Sub)
+        Assert.Equal("Pocket,Face top,Check the clamps", afterMoves)
+        Assert.Equal("Pocket,Face top", afterDelete)
+        Assert.Equal(0, enabled)
+    End Sub
+
+    <Fact>
+    Public Sub SavedProjectReopensWithTheSameTree()
+        Dim file As String = Path.Combine(Path.GetTempPath(), "tree_" & Guid.NewGuid().ToString("N") & ".stp")
+        Dim before As String = Nothing, after As String = Nothing
+        Ui.RunProgram(Sub(m)
+                          BuildProject(m)
+                          Ui.WithModals(Sub() m.ctlExplore.SaveAs(file))
+                          before = Outline(Nodes(m))
+                          m.OpenFile(file)
+                          after = Outline(Nodes(m))
+                      End Sub)
+        Assert.StartsWith("ISO-10303-21;", System.IO.File.ReadAllText(file))
+        Assert.Equal(before.Replace("New Project", ""), after.Replace("New Project", ""))
+    End Sub
+
+    <Fact>
+    Public Sub MovesBackAndForthBetweenOpenedDesigns()
+        Dim first As String = Path.Combine(Path.GetTempPath(), "first_" & Guid.NewGuid().ToString("N") & ".stp")
+        Dim second As String = Path.Combine(Path.GetTempPath(), "second_" & Guid.NewGuid().ToString("N") & ".stp")
+        Dim titles As New List(Of String)
+        Ui.RunProgram(Sub(m)
+                          BuildProject(m)
+                          m.ctlExplore.SaveAs(first)
+                          Ui.Item(m, "mnu_file_new").PerformClick()
+                          m.ctlExplore.SaveAs(second)
+                          m.OpenFile(first)
+                          m.OpenFile(second)
+                          Ui.Item(m, "nav_back").PerformClick()
+                          titles.Add(m.ctlExplore.Data.strFileName & "|" & Outline(Nodes(m)).Contains("Roughing").ToString())
+                          Ui.Item(m, "nav_fwd").PerformClick()
+                          titles.Add(m.ctlExplore.Data.strFileName & "|" & Outline(Nodes(m)).Contains("Roughing").ToString())
+                      End Sub)
+        Assert.Equal({first & "|True", second & "|False"}, titles)
+    End Sub
+
+End Class
