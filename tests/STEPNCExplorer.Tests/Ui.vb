@@ -85,6 +85,17 @@ Public Module Ui
         Throw New MissingMemberException(o.GetType().Name, name)
     End Function
 
+    ''' <summary>
+    ''' An answer for a file dialog: types the full path as the file name and presses Open or Save.
+    ''' </summary>
+    Public Function ChooseFile(ByVal path As String) As Action(Of Form)
+        Return Sub(f)
+                   Dim name As ComboBox = f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList)
+                   name.Text = path
+                   If Not Press(f, "Open") Then Press(f, "Save")
+               End Sub
+    End Function
+
     ''' <summary>Clicks the button of a modal window whose text, without its mnemonic, is text.</summary>
     Public Function Press(ByVal f As Control, ByVal text As String) As Boolean
         For Each c As Control In f.Controls
