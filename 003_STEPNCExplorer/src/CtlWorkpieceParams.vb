@@ -55,7 +55,7 @@ Public Class CtlWorkpieceParams
             txtZ.Text = String.Empty
             txtShape.Text = "Parametric Cylinder Shape"
             picWP.Image = imgList.Images(ICON_CYLINDER)
-        ElseIf nWP <> 0 AndAlso oStp.oFind.GetWorkpieceShape(nWP, nText, nIdx, nType, dZ, dY, dX) <> 0 Then
+        ElseIf nWP <> 0 AndAlso oStp.oFind.GetWorkpieceShape(nWP, nText, nIdx, nType, dY, dX, dZ) <> 0 Then
             'Advanced explicit geometry
             txtX.Text = VB.Format(dY, "Length (x) = 0.0##### ") & sUnits
             txtY.Text = VB.Format(dX, "Width (y)  = 0.0##### ") & sUnits

@@ -112,7 +112,7 @@ Friend Class DlgExportCode
         End If
 
     End Function
-    Private Sub cmdProbeFile_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub cmdProbeFile_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdProbeFile.Click
         GetProbeFile()
     End Sub
     Public Sub DoInitialSetup()

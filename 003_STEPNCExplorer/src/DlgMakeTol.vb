@@ -252,7 +252,7 @@ Friend Class DlgMakeTol
         Dim tid As Integer = 0
 
         If txtValue.Text.Trim = "" OrElse Not Double.TryParse(txtValue.Text, v) Then
-            MsgBox("Please specify a numeric value for the surface texture", MsgBoxStyle.OkOnly)
+            MsgBox("Please specify a numeric value for the tolerance", MsgBoxStyle.OkOnly)
             txtValue.Focus()
             Exit Sub
         End If

@@ -12,7 +12,6 @@ namespace STEPNCLib.StandIn
 
         public void DisplayStatusVolume(double x, double y, double z, double r, int rgb) { throw new NotSupportedException(); }
         public void HideStatusVolumes() { throw new NotSupportedException(); }
-        public void GetCurrentCrossSectionParams(out string name, out double rcmax, out double axmax, out double x, out double y, out double rdmax, out double rdavg, out double rdoffset) { throw new NotSupportedException(); }
         public void RunSimulator(int yn) { throw new NotSupportedException(); }
         public int IsSimulatorRunning() { throw new NotSupportedException(); }
         public void DisplayVoxel(int yn) { throw new NotSupportedException(); }
@@ -20,8 +19,6 @@ namespace STEPNCLib.StandIn
         public void ResetVoxel() { throw new NotSupportedException(); }
         public void LoadSTGL(string filename) { throw new NotSupportedException(); }
         public int GetToolMode() { throw new NotSupportedException(); }
-        public System.UInt32 GetCurrentCrossSection(int width, int height) { throw new NotSupportedException(); }
-        public void GetCurrentCrossSectionCalcParams(out string name, out double admax, out double rdmax, out double xmaxofs, out double ymaxofs, out double csa, out double xcgofs, out double ycgofs) { throw new NotSupportedException(); }
         public void GetCurrentCrossSectionCalcOldParams(out string name, out double acmax, out double rcmax, out double xmaxofs, out double ymaxofs, out double rdmax, out double rdavg, out double xrdavg) { throw new NotSupportedException(); }
         public void DisplayInstanceAsPoint(int eid, double x, double y, double z, int rgb) { throw new NotSupportedException(); }
         public void GetView(out double ctr_x, out double ctr_y, out double ctr_z, out double xax_i, out double xax_j, out double xax_k, out double yax_i, out double yax_j, out double yax_k, out double zoom) { throw new NotSupportedException(); }

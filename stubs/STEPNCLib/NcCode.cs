@@ -13,7 +13,7 @@
 // selective gives its first enabled executable) in one of five families of styles:
 //     fanuc haas okuma mdsi esab            G0/G1 X Y Z F, T.. M6, S.. M3, comments "(...)"
 //     siemens siemens810 siemens_traori     the same with T.. D1 M6 and comments "; ..."
-//     heidenhain heidenhain_ac heidenhain_bc  L X+.. FMAX / F.., TOOL CALL n Z S..
+//     heidenhain heidenhain_ac heidenhain_bc  L X+.. FMAX / F.., TOOL CALL n Z S.. (M3 or M4 on the next L)
 //     apt                                   GOTO/x,y,z, RAPID, FEDRAT/f, LOADTL/n, $$ comments
 //     dmis dmis_manual                      GOTO/x,y,z
 // Styles may be written with '-' for '_'; other (custom) names are refused. Comment levels:
@@ -211,6 +211,7 @@ namespace STEPNCLib.StandIn
         private double[] pos = Toolpaths.StartPoint;
         private int tool = -1;
         private double feed = double.NaN, speed;
+        private string spindleOn = "";   // Heidenhain: the M3/M4 of a TOOL CALL, written on the next move
 
         public NcWriter(string style, string file)
         {
@@ -364,7 +365,8 @@ namespace STEPNCLib.StandIn
                     Line((rapid ? "G0 " : "G1 ") + xyz + (newFeed ? " F" + Rate(f) : ""));
                     break;
                 case Family.Heidenhain:
-                    Line("L " + xyz + (rapid ? " FMAX" : newFeed ? " F" + Rate(f) : ""));
+                    Line("L " + xyz + (rapid ? " FMAX" : newFeed ? " F" + Rate(f) : "") + spindleOn);
+                    spindleOn = "";
                     break;
                 case Family.Apt:
                     if (rapid) Line("RAPID");
@@ -387,6 +389,7 @@ namespace STEPNCLib.StandIn
                 case Family.Heidenhain:
                     Line("TOOL CALL " + number + " Z" + (s != 0 ? " S" + Rate(s) : "") + note);
                     speed = s;
+                    spindleOn = s == 0 ? "" : s < 0 ? " M4" : " M3";
                     return;
                 case Family.Apt: Line("LOADTL/" + number + note); break;
                 case Family.Dmis: if (CommentLevel >= 1) Comment("T" + number + (identifier == "" ? "" : " " + identifier)); break;

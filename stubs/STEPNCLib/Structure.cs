@@ -164,7 +164,14 @@ namespace STEPNCLib.StandIn
 
     public partial class AptStepMakerClass
     {
-        public void NewProject(string project_name) { Structure.New(project_name); }
+        /// <summary>The start point last given to FirstPathStartPoint; a project made later starts there too.</summary>
+        private string startPoint;
+
+        public void NewProject(string project_name)
+        {
+            Structure.New(project_name);
+            if (startPoint != null) Structure.Project.Set("start_point", startPoint);
+        }
         public void Reset() { }
         public void Open238(string file_name) { Store.Add(Design.Load(file_name)); }
         /// <summary>An AP224 file of this stand-in holds its features; each becomes a workingstep.</summary>
@@ -198,8 +205,9 @@ namespace STEPNCLib.StandIn
         public void DefaultToMillimeters() { Structure.DefaultUnits = "mm"; }
         public void FirstPathStartPoint(double x, double y, double z)
         {
+            startPoint = string.Join(" ", new[] { x, y, z }.Select(v => v.ToString("R", CultureInfo.InvariantCulture)));
             if (Structure.Project == null) return;
-            Structure.Project.Set("start_point", string.Join(" ", new[] { x, y, z }.Select(v => v.ToString("R", CultureInfo.InvariantCulture))));
+            Structure.Project.Set("start_point", startPoint);
             Store.Touch();
         }
         public void Inches() { Structure.Project.Set("units", "inch"); }

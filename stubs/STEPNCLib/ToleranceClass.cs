@@ -122,10 +122,6 @@ namespace STEPNCLib.StandIn
         public int AddTargetRectangle(int wp_id, double length, double width, double x, double y, double z, double i, double j, double k, double a, double b, double c) { throw new NotSupportedException(); }
         public void DeleteDatumTarget(int tag_id) { throw new NotSupportedException(); }
         public int AddDatumLeastTarget(string label, int target_id) { throw new NotSupportedException(); }
-        public int GetWorkpieceGeometricSetCount(int wp_id) { throw new NotSupportedException(); }
-        public int GetWorkpieceGeometricSetNext(int wp_id, int index) { throw new NotSupportedException(); }
-        public int GetWorkpieceGeometricSetPointCount(int set_id) { throw new NotSupportedException(); }
-        public string GetWorkpieceGeometricSetPointNext(int set_id, int index, out double x, out double y, out double z) { throw new NotSupportedException(); }
         public void PickToolpath(int ws_id, int tp_id, double ws_param, double tp_param, double x, double y, double z) { throw new NotSupportedException(); }
     }
 }

@@ -17,6 +17,8 @@
 //     "workpiece" names the WORKPIECE of a datum that has no faces.
 // DATUM_TARGET: "kind" TARGET_POINT, TARGET_STRAIGHT_LINE, TARGET_CIRCLE or TARGET_RECTANGLE;
 //     "location" "x y z", "axis" "i j k", "ref_direction" "a b c", "length", "width", "diameter".
+// GEOMETRIC_SET: a set of points shown on a workpiece (it comes only with opened data). "workpiece"
+//     names its WORKPIECE; Children are its POINT entities, each with "name" and "location" "x y z".
 // A MACHINING_WORKINGSTEP's faces are those of its feature; one with no feature keeps them in its
 // value "faces" (space separated), as does a WORKPIECE_PROBING (the face it probes).
 //
@@ -481,6 +483,25 @@ namespace STEPNCLib.StandIn
             length = t == null ? 0 : t.GetDouble("length");
             width = t == null ? 0 : t.GetDouble("width");
             return t == null ? 0 : 1;
+        }
+
+        // Geometric sets ------------------------------------------------------------------------
+
+        private static List<int> Sets(int wp_id) { return Callouts.All("GEOMETRIC_SET").Where(g => wp_id != 0 && g.GetInt("workpiece") == wp_id).Select(g => g.Id).ToList(); }
+        private static List<int> SetPoints(int set_id)
+        {
+            var g = Callouts.Of(set_id, "GEOMETRIC_SET");
+            return g == null ? new List<int>() : g.Children.Where(c => Store.Design.Is(c, "POINT")).ToList();
+        }
+        public int GetWorkpieceGeometricSetCount(int wp_id) { return Sets(wp_id).Count; }
+        public int GetWorkpieceGeometricSetNext(int wp_id, int index) { return Callouts.Next(Sets(wp_id), index); }
+        public int GetWorkpieceGeometricSetPointCount(int set_id) { return SetPoints(set_id).Count; }
+        public string GetWorkpieceGeometricSetPointNext(int set_id, int index, out double x, out double y, out double z)
+        {
+            var p = Store.Get(Callouts.Next(SetPoints(set_id), index));
+            var v = Callouts.Vector(p, "location", 3);
+            x = v[0]; y = v[1]; z = v[2];
+            return p == null ? "" : p.Get("name");
         }
 
         // Face status ---------------------------------------------------------------------------

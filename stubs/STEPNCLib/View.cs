@@ -6,11 +6,20 @@
 // face's WORKPIECE id through the event sink (Pick); a click on no tile raises the event with 0.
 // The tool moves along the TOOLPATH points of the active workingstep: t is the index along the
 // points of its toolpaths taken in order (fractional between two points), GetMaxT the number of
-// segments between them.
+// segments between them. A toolpath's first point is left out where it is the point the toolpath
+// before it ended at. A segment belongs to the toolpath of its end point; the current toolpath is
+// that of the segment the tool is on (at a point, of the one leaving it), its parameter t less the
+// index of that toolpath's first point (the shared one, where left out).
+// The cross section at the tool: its stored parameters are the line of the active workingstep's
+// cross-section data (ReadCrossSectionData, see Toolpaths.cs) for the current point, the lines
+// taken in the order of the points: "name rcmax acmax x y rdmax rdavg rdoffset" (commas, spaces or
+// tabs between fields, numbers with a decimal point). The parameters the view calculates and its
+// picture of the section are geometry it does not compute: "", zeros and no bitmap (0).
 // What it shows, colours and makes transparent, the selection, zoom, view, tool position, machine
 // axes and workpiece offset are state the view keeps; the design it reads from Store.
 using System;
 using System.Collections.Generic;
+using System.Globalization;
 using System.Linq;
 
 namespace STEPNCLib.StandIn
@@ -288,8 +297,12 @@ namespace STEPNCLib.StandIn
             if (ws != null)
                 foreach (var tp in ws.Children.Select(Store.Get).Where(e => e != null && e.Type == "TOOLPATH"))
                 {
+                    var pts = Points(tp).ToList();
                     int start = path.Count;
-                    path.AddRange(Points(tp).Select(p => new PathPoint { Toolpath = tp.Id, Start = start, P = p }));
+                    // A toolpath begins where the one before it ended: that point is not repeated,
+                    // so that every step moves the tool.
+                    if (pts.Count > 0 && start > 0 && (pts[0] - path[start - 1].P).IsZero) { pts.RemoveAt(0); start--; }
+                    path.AddRange(pts.Select(p => new PathPoint { Toolpath = tp.Id, Start = start, P = p }));
                 }
             MoveTo(t, false);
         }
@@ -308,7 +321,8 @@ namespace STEPNCLib.StandIn
             if (raise && Sink != null) Sink.ToolMoved();
         }
 
-        private PathPoint Current { get { return path.Count == 0 ? null : path[(int)Math.Floor(t)]; } }
+        /// <summary>The end point of the segment the tool is on, or leaves when at a point: its toolpath is the current one.</summary>
+        private PathPoint Current { get { return path.Count == 0 ? null : path[Math.Min((int)Math.Floor(t) + 1, Segments)]; } }
 
         public void SetActiveWorkingStep(int eid)
         {
@@ -343,6 +357,28 @@ namespace STEPNCLib.StandIn
         public double GetCurrentZ() { return position.Z; }
         public int GetCurrentToolpath() { var c = Current; return c == null ? 0 : c.Toolpath; }
         public double GetCurrentToolpathParam() { var c = Current; return c == null ? 0 : t - c.Start; }
+
+        public void GetCurrentCrossSectionParams(out string name, out double rcmax, out double axmax, out double x, out double y, out double rdmax, out double rdavg, out double rdoffset)
+        {
+            var ws = Store.Get(workingstep);
+            var lines = (ws == null ? "" : ws.Get("cross_section")).Split('\n').Where(l => l.Trim() != "").ToList();
+            int i = (int)Math.Floor(t);
+            var f = path.Count == 0 || i >= lines.Count ? new string[0] : lines[i].Split(new[] { ',', ' ', '\t' }, StringSplitOptions.RemoveEmptyEntries);
+            var v = new double[7];
+            bool ok = f.Length == 8;
+            for (int n = 0; ok && n < 7; n++) ok = double.TryParse(f[n + 1], NumberStyles.Float, CultureInfo.InvariantCulture, out v[n]);
+            if (!ok) v = new double[7];
+            name = ok ? f[0] : "";
+            rcmax = v[0]; axmax = v[1]; x = v[2]; y = v[3]; rdmax = v[4]; rdavg = v[5]; rdoffset = v[6];
+        }
+
+        public void GetCurrentCrossSectionCalcParams(out string name, out double admax, out double rdmax, out double xmaxofs, out double ymaxofs, out double csa, out double xcgofs, out double ycgofs)
+        {
+            name = "";
+            admax = rdmax = xmaxofs = ymaxofs = csa = xcgofs = ycgofs = 0;
+        }
+
+        public System.UInt32 GetCurrentCrossSection(int width, int height) { return 0; }
 
         /// <summary>Collision is not computed: never in contact.</summary>
         public int GetCurrentContactState() { return 0; }

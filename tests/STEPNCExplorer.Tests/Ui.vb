@@ -59,10 +59,17 @@ Public Module Ui
                                    m.Close()
                                End Try
                            End Sub
-        Return WithModals(Sub()
-                              t.Start()
-                              app.Run(New String() {})
-                          End Sub)
+        Try
+            Return WithModals(Sub()
+                                  t.Start()
+                                  app.Run(New String() {})
+                              End Sub)
+        Finally
+            ' Palettes and modeless dialogs left open would outlive this run of the program.
+            For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                f.Dispose()
+            Next
+        End Try
     End Function
 
     ''' <summary>A menu or toolbar item of the form or control, by its name.</summary>
