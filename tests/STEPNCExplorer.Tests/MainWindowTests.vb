@@ -26,4 +26,18 @@ Public Class MainWindowTests
         Assert.Equal(System.IO.File.ReadAllText(System.IO.Path.Combine(Application.StartupPath, "NEWS.txt")).Trim(), text.Replace(vbCrLf, vbLf).Trim())
     End Sub
 
+    <Fact>
+    Public Sub AboutAndFreeNoticeShowTheFreeVersion()
+        Dim license As String = Nothing
+        Dim shown As List(Of String) = Nothing
+        Ui.RunProgram(Sub(m)
+                          shown = Ui.WithModals(Sub() Ui.Item(m, "mnu_help_about").PerformClick(),
+                                                Sub(f) license = CType(f, DlgAbout).tbLicense.Text)
+                          shown.AddRange(Ui.WithModals(Sub() Ui.Item(m, "mnu_help_free").PerformClick()))
+                      End Sub)
+        Assert.EndsWith("(no key present)", license)
+        Assert.Equal({"About STEPNCExplorer", New DlgFreeNotice().Text}, shown)
+    End Sub
+
+
 End Class

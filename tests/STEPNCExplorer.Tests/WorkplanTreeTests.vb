@@ -85,7 +85,7 @@ Public Class WorkplanTreeTests
     <Fact>
     Public Sub MovesDeletesAndDisablesExecutables()
         Dim afterMoves As String = Nothing, afterDelete As String = Nothing
-        Dim enabled As Integer = -1
+        Dim enabled As Integer = -1, profile As Integer = -1
         Ui.RunProgram(Sub(m)
                           BuildProject(m)
                           Dim plan As TreeNode = Nodes(m).Nodes(0).Nodes(0).Nodes(0)
@@ -98,10 +98,13 @@ Public Class WorkplanTreeTests
                           Ui.Item(Tree(m), "tb_enable").PerformClick()
                           plan.Nodes(0).Checked = False
                           enabled = m.ctlExplore.Data.oApt.GetCNCexportExecIsEnabled(Ui.Id(plan.Nodes(0)))
+                          Popup(m, plan.Nodes(0), "pop_base_feed")
+                          profile = m.ctlExplore.Data.oApt.GetCNCexportExecSpeedprofileActive(Ui.Id(plan.Nodes(0)))
                       End Sub)
         Assert.Equal("Pocket,Face top,Check the clamps", afterMoves)
         Assert.Equal("Pocket,Face top", afterDelete)
         Assert.Equal(0, enabled)
+        Assert.Equal(1, profile)
     End Sub
 
     <Fact>
@@ -135,8 +138,110 @@ Public Class WorkplanTreeTests
                           titles.Add(m.ctlExplore.Data.strFileName & "|" & Outline(Nodes(m)).Contains("Roughing").ToString())
                           Ui.Item(m, "nav_fwd").PerformClick()
                           titles.Add(m.ctlExplore.Data.strFileName & "|" & Outline(Nodes(m)).Contains("Roughing").ToString())
+                          Dim designs As ToolStripDropDownItem = CType(Ui.Item(m, "nav_designs"), ToolStripDropDownItem)
+                          designs.ShowDropDown()
+                          Dim item As ToolStripItem = designs.DropDownItems.Cast(Of ToolStripItem)().First(Function(i) i.Text = Path.GetFileName(first))
+                          item.PerformClick()
+                          designs.HideDropDown()
+                          titles.Add(m.ctlExplore.Data.strFileName & "|" & Outline(Nodes(m)).Contains("Roughing").ToString())
                       End Sub)
-        Assert.Equal({first & "|True", second & "|False"}, titles)
+        Assert.Equal({first & "|True", second & "|False", first & "|True"}, titles)
     End Sub
+
+    ''' <summary>Right-clicks the node as a user does and clicks the pop-up item.</summary>
+    Friend Shared Sub Popup(ByVal m As Main, ByVal node As TreeNode, ByVal item As String, Optional ByVal answer As Action(Of Form) = Nothing)
+        node.EnsureVisible()
+        GetType(Control).GetMethod("OnMouseDown", BindingFlags.Instance Or BindingFlags.NonPublic) _
+            .Invoke(Nodes(m), New Object() {New MouseEventArgs(MouseButtons.Right, 1, node.Bounds.X + 2, node.Bounds.Y + 2, 0)})
+        Try
+            Ui.WithModals(Sub() Ui.Item(Tree(m), item).PerformClick(), answer)
+        Finally
+            Ui.Field(Of ContextMenuStrip)(Tree(m), "mnu_pop").Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub WorkplanBecomesSelectiveAndBack()
+        Dim tags As New List(Of String)
+        Ui.RunProgram(Sub(m)
+                          BuildProject(m)
+                          Dim plan As TreeNode = Nodes(m).Nodes(0).Nodes(0).Nodes(0)
+                          Dim id As Integer = Ui.Id(plan)
+                          Popup(m, plan, "pop_to_selective")
+                          tags.Add(CStr(Tree(m).FindExec(id).Tag) & " " & m.ctlExplore.Data.oFind.IsSelective(id))
+                          Popup(m, Tree(m).FindExec(id), "pop_to_workplan")
+                          tags.Add(CStr(Tree(m).FindExec(id).Tag) & " " & m.ctlExplore.Data.oFind.IsSelective(id))
+                      End Sub)
+        Assert.Equal({"SELECTIVE 1", "WORKPLAN 0"}, tags)
+    End Sub
+
+    ''' <summary>
+    ''' A workingstep linked by STRL to a workingstep of a saved design takes its toolpaths and its
+    ''' tool's values from there, and following the link, or typing it, opens that design.
+    ''' </summary>
+    <Fact>
+    Public Sub StrlLinkImportsFromTheLinkedDesignAndIsFollowed()
+        Dim source As String = Path.Combine(Path.GetTempPath(), "strl_" & Guid.NewGuid().ToString("N") & ".stp")
+        Dim link As String = Nothing
+        Dim paths, diameter As Double
+        Dim followed As String = Nothing, typed As String = Nothing
+        Dim blank As List(Of String) = Nothing
+        Ui.RunProgram(Sub(m)
+                          Dim data As StpData = m.ctlExplore.Data
+                          Ui.Item(m, "mnu_file_new").PerformClick()
+                          Ui.WithModals(Sub() Ui.Item(m, "mnu_import_fanuc").PerformClick(), Ui.ChooseFile(DataPath("part.nc")))
+                          Dim rough As TreeNode = Nodes(m).Nodes(0).Nodes(0).Nodes(0).Nodes(0)
+                          data.oProcess.SetToolDiameter(data.oFind.GetWorkingstepTool(Ui.Id(rough)), 0.75)
+                          m.ctlExplore.SaveAs(source)
+                          Nodes(m).SelectedNode = rough
+                          link = m.ctlExplore.STRLCaptureAsText()
+
+                          BuildProject(m)
+                          Dim ws As TreeNode = Nodes(m).Nodes(0).Nodes(0).Nodes(0).Nodes(0)
+                          Dim id As Integer = Ui.Id(ws)
+                          Popup(m, ws, "pop_edit_strl", Sub(f)
+                                                            Ui.Field(Of TextBox)(f, "txtSTRL").Text = link
+                                                            Ui.Press(f, "OK")
+                                                        End Sub)
+                          Popup(m, Tree(m).FindExec(id), "pop_import_workstep")
+                          paths = data.oFind.GetWorkingstepPathCount(id)
+                          Popup(m, Tree(m).FindExec(id), "pop_import_toolparams")
+                          Dim set_ As Integer
+                          diameter = data.oFind.GetToolDiameter(data.oFind.GetWorkingstepTool(id), set_)
+                          Popup(m, Tree(m).FindExec(id), "pop_follow_strl")
+                          followed = data.strFileName
+                          Ui.Item(m, "mnu_file_new").PerformClick()
+                          m.nav_text.Text = link
+                          Ui.Item(m, "nav_go").PerformClick()
+                          typed = data.strFileName
+                          m.nav_text.Text = ""
+                          blank = Ui.WithModals(Sub() Ui.Item(m, "nav_go").PerformClick())
+                      End Sub)
+        Assert.StartsWith("STRL:" & source & "#", link)
+        Assert.Equal(4, paths)
+        Assert.Equal(0.75, diameter)
+        Assert.Equal(source, followed)
+        Assert.Equal(source, typed)
+        Assert.Equal(1, blank.Count)
+    End Sub
+
+    <Fact>
+    Public Sub Ap224FileOpensWithAWorkingstepForEachFeatureAndIsKeptAs238()
+        Dim file As String = Path.Combine(Path.GetTempPath(), "part_" & Guid.NewGuid().ToString("N") & ".224")
+        System.IO.File.Copy(DataPath("features.stp"), file)
+        Dim outline As String = Nothing, name As String = Nothing
+        Ui.RunProgram(Sub(m)
+                          Ui.WithModals(Sub() Ui.Item(m, "mnu_file_open").PerformClick(), Ui.ChooseFile(file))
+                          outline = WorkplanTreeTests.Outline(Nodes(m))
+                          name = m.ctlExplore.Data.strFileName
+                      End Sub)
+        Assert.Contains("    pocket1" & vbLf, outline)
+        Assert.Equal(file.Substring(0, file.Length - 3) & "238", name)
+        Assert.True(System.IO.File.Exists(name))
+    End Sub
+
+    Friend Shared Function DataPath(ByVal name As String) As String
+        Return Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "data", name))
+    End Function
 
 End Class
