@@ -277,17 +277,19 @@ namespace STEPNCLib.StandIn
 
         public int STRLCapture(int wp_id, int ws_id, int tp_id, double d) { Structure.Capture(wp_id, ws_id, tp_id, d); return 1; }
         public int STRLRestore(out int wp_id, out int ws_id, out int tp_id, out double d) { return Structure.Restore(out wp_id, out ws_id, out tp_id, out d); }
-        public void SaveAsP21WithSTRL(string file_name, int wp_id, int ws_id, int tp_id, double d)
+        /// <summary>Writes a copy that carries the position; the design keeps its own file name.</summary>
+        public void SaveAsP21WithSTRL(string file_name, int wp_id, int ws_id, int tp_id, double d) { SaveCopyWithSTRL(file_name, wp_id, ws_id, tp_id, d, Store.Design.SaveP21); }
+        public void SaveAsModulesWithSTRL(string filename, int wp_id, int ws_id, int tp_id, double d) { SaveCopyWithSTRL(filename, wp_id, ws_id, tp_id, d, Store.Design.SaveXml); }
+        private static void SaveCopyWithSTRL(string file_name, int wp_id, int ws_id, int tp_id, double d, Action<string> save)
         {
-            Store.Design.FileName = file_name;
+            var design = Store.Design;
+            string name = design.FileName;
+            bool modified = design.Modified;
+            design.FileName = file_name;
             Structure.Capture(wp_id, ws_id, tp_id, d);
-            SaveAsP21(file_name);
-        }
-        public void SaveAsModulesWithSTRL(string filename, int wp_id, int ws_id, int tp_id, double d)
-        {
-            Store.Design.FileName = filename;
-            Structure.Capture(wp_id, ws_id, tp_id, d);
-            SaveAsModules(filename);
+            save(file_name);
+            design.FileName = name;
+            design.Modified = modified;
         }
         public string SetNameCreateSTRL(int wp_id, int ws_id, int tp_id, double d) { return Structure.MakeLink(Store.Design.FileName, wp_id, ws_id, tp_id, d); }
         public void SetNameSTRL(int ent_id, string strl) { var e = Store.Get(ent_id); if (e != null) { e.Set("strl_link", strl == "" ? null : strl); Store.Touch(); } }

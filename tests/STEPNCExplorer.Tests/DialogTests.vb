@@ -9,14 +9,6 @@ Imports STEPNCExplorer
 ''' </summary>
 Public Class DialogTests
 
-    Private Shared Function DataFile(ByVal name As String) As String
-        Return Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "data", name))
-    End Function
-
-    Private Shared Function TempFile(ByVal ext As String) As String
-        Return Path.Combine(Path.GetTempPath(), "dlg_" & Guid.NewGuid().ToString("N") & ext)
-    End Function
-
     Private Shared Function Tree(ByVal m As Main) As CtlExecTree
         Return Ui.Field(Of CtlExecTree)(m.ctlExplore, "treeWorkplans")
     End Function
@@ -28,7 +20,7 @@ Public Class DialogTests
     ''' <summary>A new project holding the toolpaths of part.nc, imported as Fanuc code.</summary>
     Private Shared Sub NewWithToolpaths(ByVal m As Main)
         Ui.Item(m, "mnu_file_new").PerformClick()
-        Ui.WithModals(Sub() Ui.Item(m, "mnu_import_fanuc").PerformClick(), Ui.ChooseFile(DataFile("part.nc")))
+        Ui.WithModals(Sub() Ui.Item(m, "mnu_import_fanuc").PerformClick(), Ui.ChooseFile(Ui.DataFile("part.nc")))
     End Sub
 
     ''' <summary>The first workingstep of the imported plan (New Project / Main Workplan / part.nc).</summary>
@@ -138,7 +130,7 @@ Public Class DialogTests
                                                 Box(d, "txtX").Text = "1" : Box(d, "txtY").Text = "2" : Box(d, "txtZ").Text = "3.5"
                                                 Ui.Press(d, "OK")
                                             End Sub)
-                              Ui.WithModals(Sub() Ui.Item(m, "mnu_import_fanuc").PerformClick(), Ui.ChooseFile(DataFile("part.nc")))
+                              Ui.WithModals(Sub() Ui.Item(m, "mnu_import_fanuc").PerformClick(), Ui.ChooseFile(Ui.DataFile("part.nc")))
                               first = ToolAtFirstStep(m)
                           End Sub)
             Ui.RunProgram(Sub(m)
@@ -172,7 +164,7 @@ Public Class DialogTests
         Try
             Ui.RunProgram(Sub(m)
                               NewWithToolpaths(m)
-                              m.ctlExplore.ImportWorkpiece(DataFile("box.stp"))
+                              m.ctlExplore.ImportWorkpiece(Ui.DataFile("box.stp"))
                               Ui.WithModals(Sub() Ui.Item(m, "mnu_setup_startpoint").PerformClick(),
                                             Sub(f)
                                                 Box(f, "txtX").Text = "4"
@@ -212,7 +204,7 @@ Public Class DialogTests
 
     <Fact>
     Public Sub EditSTRLLinksTheWorkingstep()
-        Dim link As String = "STRL:" & TempFile(".stp") & "#2,3,0,0.5"
+        Dim link As String = "STRL:" & Ui.TempFile(".stp") & "#2,3,0,0.5"
         Dim tipBefore As String = Nothing, tipAfter As String = Nothing, shown As String = Nothing
         Dim follow As Boolean
         Ui.RunProgram(Sub(m)
@@ -290,7 +282,7 @@ Public Class DialogTests
         Dim modeBefore, modeWhileOpen, modeAfter As Integer
         Ui.RunProgram(Sub(m)
                           Ui.Item(m, "mnu_file_new").PerformClick()
-                          m.ctlExplore.ImportWorkpiece(DataFile("box.stp"))
+                          m.ctlExplore.ImportWorkpiece(Ui.DataFile("box.stp"))
                           modeBefore = m.ctlExplore.ViewMode
                           Ui.Item(m, "mnu_probe_create").PerformClick()
                           Dim p As DlgMakeProbe = Application.OpenForms.OfType(Of DlgMakeProbe)().Single()
@@ -322,7 +314,7 @@ Public Class DialogTests
 
     <Fact>
     Public Sub CrossSectionPaletteFollowsTheTool()
-        Dim data As String = TempFile(".csv")
+        Dim data As String = Ui.TempFile(".csv")
         IO.File.WriteAllLines(data, Enumerable.Range(0, 8).Select(Function(i) "cs" & i & ", 0.25, 0.1, " & i & ", 0, 0.2, 0.15, 0.05").ToArray())
         Dim rows As New List(Of String)
         Dim closed As Boolean
@@ -376,13 +368,13 @@ Public Class DialogTests
 
     <Fact>
     Public Sub ExportReadsTheProbeResultsFile()
-        Dim results As String = TempFile(".prb"), output As String = TempFile(".fanuc")
+        Dim results As String = Ui.TempFile(".prb"), output As String = Ui.TempFile(".fanuc")
         IO.File.WriteAllText(results, "3,5.02" & vbLf & vbLf & "4" & vbTab & "10.01 9 2" & vbLf)
         Dim msgs As List(Of String) = Nothing
         Dim top, side As Double
         Try
             Ui.RunProgram(Sub(m)
-                              m.OpenFile(DataFile("probed.stp"))
+                              m.OpenFile(Ui.DataFile("probed.stp"))
                               msgs = ExportUsingProbeFile(m, results, output)
                               top = Result(m, 3)
                               side = Result(m, 4)
@@ -398,13 +390,13 @@ Public Class DialogTests
 
     <Fact>
     Public Sub ProbeResultsThatCannotBeReadAreReportedAndChangeNothing()
-        Dim missing As String = TempFile(".prb"), bad As String = TempFile(".prb"), output As String = TempFile(".fanuc")
+        Dim missing As String = Ui.TempFile(".prb"), bad As String = Ui.TempFile(".prb"), output As String = Ui.TempFile(".fanuc")
         IO.File.WriteAllText(bad, "3,5.02" & vbLf & "4,five" & vbLf)
         Dim msgs As New List(Of String)
         Dim top As Double = -1
         Try
             Ui.RunProgram(Sub(m)
-                              m.OpenFile(DataFile("probed.stp"))
+                              m.OpenFile(Ui.DataFile("probed.stp"))
                               msgs.AddRange(ExportUsingProbeFile(m, missing, output))
                               msgs.AddRange(ExportUsingProbeFile(m, bad, output))
                               top = Result(m, 3)
@@ -468,7 +460,7 @@ Public Class DialogTests
 
     <Fact>
     Public Sub MovieOfToolMovesHoldsAFrameForEachMove()
-        Dim movie As String = TempFile(".avi")
+        Dim movie As String = Ui.TempFile(".avi")
         Dim view As Size, status As String = Nothing, targetChecked As String = Nothing, bar As String = Nothing
         Ui.RunProgram(Sub(m)
                           NewWithToolpaths(m)
@@ -504,7 +496,7 @@ Public Class DialogTests
 
     <Fact>
     Public Sub LiveMovieRecordsOnlyAfterGoAndAFileThatCannotBeMadeIsReported()
-        Dim idle As String = TempFile(".avi"), live As String = TempFile(".avi"), bad As String = Path.Combine(TempFile(""), "x.avi")
+        Dim idle As String = Ui.TempFile(".avi"), live As String = Ui.TempFile(".avi"), bad As String = Path.Combine(Ui.TempFile(""), "x.avi")
         Dim msgs As New List(Of String), bars As New List(Of String)
         Ui.RunProgram(Sub(m)
                           Dim capture As Action(Of String) = Sub(file)
@@ -542,7 +534,7 @@ Public Class DialogTests
 
     <Fact>
     Public Sub RecentFilesAreKeptAcrossStartsNewestFirstAndOpenWhenClicked()
-        Dim files() As String = Enumerable.Range(0, 5).Select(Function(i) TempFile(".stp")).ToArray()
+        Dim files() As String = Enumerable.Range(0, 5).Select(Function(i) Ui.TempFile(".stp")).ToArray()
         Dim key As String = UserSettings.KeyName("Recent Files")
         Dim saved As New Dictionary(Of String, Object)
         Using k As RegistryKey = Registry.CurrentUser.OpenSubKey(key)

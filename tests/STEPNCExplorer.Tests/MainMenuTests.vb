@@ -6,18 +6,10 @@ Imports STEPNCExplorer
 ''' </summary>
 Public Class MainMenuTests
 
-    Private Shared Function DataFile(ByVal name As String) As String
-        Return Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "data", name))
-    End Function
-
-    Private Shared Function TempFile(ByVal ext As String) As String
-        Return Path.Combine(Path.GetTempPath(), "menu_" & Guid.NewGuid().ToString("N") & ext)
-    End Function
-
     ''' <summary>A copy of features.stp (one workingstep "Pocket roughing") the test may change.</summary>
     Private Shared Function FeaturesCopy() As String
-        Dim file As String = TempFile(".stp")
-        System.IO.File.Copy(DataFile("features.stp"), file)
+        Dim file As String = Ui.TempFile(".stp")
+        System.IO.File.Copy(Ui.DataFile("features.stp"), file)
         Return file
     End Function
 
@@ -149,7 +141,7 @@ Public Class MainMenuTests
 
     <Fact>
     Public Sub SavingANewProjectAsksForANameAndThenSavesInPlace()
-        Dim file As String = TempFile(".stp")
+        Dim file As String = Ui.TempFile(".stp")
         Dim first, second As List(Of String)
         Dim title As String = Nothing, resaved As Boolean
         Ui.RunProgram(Sub(m)
@@ -169,7 +161,7 @@ Public Class MainMenuTests
 
     <Fact>
     Public Sub SaveAsWritesP21ForStepNamesAndXmlForOthers()
-        Dim p21 As String = TempFile(".stp"), xml As String = TempFile(".238")
+        Dim p21 As String = Ui.TempFile(".stp"), xml As String = Ui.TempFile(".238")
         Dim recent As String() = Nothing
         Ui.RunProgram(Sub(m)
                           m.OpenFile(FeaturesCopy())
@@ -187,7 +179,7 @@ Public Class MainMenuTests
 
     <Fact>
     Public Sub SaveWithStrlWritesTheCopyAndCopyStrlPutsALinkOnTheClipboard()
-        Dim file As String = FeaturesCopy(), strlFile As String = TempFile(".stp")
+        Dim file As String = FeaturesCopy(), strlFile As String = Ui.TempFile(".stp")
         Dim nameAfter As String = Nothing, link As String = Nothing
         Ui.RunProgram(Sub(m)
                           m.OpenFile(file)
@@ -231,7 +223,7 @@ Public Class MainMenuTests
                                                     Dim box As TextBox = Ui.Field(Of TextBox)(f, "lblStyle")
                                                     styles.Add(If(box.ReadOnly, box.Text, "editable"))
                                                 Else
-                                                    Ui.ChooseFile(TempFile(".nc"))(f)
+                                                    Ui.ChooseFile(Ui.TempFile(".nc"))(f)
                                                 End If
                                             End Sub)
                           Next
@@ -246,7 +238,7 @@ Public Class MainMenuTests
                           without = EnabledItems(m, "mnu_export_other")
                           codeWithout = EnabledItems(m, "mnu_export")
                           Ui.Item(m, "mnu_file_new").PerformClick()
-                          m.ctlExplore.ImportWorkpiece(DataFile("box.stp"))
+                          m.ctlExplore.ImportWorkpiece(Ui.DataFile("box.stp"))
                           withData = EnabledItems(m, "mnu_export_other")
                           codeWith = EnabledItems(m, "mnu_export")
                       End Sub)
@@ -259,14 +251,14 @@ Public Class MainMenuTests
 
     <Fact>
     Public Sub ExportShapeItemsWriteTheWorkpieceAndTheToolShape()
-        Dim wpFile As String = TempFile(".stp"), toolFile As String = TempFile(".stp")
+        Dim wpFile As String = Ui.TempFile(".stp"), toolFile As String = Ui.TempFile(".stp")
         Ui.RunProgram(Sub(m)
                           Ui.Item(m, "mnu_file_new").PerformClick()
-                          m.ctlExplore.ImportWorkpiece(DataFile("box.stp"))
+                          m.ctlExplore.ImportWorkpiece(Ui.DataFile("box.stp"))
                           ClickChoosing(m, "mnu_export_workpiece", wpFile)
-                          ClickChoosing(m, "mnu_import_fanuc", DataFile("part.nc"))
+                          ClickChoosing(m, "mnu_import_fanuc", Ui.DataFile("part.nc"))
                           SelectFirstWorkingstep(m)
-                          ClickChoosing(m, "mnu_import_tool", DataFile("box.stp"))
+                          ClickChoosing(m, "mnu_import_tool", Ui.DataFile("box.stp"))
                           ClickChoosing(m, "mnu_export_tool", toolFile)
                       End Sub)
         For Each file As String In {wpFile, toolFile}
@@ -279,13 +271,13 @@ Public Class MainMenuTests
     <Fact>
     Public Sub OtherExportsWriteTheirFiles()
         Dim design As String = FeaturesCopy()
-        Dim status As String = TempFile(".xml"), script As String = TempFile(".xml"), cc1 As String = TempFile(".stp")
-        Dim folder As String = TempFile("")
+        Dim status As String = Ui.TempFile(".xml"), script As String = Ui.TempFile(".xml"), cc1 As String = Ui.TempFile(".stp")
+        Dim folder As String = Ui.TempFile("")
         Dim nameAfter As String = Nothing
         Directory.CreateDirectory(folder)
         Ui.RunProgram(Sub(m)
                           m.OpenFile(design)
-                          ClickChoosing(m, "mnu_import_fanuc", DataFile("part.nc"))
+                          ClickChoosing(m, "mnu_import_fanuc", Ui.DataFile("part.nc"))
                           ClickChoosing(m, "mnu_export_toolstatus", status)
                           m.ctlExplore.Data.strISO13399Dir = folder
                           Ui.WithModals(Sub() Ui.Item(m, "mnu_export_iso13399").PerformClick(), Sub(f) Ui.Press(f, "OK"))
@@ -396,7 +388,7 @@ Public Class MainMenuTests
         Dim positions As New List(Of String)
         Ui.RunProgram(Sub(m)
                           Ui.Item(m, "mnu_file_new").PerformClick()
-                          ClickChoosing(m, "mnu_import_fanuc", DataFile("part.nc"))
+                          ClickChoosing(m, "mnu_import_fanuc", Ui.DataFile("part.nc"))
                           Dim view As AxSTEPNCLib.AxGeomView = m.ctlExplore.ViewCtl
                           For Each item As String In {"mnu_sim_forward", "mnu_sim_forward", "mnu_sim_backward"}
                               Ui.Item(m, item).PerformClick()
@@ -433,7 +425,7 @@ Public Class MainMenuTests
         Dim enabled As String = Nothing
         Ui.RunProgram(Sub(m)
                           Ui.Item(m, "mnu_file_new").PerformClick()
-                          m.ctlExplore.ImportWorkpiece(DataFile("box.stp"))
+                          m.ctlExplore.ImportWorkpiece(Ui.DataFile("box.stp"))
                           enabled = String.Join(",", {"mnu_setup_placement_workpiece", "mnu_setup_placement_rawpiece", "mnu_setup_placement_fixture"} _
                                                     .Select(Function(i) Painted(Ui.Item(m, i)).Enabled))
                           shown = Ui.WithModals(Sub() Ui.Item(m, "mnu_setup_placement_workpiece").PerformClick())
@@ -468,7 +460,7 @@ Public Class MainMenuTests
 
     <Fact>
     Public Sub SetupSheetShowsAndSaves()
-        Dim file As String = TempFile(".txt")
+        Dim file As String = Ui.TempFile(".txt")
         Dim caption As String = Nothing, sheet As String = Nothing
         Ui.RunProgram(Sub(m)
                           m.OpenFile(FeaturesCopy())

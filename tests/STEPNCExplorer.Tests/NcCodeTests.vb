@@ -9,14 +9,6 @@ Imports STEPNCExplorer
 ''' </summary>
 Public Class NcCodeTests
 
-    Private Shared Function DataFile(ByVal name As String) As String
-        Return Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "data", name))
-    End Function
-
-    Private Shared Function TempFile(ByVal ext As String) As String
-        Return Path.Combine(Path.GetTempPath(), "nc_" & Guid.NewGuid().ToString("N") & ext)
-    End Function
-
     ''' <summary>Clicks the menu item and chooses the file in the dialog it opens.</summary>
     Private Shared Sub Choose(ByVal m As Main, ByVal item As String, ByVal file As String)
         Ui.WithModals(Sub() Ui.Item(m, item).PerformClick(), Ui.ChooseFile(file))
@@ -25,7 +17,7 @@ Public Class NcCodeTests
     ''' <summary>A new project holding part.nc imported as Fanuc code.</summary>
     Private Shared Sub NewWithFanuc(ByVal m As Main)
         Ui.Item(m, "mnu_file_new").PerformClick()
-        Choose(m, "mnu_import_fanuc", DataFile("part.nc"))
+        Choose(m, "mnu_import_fanuc", Ui.DataFile("part.nc"))
     End Sub
 
     ''' <summary>What a message box says, or the caption of another window.</summary>
@@ -132,7 +124,7 @@ Public Class NcCodeTests
         Dim outline As String = Nothing, counts As String = Nothing
         Ui.RunProgram(Sub(m)
                           NewWithFanuc(m)
-                          Choose(m, "mnu_import_catia", DataFile("part.apt"))
+                          Choose(m, "mnu_import_catia", Ui.DataFile("part.apt"))
                           outline = WorkplanTreeTests.Outline(WorkplanTreeTests.Nodes(m))
                           counts = Steps(m)
                       End Sub)
@@ -144,7 +136,7 @@ Public Class NcCodeTests
 
     <Fact>
     Public Sub ScriptImportBuildsItsStructureAndTheExportedScriptBuildsItAgain()
-        Dim script As String = TempFile(".xml"), exported As String = TempFile(".xml")
+        Dim script As String = Ui.TempFile(".xml"), exported As String = Ui.TempFile(".xml")
         IO.File.WriteAllText(script, "<script design=''><tool number='4' identifier='DRILL 6MM'/>" &
                              "<workplan name='Holes'><workingstep name='Spot drill' tool='4'/><function type='DISPLAY_MESSAGE' text='Check the clamps'/></workplan>" &
                              "<workingstep name='Deburr' tool='4'/></script>")
@@ -171,7 +163,7 @@ Public Class NcCodeTests
 
     <Fact>
     Public Sub CodeIsWrittenForFanucSiemensAndHeidenhainWithTheDialogsOptions()
-        Dim fanuc As String = TempFile(".fanuc"), siemens As String = TempFile(".mpf"), heidenhain As String = TempFile(".i")
+        Dim fanuc As String = Ui.TempFile(".fanuc"), siemens As String = Ui.TempFile(".mpf"), heidenhain As String = Ui.TempFile(".i")
         Ui.RunProgram(Sub(m)
                           NewWithFanuc(m)
                           Export(m, "mnu_code_fanuc", fanuc, Options(1, 2, 2, True, 2, True))
@@ -203,10 +195,10 @@ Public Class NcCodeTests
 
     <Fact>
     Public Sub DisabledExecutablesAreLeftOutOfTheCode()
-        Dim file As String = TempFile(".fanuc")
+        Dim file As String = Ui.TempFile(".fanuc")
         Ui.RunProgram(Sub(m)
                           NewWithFanuc(m)
-                          Choose(m, "mnu_import_catia", DataFile("part.apt"))
+                          Choose(m, "mnu_import_catia", Ui.DataFile("part.apt"))
                           Dim main As TreeNode = WorkplanTreeTests.Nodes(m).Nodes(0).Nodes(0)
                           Ui.Item(WorkplanTreeTests.Tree(m), "tb_enable").PerformClick()
                           main.Nodes(0).Nodes(0).Checked = False
@@ -223,7 +215,7 @@ Public Class NcCodeTests
 
     <Fact>
     Public Sub CustomStyleLeftEmptyOrUnknownIsRefusedWithAMessageAndATypedOneIsUsed()
-        Dim empty As String = TempFile(".txt"), unknown As String = TempFile(".txt"), typed As String = TempFile(".txt")
+        Dim empty As String = Ui.TempFile(".txt"), unknown As String = Ui.TempFile(".txt"), typed As String = Ui.TempFile(".txt")
         Dim said As New List(Of String)
         Ui.RunProgram(Sub(m)
                           NewWithFanuc(m)
@@ -249,7 +241,7 @@ Public Class NcCodeTests
                           NewWithFanuc(m)
                           Ui.WithModals(Sub() Ui.Item(m, "mnu_code_fanuc").PerformClick(),
                                         Sub(f)
-                                            If f.Text = "Export Code As" Then Ui.ChooseFile(TempFile(".fanuc"))(f)
+                                            If f.Text = "Export Code As" Then Ui.ChooseFile(Ui.TempFile(".fanuc"))(f)
                                             If Not TypeOf f Is DlgExportCode Then Return
                                             Inner(Sub() Ui.Press(f, "Tool Settings"),
                                                   Sub(g)
@@ -269,7 +261,7 @@ Public Class NcCodeTests
 
     <Fact>
     Public Sub ProbeFileButtonChoosesTheResultsTheExportReads()
-        Dim design As String = TempFile(".stp"), results As String = TempFile(".prb"), file As String = TempFile(".dmi")
+        Dim design As String = Ui.TempFile(".stp"), results As String = Ui.TempFile(".prb"), file As String = Ui.TempFile(".dmi")
         IO.File.WriteAllText(design, "ISO-10303-21;" & vbLf & "HEADER;" & vbLf & "FILE_DESCRIPTION((''),'2;1');" & vbLf &
                              "FILE_NAME('probed.stp','',(''),(''),'','','');" & vbLf & "FILE_SCHEMA(('STEPNC_STAND_IN'));" & vbLf & "ENDSEC;" & vbLf & "DATA;" & vbLf &
                              "#1=PROJECT((#2),('name','probed'),('units','inch'));" & vbLf & "#2=WORKPLAN((#3,#4),('name','Main Workplan'));" & vbLf &
@@ -299,13 +291,13 @@ Public Class NcCodeTests
 
     <Fact>
     Public Sub WorkingstepToolpathsAreReplacedFromMax5AndCc1Files()
-        Dim cc1 As String = TempFile(".stp")
+        Dim cc1 As String = Ui.TempFile(".stp")
         Dim counts As New List(Of String), feeds As New List(Of Double)
         Ui.RunProgram(Sub(m)
                           NewWithFanuc(m)
                           Choose(m, "mnu_export_ap238cc1", cc1)
                           Dim rough As Func(Of TreeNode) = Function() WorkplanTreeTests.Nodes(m).Nodes(0).Nodes(0).Nodes(0).Nodes(0)
-                          For Each r As Tuple(Of String, String) In {Tuple.Create("pop_replace_max5", DataFile("part.apt")), Tuple.Create("pop_replace_paths", cc1)}
+                          For Each r As Tuple(Of String, String) In {Tuple.Create("pop_replace_max5", Ui.DataFile("part.apt")), Tuple.Create("pop_replace_paths", cc1)}
                               Popup(m, rough(), r.Item1, Ui.ChooseFile(r.Item2))
                               counts.Add(Steps(m))
                               Dim find As STEPNCLib.Finder = m.ctlExplore.Data.oFind
@@ -323,7 +315,7 @@ Public Class NcCodeTests
 
     <Fact>
     Public Sub CrossSectionDataShowsForTheWorkingstepAlongItsPoints()
-        Dim csect As String = TempFile(".txt")
+        Dim csect As String = Ui.TempFile(".txt")
         IO.File.WriteAllText(csect, "sec1 0.1 0.2 0.3 0.4 0.5 0.6 0.7" & vbLf & "sec2 1.1 1.2 1.3 1.4 1.5 1.6 1.7" & vbLf)
         Dim shown As New List(Of String)
         Dim selected As String = Nothing

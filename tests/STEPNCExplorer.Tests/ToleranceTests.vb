@@ -7,14 +7,6 @@ Imports STEPNCExplorer
 ''' </summary>
 Public Class ToleranceTests
 
-    Private Shared Function Data(ByVal name As String) As String
-        Return Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "data", name))
-    End Function
-
-    Private Shared Function Temp(ByVal ext As String) As String
-        Return Path.Combine(Path.GetTempPath(), "tol_" & Guid.NewGuid().ToString("N") & ext)
-    End Function
-
     ''' <summary>The tiles the view paints, one a face on show.</summary>
     Private Shared Function Tiles(ByVal m As Main) As List(Of STEPNCLib.StandIn.GeomViewClass.Tile)
         Dim v As AxSTEPNCLib.AxGeomView = m.ctlExplore.ViewCtl
@@ -97,13 +89,13 @@ Public Class ToleranceTests
     Private Shared Sub NewBox(ByVal m As Main)
         Ui.Item(m, "mnu_dflt_unit_inch").PerformClick()
         Ui.Item(m, "mnu_file_new").PerformClick()
-        Ui.WithModals(Sub() Ui.Item(m, "mnu_import_workpiece").PerformClick(), Ui.ChooseFile(Data("box.stp")))
+        Ui.WithModals(Sub() Ui.Item(m, "mnu_import_workpiece").PerformClick(), Ui.ChooseFile(Ui.DataFile("box.stp")))
     End Sub
 
     ''' <summary>features.stp with box.stp imported, the project selected so that the box shows.</summary>
     Private Shared Sub FeaturesWithBox(ByVal m As Main)
-        m.OpenFile(Data("features.stp"))
-        Ui.WithModals(Sub() Ui.Item(m, "mnu_import_workpiece").PerformClick(), Ui.ChooseFile(Data("box.stp")))
+        m.OpenFile(Ui.DataFile("features.stp"))
+        Ui.WithModals(Sub() Ui.Item(m, "mnu_import_workpiece").PerformClick(), Ui.ChooseFile(Ui.DataFile("box.stp")))
         WorkplanTreeTests.Nodes(m).SelectedNode = WorkplanTreeTests.Nodes(m).Nodes(0)
     End Sub
 
@@ -152,7 +144,7 @@ Public Class ToleranceTests
 
     <Fact>
     Public Sub DatumAndToleranceOnPickedFacesAreListedGradedSavedAndReopened()
-        Dim file As String = Temp(".stp")
+        Dim file As String = Ui.TempFile(".stp")
         Dim made, before, edited, reopened As String
         Dim colors As New List(Of Integer)
         Ui.RunProgram(Sub(m)
@@ -406,7 +398,7 @@ Public Class ToleranceTests
     Public Sub FeatureListDoubleClickShowsTheFeature()
         Dim title As String = Nothing, grid As String = Nothing
         Ui.RunProgram(Sub(m)
-                          m.OpenFile(Data("features.stp"))
+                          m.OpenFile(Ui.DataFile("features.stp"))
                           ShowTab(m, "tabsMain", "tabFeature")
                           Dim tv As TreeView = WorkplanTreeTests.Nodes(m)
                           tv.SelectedNode = tv.Nodes(0).Nodes(0).Nodes(0)
@@ -482,7 +474,7 @@ Public Class ToleranceTests
 
     <Fact>
     Public Sub ProbeInitialDataAndResultsAreExportedAndImported()
-        Dim initial As String = Temp(".csv"), results As String = Temp(".csv"), exported As String = Temp(".dat")
+        Dim initial As String = Ui.TempFile(".csv"), results As String = Ui.TempFile(".csv"), exported As String = Ui.TempFile(".dat")
         Dim id As Integer, row As String = Nothing, grade As Color, f As List(Of Integer) = Nothing
         Ui.RunProgram(Sub(m)
                           NewBox(m)

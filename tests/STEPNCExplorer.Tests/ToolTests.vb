@@ -8,14 +8,6 @@ Imports STEPNCExplorer
 ''' </summary>
 Public Class ToolTests
 
-    Private Shared Function DataFile(ByVal name As String) As String
-        Return Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "data", name))
-    End Function
-
-    Private Shared Function TempName(ByVal ext As String) As String
-        Return Path.Combine(Path.GetTempPath(), "tool_" & Guid.NewGuid().ToString("N") & ext)
-    End Function
-
     Private Shared Function Tree(ByVal m As Main) As CtlToolTree
         Return Ui.Field(Of CtlToolTree)(m.ctlExplore, "treeToolProp")
     End Function
@@ -27,7 +19,7 @@ Public Class ToolTests
     ''' <summary>A new project with part.nc imported through Import > Fanuc, showing the tool tab.</summary>
     Private Shared Sub ImportPart(ByVal m As Main, Optional ByVal showTools As Boolean = True)
         Ui.Item(m, "mnu_file_new").PerformClick()
-        Ui.WithModals(Sub() Ui.Item(m, "mnu_import_fanuc").PerformClick(), Ui.ChooseFile(DataFile("part.nc")))
+        Ui.WithModals(Sub() Ui.Item(m, "mnu_import_fanuc").PerformClick(), Ui.ChooseFile(Ui.DataFile("part.nc")))
         If showTools Then ShowToolTab(m)
     End Sub
 
@@ -109,7 +101,7 @@ Public Class ToolTests
 
     <Fact>
     Public Sub ToolPropertiesEditedInTheTreeReadBackAfterSaveAndReopen()
-        Dim file As String = TempName(".stp")
+        Dim file As String = Ui.TempFile(".stp")
         Dim before As String() = Nothing, after As String() = Nothing
         Ui.RunProgram(Sub(m)
                           ImportPart(m)
@@ -174,7 +166,7 @@ Public Class ToolTests
     Public Sub ResetToolPropertiesAndApplyToolAdvice()
         Dim shown As New List(Of String)
         Ui.RunProgram(Sub(m)
-                          m.OpenFile(DataFile("tools.stp"))
+                          m.OpenFile(Ui.DataFile("tools.stp"))
                           ShowToolTab(m)
                           Dim diameter As Func(Of String) = Function() Prop(Nodes(m).Nodes(0), "PROP-DIAMETER").Text
                           shown.Add(diameter())
@@ -188,7 +180,7 @@ Public Class ToolTests
 
     <Fact>
     Public Sub ImportsIso13399ToolDataFromAFolder()
-        Dim dir As String = TempName("")
+        Dim dir As String = Ui.TempFile("")
         Directory.CreateDirectory(dir)
         System.IO.File.WriteAllLines(Path.Combine(dir, "t1.txt"), {"number=1", "diameter=0.5", "flute_count=4", "grade=P25"})
         Dim shown As String() = Nothing

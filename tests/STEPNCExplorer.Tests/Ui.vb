@@ -103,6 +103,16 @@ Public Module Ui
                End Sub
     End Function
 
+    ''' <summary>A file of the tests' data folder.</summary>
+    Public Function DataFile(ByVal name As String) As String
+        Return Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "data", name))
+    End Function
+
+    ''' <summary>A new file name with the extension in the temporary folder.</summary>
+    Public Function TempFile(ByVal ext As String) As String
+        Return Path.Combine(Path.GetTempPath(), "test_" & Guid.NewGuid().ToString("N") & ext)
+    End Function
+
     ''' <summary>Clicks the button of a modal window whose text, without its mnemonic, is text.</summary>
     Public Function Press(ByVal f As Control, ByVal text As String) As Boolean
         For Each c As Control In f.Controls

@@ -9,17 +9,9 @@ Public Class WorkpieceViewTests
 
 #Region "Helpers"
 
-    Private Shared Function Data(ByVal name As String) As String
-        Return Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "data", name))
-    End Function
-
-    Private Shared Function TempFile(ByVal ext As String) As String
-        Return Path.Combine(Path.GetTempPath(), "wpview_" & Guid.NewGuid().ToString("N") & ext)
-    End Function
-
     ''' <summary>Clicks a menu item of Main that opens a file dialog and chooses the data file.</summary>
     Private Shared Sub Import(ByVal m As Main, ByVal item As String, ByVal file As String)
-        Ui.WithModals(Sub() Ui.Item(m, item).PerformClick(), Ui.ChooseFile(Data(file)))
+        Ui.WithModals(Sub() Ui.Item(m, item).PerformClick(), Ui.ChooseFile(Ui.DataFile(file)))
     End Sub
 
     ''' <summary>A new project with box.stp imported through Import > Workpiece.</summary>
@@ -223,7 +215,7 @@ Public Class WorkpieceViewTests
 
     <Fact>
     Public Sub ShapeExportsFromThePartTreePopupAndTheExportMenu()
-        Dim fromTree As String = TempFile(".stp"), fromMenu As String = TempFile(".stp")
+        Dim fromTree As String = Ui.TempFile(".stp"), fromMenu As String = Ui.TempFile(".stp")
         Ui.RunProgram(Sub(m)
                           ImportBox(m)
                           Dim tree As CtlPartTree = PartPopup(m, PartNodes(m).Nodes(0))
@@ -231,8 +223,8 @@ Public Class WorkpieceViewTests
                           Ui.Field(Of ContextMenuStrip)(tree, "mnu_pop").Close()
                           Ui.WithModals(Sub() Ui.Item(m, "mnu_export_workpiece").PerformClick(), Ui.ChooseFile(fromMenu))
                       End Sub)
-        Assert.Equal(System.IO.File.ReadAllText(Data("box.stp")), System.IO.File.ReadAllText(fromTree))
-        Assert.Equal(System.IO.File.ReadAllText(Data("box.stp")), System.IO.File.ReadAllText(fromMenu))
+        Assert.Equal(System.IO.File.ReadAllText(Ui.DataFile("box.stp")), System.IO.File.ReadAllText(fromTree))
+        Assert.Equal(System.IO.File.ReadAllText(Ui.DataFile("box.stp")), System.IO.File.ReadAllText(fromMenu))
     End Sub
 
     <Fact>

@@ -189,7 +189,7 @@ Public Class WorkplanTreeTests
         Ui.RunProgram(Sub(m)
                           Dim data As StpData = m.ctlExplore.Data
                           Ui.Item(m, "mnu_file_new").PerformClick()
-                          Ui.WithModals(Sub() Ui.Item(m, "mnu_import_fanuc").PerformClick(), Ui.ChooseFile(DataPath("part.nc")))
+                          Ui.WithModals(Sub() Ui.Item(m, "mnu_import_fanuc").PerformClick(), Ui.ChooseFile(Ui.DataFile("part.nc")))
                           Dim rough As TreeNode = Nodes(m).Nodes(0).Nodes(0).Nodes(0).Nodes(0)
                           data.oProcess.SetToolDiameter(data.oFind.GetWorkingstepTool(Ui.Id(rough)), 0.75)
                           m.ctlExplore.SaveAs(source)
@@ -228,7 +228,7 @@ Public Class WorkplanTreeTests
     <Fact>
     Public Sub Ap224FileOpensWithAWorkingstepForEachFeatureAndIsKeptAs238()
         Dim file As String = Path.Combine(Path.GetTempPath(), "part_" & Guid.NewGuid().ToString("N") & ".224")
-        System.IO.File.Copy(DataPath("features.stp"), file)
+        System.IO.File.Copy(Ui.DataFile("features.stp"), file)
         Dim outline As String = Nothing, name As String = Nothing
         Ui.RunProgram(Sub(m)
                           Ui.WithModals(Sub() Ui.Item(m, "mnu_file_open").PerformClick(), Ui.ChooseFile(file))
@@ -239,9 +239,5 @@ Public Class WorkplanTreeTests
         Assert.Equal(file.Substring(0, file.Length - 3) & "238", name)
         Assert.True(System.IO.File.Exists(name))
     End Sub
-
-    Friend Shared Function DataPath(ByVal name As String) As String
-        Return Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "data", name))
-    End Function
 
 End Class
