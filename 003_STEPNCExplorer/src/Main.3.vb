@@ -39,11 +39,7 @@ Partial Public Class Main
     End Sub
 
     Public Sub DoTitle(ByVal strName As String)
-        If strName = "" Then
-            Me.Text = My.Application.Info.Title
-        Else
-            Me.Text = strName & " - " & My.Application.Info.Title
-        End If
+        Me.Text = strName & " - " & My.Application.Info.Title
     End Sub
 
     ''' <summary>
