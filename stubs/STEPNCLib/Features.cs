@@ -20,6 +20,7 @@
 //            "first_radius", "second_radius"); the U profile: "width", "first_radius",
 //            "first_angle", "second_radius", "second_angle"
 //     steps: "profile_angle", "profile_radius", "tilt_angle"
+//     general patterns: "locations" "x y z;x y z;..." (the base feature locations)
 // A feature holds its own profile and bottom, so the profile, bottom and hole ids it gives out are
 // its own id.
 using System.Collections.Generic;
@@ -343,5 +344,22 @@ namespace STEPNCLib.StandIn
         }
         public int GetToleranceAndToolFaceCount(int tol_id, int tool_id) { return TolToolFaces(tol_id, tool_id).Count; }
         public int GetToleranceAndToolFaceNext(int tol_id, int tool_id, int index) { return Callouts.Next(TolToolFaces(tol_id, tool_id), index); }
+    }
+
+    public partial class FinderClass
+    {
+        private static string[] Locations(int id)
+        {
+            var f = Features.Of(id);
+            return (f == null ? "" : f.Get("locations")).Split(new[] { ';' }, System.StringSplitOptions.RemoveEmptyEntries);
+        }
+        public int GetDrillPointCount(int ws_id) { return Locations(ws_id).Length; }
+        public void GetDrillPoint(int ws_id, int index, out double x, out double y, out double z)
+        {
+            var l = Locations(ws_id);
+            var p = (index >= 0 && index < l.Length ? l[index] : "").Split(new[] { ' ' }, System.StringSplitOptions.RemoveEmptyEntries)
+                .Select(v => double.Parse(v, System.Globalization.CultureInfo.InvariantCulture)).Concat(Enumerable.Repeat(0.0, 3)).ToArray();
+            x = p[0]; y = p[1]; z = p[2];
+        }
     }
 }

@@ -27,8 +27,6 @@ namespace STEPNCLib.StandIn
         public string GetWorkingstepName2(int ws_id) { throw new NotSupportedException(); }
         public int GetToolUsingNumber(string id) { throw new NotSupportedException(); }
         public int GetToolUsingIdentifier(string identifier) { throw new NotSupportedException(); }
-        public int GetDrillPointCount(int ws_id) { throw new NotSupportedException(); }
-        public void GetDrillPoint(int ws_id, int index, out double x, out double y, out double z) { throw new NotSupportedException(); }
         public string GetProcessCoolant(int ws_id) { throw new NotSupportedException(); }
         public string GetRawpieceUnits() { throw new NotSupportedException(); }
         public int GetFeatureProfileSegmentCount(int profile_id) { throw new NotSupportedException(); }
