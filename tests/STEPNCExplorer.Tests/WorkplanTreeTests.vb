@@ -67,7 +67,7 @@ Public Class WorkplanTreeTests
     <Fact>
     Public Sub NewProjectGetsWorkplanWorkingstepsAndFunctionInTheTree()
         Dim outline As String = Nothing
-        Dim plan, last As String
+        Dim plan As String = Nothing, last As String = Nothing
         Ui.RunProgram(Sub(m)
                           BuildProject(m)
                           outline = WorkplanTreeTests.Outline(Nodes(m))
