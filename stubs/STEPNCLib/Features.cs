@@ -357,8 +357,7 @@ namespace STEPNCLib.StandIn
         public void GetDrillPoint(int ws_id, int index, out double x, out double y, out double z)
         {
             var l = Locations(ws_id);
-            var p = (index >= 0 && index < l.Length ? l[index] : "").Split(new[] { ' ' }, System.StringSplitOptions.RemoveEmptyEntries)
-                .Select(v => double.Parse(v, System.Globalization.CultureInfo.InvariantCulture)).Concat(Enumerable.Repeat(0.0, 3)).ToArray();
+            var p = Entity.ParseNumbers(index >= 0 && index < l.Length ? l[index] : "", 3);
             x = p[0]; y = p[1]; z = p[2];
         }
     }

@@ -45,6 +45,19 @@ namespace STEPNCLib.StandIn
 
         public bool Has(string name) { return Values.ContainsKey(name); }
 
+        /// <summary>A value that holds numbers separated by spaces, padded with zeros to count.</summary>
+        public double[] GetNumbers(string name, int count) { return ParseNumbers(Get(name), count); }
+
+        public void SetNumbers(string name, params double[] v) { Set(name, FormatNumbers(v)); }
+
+        public static double[] ParseNumbers(string s, int count)
+        {
+            return (s ?? "").Split(new[] { ' ' }, StringSplitOptions.RemoveEmptyEntries)
+                .Select(t => double.Parse(t, NumberStyles.Float, CultureInfo.InvariantCulture)).Concat(Enumerable.Repeat(0.0, count)).Take(count).ToArray();
+        }
+
+        public static string FormatNumbers(IEnumerable<double> v) { return string.Join(" ", v.Select(d => d.ToString("R", CultureInfo.InvariantCulture))); }
+
         public void Set(string name, object value)
         {
             if (value == null) { Values.Remove(name); return; }

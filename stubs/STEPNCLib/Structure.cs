@@ -205,7 +205,7 @@ namespace STEPNCLib.StandIn
         public void DefaultToMillimeters() { Structure.DefaultUnits = "mm"; }
         public void FirstPathStartPoint(double x, double y, double z)
         {
-            startPoint = string.Join(" ", new[] { x, y, z }.Select(v => v.ToString("R", CultureInfo.InvariantCulture)));
+            startPoint = Entity.FormatNumbers(new[] { x, y, z });
             if (Structure.Project == null) return;
             Structure.Project.Set("start_point", startPoint);
             Store.Touch();
@@ -263,14 +263,13 @@ namespace STEPNCLib.StandIn
         {
             var e = Store.Get(plan_id);
             if (e == null) return;
-            e.Set("setup", string.Join(" ", new[] { x, y, z, i, j, k, a, b, c }.Select(v => v.ToString("R", CultureInfo.InvariantCulture))));
+            e.SetNumbers("setup", x, y, z, i, j, k, a, b, c);
             Store.Touch();
         }
         public void WorkplanSetupGet(int plan_id, out double x, out double y, out double z, out double i, out double j, out double k, out double a, out double b, out double c)
         {
             var e = Store.Get(plan_id);
-            var v = (e == null ? "" : e.Get("setup")).Split(new[] { ' ' }, StringSplitOptions.RemoveEmptyEntries)
-                .Select(s => double.Parse(s, CultureInfo.InvariantCulture)).Concat(Enumerable.Repeat(0.0, 9)).ToArray();
+            var v = Entity.ParseNumbers(e == null ? "" : e.Get("setup"), 9);
             x = v[0]; y = v[1]; z = v[2]; i = v[3]; j = v[4]; k = v[5]; a = v[6]; b = v[7]; c = v[8];
         }
         public void WorkplanSetupDelete(int plan_id) { var e = Store.Get(plan_id); if (e != null) { e.Set("setup", null); Store.Touch(); } }

@@ -143,16 +143,9 @@ namespace STEPNCLib.StandIn
 
         // Times and distances ----------------------------------------------------------------
 
-        public static List<double[]> Points(Entity tp)
-        {
-            return tp.Get("points").Split(new[] { ';' }, StringSplitOptions.RemoveEmptyEntries)
-                .Select(p => p.Split(new[] { ' ' }, StringSplitOptions.RemoveEmptyEntries).Select(s => double.Parse(s, CultureInfo.InvariantCulture)).ToArray())
-                .Where(p => p.Length >= 3).ToList();
-        }
-
         public static double Length(Entity tp)
         {
-            var pts = Points(tp);
+            var pts = StandIn.Toolpaths.Points(tp);
             double len = 0;
             for (int i = 1; i < pts.Count; i++)
                 len += Math.Sqrt(Math.Pow(pts[i][0] - pts[i - 1][0], 2) + Math.Pow(pts[i][1] - pts[i - 1][1], 2) + Math.Pow(pts[i][2] - pts[i - 1][2], 2));

@@ -43,13 +43,9 @@ namespace STEPNCLib.StandIn
 
         public static string Join(IEnumerable<int> ids) { return string.Join(" ", ids.Select(i => i.ToString(CultureInfo.InvariantCulture))); }
 
-        public static double[] Vector(Entity e, string name, int n)
-        {
-            return (e == null ? "" : e.Get(name)).Split(new[] { ' ' }, StringSplitOptions.RemoveEmptyEntries)
-                .Select(s => double.Parse(s, CultureInfo.InvariantCulture)).Concat(Enumerable.Repeat(0.0, n)).Take(n).ToArray();
-        }
+        public static double[] Vector(Entity e, string name, int n) { return Entity.ParseNumbers(e == null ? "" : e.Get(name), n); }
 
-        public static string Vector(params double[] v) { return string.Join(" ", v.Select(d => d.ToString("R", CultureInfo.InvariantCulture))); }
+        public static string Vector(params double[] v) { return Entity.FormatNumbers(v); }
 
         public static IEnumerable<Entity> All(string type) { return Store.Design == null ? Enumerable.Empty<Entity>() : Store.Design.OfType(type); }
 

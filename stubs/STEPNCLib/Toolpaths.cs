@@ -45,14 +45,12 @@ namespace STEPNCLib.StandIn
         public static List<double[]> Points(Entity path)
         {
             return path.Get("points").Split(new[] { ';' }, StringSplitOptions.RemoveEmptyEntries)
-                .Select(p => p.Split(new[] { ' ' }, StringSplitOptions.RemoveEmptyEntries)
-                    .Select(s => double.Parse(s, CultureInfo.InvariantCulture)).ToArray())
-                .Where(p => p.Length == 3).ToList();
+                .Select(p => Entity.ParseNumbers(p, 3)).ToList();
         }
 
         public static string Format(double[] p)
         {
-            return string.Join(" ", p.Select(v => v.ToString("R", CultureInfo.InvariantCulture)));
+            return Entity.FormatNumbers(p);
         }
 
         public static bool IsRapid(Entity path) { return path.Get("rapid") == "1"; }

@@ -280,30 +280,21 @@ namespace STEPNCLib.StandIn
 
         // Tool -------------------------------------------------------------------------------
 
-        private static IEnumerable<Vec> Points(Entity toolpath)
-        {
-            foreach (var s in toolpath.Get("points").Split(new[] { ';' }, StringSplitOptions.RemoveEmptyEntries))
-            {
-                var v = Workpieces.Numbers(s, 3);
-                yield return new Vec(v[0], v[1], v[2]);
-            }
-        }
+        private static IEnumerable<Vec> Points(Entity toolpath) { return Toolpaths.Points(toolpath).Select(v => new Vec(v[0], v[1], v[2])); }
 
         /// <summary>Reads the points of the active workingstep's toolpaths again and keeps t within them.</summary>
         private void LoadPath()
         {
             path = new List<PathPoint>();
-            var ws = Store.Get(workingstep);
-            if (ws != null)
-                foreach (var tp in ws.Children.Select(Store.Get).Where(e => e != null && e.Type == "TOOLPATH"))
-                {
-                    var pts = Points(tp).ToList();
-                    int start = path.Count;
-                    // A toolpath begins where the one before it ended: that point is not repeated,
-                    // so that every step moves the tool.
-                    if (pts.Count > 0 && start > 0 && (pts[0] - path[start - 1].P).IsZero) { pts.RemoveAt(0); start--; }
-                    path.AddRange(pts.Select(p => new PathPoint { Toolpath = tp.Id, Start = start, P = p }));
-                }
+            foreach (var tp in Toolpaths.Of(workingstep))
+            {
+                var pts = Points(tp).ToList();
+                int start = path.Count;
+                // A toolpath begins where the one before it ended: that point is not repeated,
+                // so that every step moves the tool.
+                if (pts.Count > 0 && start > 0 && (pts[0] - path[start - 1].P).IsZero) { pts.RemoveAt(0); start--; }
+                path.AddRange(pts.Select(p => new PathPoint { Toolpath = tp.Id, Start = start, P = p }));
+            }
             MoveTo(t, false);
         }
 

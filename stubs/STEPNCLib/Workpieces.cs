@@ -52,7 +52,7 @@ namespace STEPNCLib.StandIn
         /// <summary>The frame of "x y z i j k a b c" (location, z axis, x axis); missing axes default.</summary>
         public static Frame Parse(string s)
         {
-            var v = Workpieces.Numbers(s, 9);
+            var v = Entity.ParseNumbers(s, 9);
             var z = new Vec(v[3], v[4], v[5]).Unit;
             if (z.IsZero) z = new Vec(0, 0, 1);
             var x = new Vec(v[6], v[7], v[8]);
@@ -63,7 +63,7 @@ namespace STEPNCLib.StandIn
 
         public override string ToString()
         {
-            return string.Join(" ", new[] { O.X, O.Y, O.Z, Z.X, Z.Y, Z.Z, X.X, X.Y, X.Z }.Select(d => d.ToString("R", CultureInfo.InvariantCulture)));
+            return Entity.FormatNumbers(new[] { O.X, O.Y, O.Z, Z.X, Z.Y, Z.Z, X.X, X.Y, X.Z });
         }
 
         public Vec Point(Vec p) { return O + Dir(p); }
@@ -82,13 +82,6 @@ namespace STEPNCLib.StandIn
     {
         public static readonly string[] Roles = { "tobe", "asis", "removal", "fixture" };
 
-        public static double[] Numbers(string s, int count)
-        {
-            return (s ?? "").Split(new[] { ' ' }, StringSplitOptions.RemoveEmptyEntries)
-                .Select(t => double.Parse(t, NumberStyles.Float, CultureInfo.InvariantCulture)).Concat(Enumerable.Repeat(0.0, count)).Take(count).ToArray();
-        }
-
-        private static string Join(params double[] v) { return string.Join(" ", v.Select(d => d.ToString("R", CultureInfo.InvariantCulture))); }
 
         public static IEnumerable<Entity> All { get { return Store.Design == null ? Enumerable.Empty<Entity>() : Store.Design.OfType("WORKPIECE"); } }
 
@@ -117,7 +110,7 @@ namespace STEPNCLib.StandIn
             shape.Set("file", Path.GetFullPath(file));
             var points = inst.Values.Where(i => i.Type == "CARTESIAN_POINT").Select(i => Coordinates(i)).Where(p => p != null).ToList();
             if (points.Count > 0)
-                shape.Set("box", Join(points.Min(p => p[0]), points.Min(p => p[1]), points.Min(p => p[2]), points.Max(p => p[0]), points.Max(p => p[1]), points.Max(p => p[2])));
+                shape.SetNumbers("box", points.Min(p => p[0]), points.Min(p => p[1]), points.Min(p => p[2]), points.Max(p => p[0]), points.Max(p => p[1]), points.Max(p => p[2]));
             foreach (var i in inst.Values.Where(i => i.Type == "ADVANCED_FACE"))
             {
                 var f = d.Add("ADVANCED_FACE");
@@ -131,7 +124,7 @@ namespace STEPNCLib.StandIn
                     var dir = axis.Args.Count > 2 ? Coordinates(Target(inst, axis.Args[2], "DIRECTION")) : null;
                     var n = dir == null ? new Vec(0, 0, 1) : new Vec(dir[0], dir[1], dir[2]).Unit;
                     if (i.Args.Count > 3 && (i.Args[3] as string) == ".F.") n = n * -1;
-                    f.Set("plane", Join(loc[0], loc[1], loc[2], n.X, n.Y, n.Z));
+                    f.SetNumbers("plane", loc[0], loc[1], loc[2], n.X, n.Y, n.Z);
                 }
                 shape.Children.Add(f.Id);
             }
@@ -183,7 +176,7 @@ namespace STEPNCLib.StandIn
         {
             x = y = z = length = width = height = 0;
             var wp = Get(wp_id);
-            var boxes = wp == null ? new List<double[]>() : wp.Children.Select(Store.Get).Where(s => s != null && s.Has("box")).Select(s => Numbers(s.Get("box"), 6)).ToList();
+            var boxes = wp == null ? new List<double[]>() : wp.Children.Select(Store.Get).Where(s => s != null && s.Has("box")).Select(s => s.GetNumbers("box", 6)).ToList();
             if (boxes.Count == 0) return 0;
             x = boxes.Min(b => b[0]); y = boxes.Min(b => b[1]); z = boxes.Min(b => b[2]);
             length = boxes.Max(b => b[3]) - x; width = boxes.Max(b => b[4]) - y; height = boxes.Max(b => b[5]) - z;
@@ -206,7 +199,7 @@ namespace STEPNCLib.StandIn
             point = normal = new Vec();
             var f = Store.Get(face_id);
             if (f == null || f.Type != "ADVANCED_FACE" || !f.Has("plane")) return false;
-            var v = Numbers(f.Get("plane"), 6);
+            var v = f.GetNumbers("plane", 6);
             var p = Placement(WorkpieceOfFace(face_id));
             point = p.Point(new Vec(v[0], v[1], v[2]));
             normal = p.Dir(new Vec(v[3], v[4], v[5])).Unit;
@@ -304,7 +297,7 @@ namespace STEPNCLib.StandIn
         public void GetWorkpiecePlacement(int wp_id, out double x, out double y, out double z, out double i, out double j, out double k, out double a, out double b, out double c)
         {
             var wp = Workpieces.Get(wp_id);
-            var v = Workpieces.Numbers(wp == null ? "" : wp.Get("placement"), 9);
+            var v = Entity.ParseNumbers(wp == null ? "" : wp.Get("placement"), 9);
             x = v[0]; y = v[1]; z = v[2]; i = v[3]; j = v[4]; k = v[5]; a = v[6]; b = v[7]; c = v[8];
         }
 
@@ -312,7 +305,7 @@ namespace STEPNCLib.StandIn
         {
             var wp = Workpieces.Get(wp_id);
             if (wp == null) return;
-            wp.Set("placement", string.Join(" ", new[] { x, y, z, i, j, k, a, b, c }.Select(v => v.ToString("R", CultureInfo.InvariantCulture))));
+            wp.SetNumbers("placement", x, y, z, i, j, k, a, b, c);
             Store.Touch();
         }
 
