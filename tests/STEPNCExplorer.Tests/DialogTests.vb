@@ -35,16 +35,6 @@ Public Class DialogTests
             .Invoke(Nodes(m), New Object() {New MouseEventArgs(button, 1, node.Bounds.X + 2, node.Bounds.Y + 2, 0)})
     End Sub
 
-    ''' <summary>Right-clicks the node and clicks the pop-up item, answering the dialogs it opens.</summary>
-    Private Shared Sub Popup(ByVal m As Main, ByVal node As TreeNode, ByVal item As String, ByVal answer As Action(Of Form))
-        Mouse(m, node, "OnMouseDown", MouseButtons.Right)
-        Try
-            Ui.WithModals(Sub() Ui.Item(Tree(m), item).PerformClick(), answer)
-        Finally
-            Ui.Field(Of ContextMenuStrip)(Tree(m), "mnu_pop").Close()
-        End Try
-    End Sub
-
     ''' <summary>The tip the tree shows when the mouse rests on the node.</summary>
     Private Shared Function Tip(ByVal m As Main, ByVal node As TreeNode) As String
         Mouse(m, node, "OnMouseMove", MouseButtons.None)
@@ -173,7 +163,7 @@ Public Class DialogTests
                                             End Sub)
                               savedX = UserSettings.QueryString("Start Point", "X")
                               Dim ws As TreeNode = FirstStep(m)
-                              Popup(m, ws, "pop_optimize_feeds", Sub(f)
+                              WorkplanTreeTests.Popup(m, ws, "pop_optimize_feeds", Sub(f)
                                                                      Box(f, "txtOverride").Text = "0"
                                                                      stillOpen.Add(refuse(f, Sub() Ui.Press(f, "OK")))
                                                                  End Sub)
@@ -211,14 +201,14 @@ Public Class DialogTests
                           NewWithToolpaths(m)
                           Dim ws As TreeNode = FirstStep(m)
                           tipBefore = Tip(m, ws)
-                          Popup(m, ws, "pop_edit_strl", Sub(f)
+                          WorkplanTreeTests.Popup(m, ws, "pop_edit_strl", Sub(f)
                                                             Box(f, "txtSTRL").Text = link
                                                             Ui.Press(f, "OK")
                                                         End Sub)
                           tipAfter = Tip(m, ws)
                           Mouse(m, ws, "OnMouseDown", MouseButtons.Right)
                           follow = Ui.Item(Tree(m), "pop_follow_strl").Available
-                          Popup(m, ws, "pop_edit_strl", Sub(f) shown = Ui.Field(Of Label)(f, "lblExec").Text & "|" & Box(f, "txtSTRL").Text)
+                          WorkplanTreeTests.Popup(m, ws, "pop_edit_strl", Sub(f) shown = Ui.Field(Of Label)(f, "lblExec").Text & "|" & Box(f, "txtSTRL").Text)
                       End Sub)
         Assert.DoesNotContain("STRL:", tipBefore)
         Assert.EndsWith(vbCrLf & link, tipAfter)
@@ -233,12 +223,12 @@ Public Class DialogTests
         Ui.RunProgram(Sub(m)
                           NewWithToolpaths(m)
                           Dim ws As TreeNode = FirstStep(m)
-                          Popup(m, ws, "pop_edit_strl", Sub(f)
+                          WorkplanTreeTests.Popup(m, ws, "pop_edit_strl", Sub(f)
                                                             Box(f, "txtSTRL").Text = "part.stp, step 3"
                                                             WithInnerModals(Sub() Ui.Press(f, "OK"), Sub(b) msgs.Add(MessageText(b)))
                                                         End Sub)
                           kept = m.ctlExplore.Data.oApt.SetNameGetSTRL(Ui.Id(ws))
-                          Popup(m, ws, "pop_edit_strl", Sub(f)
+                          WorkplanTreeTests.Popup(m, ws, "pop_edit_strl", Sub(f)
                                                             Box(f, "txtSTRL").Text = "  "
                                                             Ui.Press(f, "OK")
                                                         End Sub)
@@ -258,7 +248,7 @@ Public Class DialogTests
                           NewWithToolpaths(m)
                           Dim ws As TreeNode = FirstStep(m)
                           planBefore = Tip(m, ws.Parent)
-                          Popup(m, ws, "pop_optimize_feeds", Sub(f)
+                          WorkplanTreeTests.Popup(m, ws, "pop_optimize_feeds", Sub(f)
                                                                  shown = Ui.Field(Of Label)(f, "lblExec").Text & "|" & Ui.Field(Of Label)(f, "lblBaseTime").Text
                                                                  Box(f, "txtOverride").Text = "50"
                                                                  Ui.Press(f, "OK")
@@ -320,7 +310,7 @@ Public Class DialogTests
         Dim closed As Boolean
         Ui.RunProgram(Sub(m)
                           NewWithToolpaths(m)
-                          Popup(m, FirstStep(m), "pop_import_csect", Ui.ChooseFile(data))
+                          WorkplanTreeTests.Popup(m, FirstStep(m), "pop_import_csect", Ui.ChooseFile(data))
                           Ui.Item(m, "mnu_view_cross_section").PerformClick()
                           Dim pal As PalCrossSect = Application.OpenForms.OfType(Of PalCrossSect)().Single()
                           Dim lst As ListView = Ui.Field(Of ListView)(pal, "lstParams")

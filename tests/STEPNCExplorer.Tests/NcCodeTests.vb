@@ -104,19 +104,6 @@ Public Class NcCodeTests
         End Try
     End Sub
 
-    ''' <summary>Right-clicks the node of the workplan tree and clicks the pop-up item, answering the dialogs it opens.</summary>
-    Private Shared Sub Popup(ByVal m As Main, ByVal node As TreeNode, ByVal item As String, ByVal answer As Action(Of Form))
-        Dim tree As CtlExecTree = WorkplanTreeTests.Tree(m)
-        node.EnsureVisible()
-        GetType(Control).GetMethod("OnMouseDown", BindingFlags.Instance Or BindingFlags.NonPublic) _
-            .Invoke(node.TreeView, New Object() {New MouseEventArgs(MouseButtons.Right, 1, node.Bounds.X + 2, node.Bounds.Y + 2, 0)})
-        Try
-            Ui.WithModals(Sub() Ui.Item(tree, item).PerformClick(), answer)
-        Finally
-            Ui.Field(Of ContextMenuStrip)(tree, "mnu_pop").Close()
-        End Try
-    End Sub
-
     ' ---- Import -------------------------------------------------------------------------------
 
     <Fact>
@@ -298,7 +285,7 @@ Public Class NcCodeTests
                           Choose(m, "mnu_export_ap238cc1", cc1)
                           Dim rough As Func(Of TreeNode) = Function() WorkplanTreeTests.Nodes(m).Nodes(0).Nodes(0).Nodes(0).Nodes(0)
                           For Each r As Tuple(Of String, String) In {Tuple.Create("pop_replace_max5", Ui.DataFile("part.apt")), Tuple.Create("pop_replace_paths", cc1)}
-                              Popup(m, rough(), r.Item1, Ui.ChooseFile(r.Item2))
+                              WorkplanTreeTests.Popup(m, rough(), r.Item1, Ui.ChooseFile(r.Item2))
                               counts.Add(Steps(m))
                               Dim find As STEPNCLib.Finder = m.ctlExplore.Data.oFind
                               Dim feed, rpm As Double, rapid, coolant As Integer
@@ -321,7 +308,7 @@ Public Class NcCodeTests
         Dim selected As String = Nothing
         Ui.RunProgram(Sub(m)
                           NewWithFanuc(m)
-                          Popup(m, WorkplanTreeTests.Nodes(m).Nodes(0).Nodes(0).Nodes(0).Nodes(1), "pop_import_csect", Ui.ChooseFile(csect))
+                          WorkplanTreeTests.Popup(m, WorkplanTreeTests.Nodes(m).Nodes(0).Nodes(0).Nodes(0).Nodes(1), "pop_import_csect", Ui.ChooseFile(csect))
                           selected = WorkplanTreeTests.Nodes(m).SelectedNode.Text
                           Ui.Item(m, "mnu_view_cross_section").PerformClick()
                           Dim rows As ListView = Ui.Field(Of ListView)(Application.OpenForms.OfType(Of PalCrossSect)().Single(), "lstParams")
