@@ -851,7 +851,9 @@ Public Class CtlExecTree
 
                 ' Structural edits follow the Editable lock, while viewing and property actions
                 ' stay available.
+                pop_delete.Visible = True
                 pop_delete.Enabled = Editable
+                pop_properties.Visible = True
                 pop_properties.Enabled = True
 
                 pop_properties.Text = CStr(IIf(bIsWorkingstep, "Feature Properties", "Properties"))
@@ -1249,11 +1251,10 @@ Public Class CtlExecTree
     End Sub
 
     Private Sub Enable_Click(ByVal sender As Object, ByVal e As EventArgs) Handles pop_enablemode.Click, tb_enable.Click
-        treeVals.CheckBoxes = Not treeVals.CheckBoxes
-
-        ' Setting Checked here must not write enable state back to the data, so AfterCheck is
-        ' suppressed.
+        ' Setting Checked here, or turning the check boxes off (which unchecks every node), must
+        ' not write enable state back to the data, so AfterCheck is suppressed.
         bUpdating = True
+        treeVals.CheckBoxes = Not treeVals.CheckBoxes
         For Each n As TreeNode In treeVals.Nodes
             RefreshAllCheckboxes(n)
         Next
@@ -1454,7 +1455,7 @@ Public Class CtlExecTree
             ' Queried before DeleteExecutable, because the executable is gone afterwards.
             Dim bRefreshAll As Boolean = oStp.oFind.IsProgramStructure(nID)
             oStp.oApt.DeleteExecutable(nID)
-            treeVals.Nodes.Remove(node)
+            node.Remove()
             ContextNode = Nothing
             ' Deleting program structure asks all listeners for a full reload. Other deletes only
             ' announce the removed id.

@@ -196,6 +196,7 @@ Friend Class DlgSetup
         If bHasSetup Then
             oStp.oApt.WorkplanSetupDelete(nID)
         End If
+        oCtl.TreeExecPlacementChanged(nID)
         Return True
     End Function
 

@@ -308,7 +308,7 @@ namespace STEPNCLib.StandIn
         public int URLHas() { var p = Structure.Project; return p != null && p.Get("url") != "" ? 1 : 0; }
         public string URLGet() { var p = Structure.Project; return p == null ? "" : p.Get("url"); }
 
-        /// <summary>Copies the operation of the linked workingstep: its toolpaths and technology.</summary>
+        /// <summary>Copies the operation of the linked workingstep: its toolpaths and technology; gives the workingstep.</summary>
         public int ImportWorkingstepOperationFromSTRL(int ws_id)
         {
             var src = Structure.Target(ws_id);
@@ -319,10 +319,10 @@ namespace STEPNCLib.StandIn
             var from = Store.Designs.FirstOrDefault(o => o.Get(src.Id) == src) ?? Design.Load(SourceFile(ws_id));
             foreach (var c in src.Children) ws.Children.Add(CopyEntity(from, c));
             Store.Touch();
-            return 1;
+            return ws_id;
         }
 
-        /// <summary>Copies the values of the linked workingstep's tool onto this workingstep's tool.</summary>
+        /// <summary>Copies the values of the linked workingstep's tool onto this workingstep's tool; gives that tool.</summary>
         public int ImportToolParametersFromSTRL(int ws_id)
         {
             var src = Structure.Target(ws_id);
@@ -335,7 +335,7 @@ namespace STEPNCLib.StandIn
             if (tool == null) { tool = Store.Design.Add(srcTool.Type); ws.Set("tool", tool.Id); }
             foreach (var kv in srcTool.Values) tool.Values[kv.Key] = kv.Value;
             Store.Touch();
-            return 1;
+            return tool.Id;
         }
 
         /// <summary>Copies the to-be and as-is workpieces of the linked executable; asis_id gets the new as-is one.</summary>

@@ -295,8 +295,38 @@ namespace STEPNCLib.StandIn
             foreach (var f in Callouts.Faces(h.Id)) Callouts.RemoveFace(h, f);
             Store.Touch();
         }
-        /// <summary>Finding the faces near the toolpaths is geometry the stand-in does not hold: nothing is done.</summary>
-        public void AddFacesWithinThresholdToWorkingstep(int ws_id, double fudge_factor) { }
+        /// <summary>
+        /// Adds to each workingstep below the executable the faces of its workpiece (its own to-be
+        /// workpiece, else that of the plan above it, else the project's) whose plane passes within the
+        /// threshold of one of its toolpath points inside the shape's box grown by the threshold.
+        /// Below 0 the threshold is the workingstep's tool diameter, else 1.
+        /// </summary>
+        public void AddFacesWithinThresholdToWorkingstep(int ws_id, double fudge_factor)
+        {
+            foreach (var ws in Callouts.StepsOf(ws_id).ToList())
+            {
+                var tool = Tooling.Of(ws.Id);
+                double limit = fudge_factor >= 0 ? fudge_factor : tool != null && tool.GetDouble("diameter") > 0 ? tool.GetDouble("diameter") : 1;
+                var e = ws;
+                while (e != null && e.GetInt("tobe") == 0) e = Store.Design.ParentOf(e.Id);
+                var wp = Workpieces.Get(e != null ? e.GetInt("tobe") : Workpieces.OfMain("tobe"));
+                if (wp == null) continue;
+                var toPart = Workpieces.Placement(wp).Inverse();
+                var points = Toolpaths.Of(ws.Id).SelectMany(Toolpaths.Points).Select(q => toPart.Point(new Vec(q[0], q[1], q[2]))).ToList();
+                foreach (var shape in wp.Children.Select(Store.Get).Where(s => s != null && s.Has("box")))
+                {
+                    var box = shape.GetNumbers("box", 6);
+                    var near = points.Where(q => q.X >= box[0] - limit && q.Y >= box[1] - limit && q.Z >= box[2] - limit
+                        && q.X <= box[3] + limit && q.Y <= box[4] + limit && q.Z <= box[5] + limit).ToList();
+                    foreach (var face in shape.Children.Select(Store.Get).Where(f => f != null && f.Has("plane")))
+                    {
+                        var v = face.GetNumbers("plane", 6);
+                        if (near.Any(q => Math.Abs((q - new Vec(v[0], v[1], v[2])).Dot(new Vec(v[3], v[4], v[5]))) <= limit))
+                            Callouts.AddFace(Callouts.Holder(ws.Id), face.Id);
+                    }
+                }
+            }
+        }
 
         public int GetToleranceFaceCount(int tol_id) { return Tol(tol_id) == null ? 0 : Callouts.Faces(tol_id).Count; }
         public int GetToleranceFaceNext(int tol_id, int index) { return Tol(tol_id) == null ? 0 : Callouts.Next(Callouts.Faces(tol_id), index); }

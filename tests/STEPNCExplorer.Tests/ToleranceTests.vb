@@ -14,7 +14,7 @@ Public Class ToleranceTests
     End Function
 
     ''' <summary>The faces on show in the order of box.stp: bottom, top, front, back, left, right.</summary>
-    Private Shared Function Faces(ByVal m As Main) As List(Of Integer)
+    Friend Shared Function Faces(ByVal m As Main) As List(Of Integer)
         Return Tiles(m).Select(Function(t) t.Face).ToList()
     End Function
 

@@ -8,7 +8,7 @@ Imports STEPNCExplorer
 ''' </summary>
 Public Class ToolTests
 
-    Private Shared Function Tree(ByVal m As Main) As CtlToolTree
+    Friend Shared Function Tree(ByVal m As Main) As CtlToolTree
         Return Ui.Field(Of CtlToolTree)(m.ctlExplore, "treeToolProp")
     End Function
 

@@ -512,7 +512,7 @@ Public Class WorkpieceViewTests
     Public Sub SetupPlacementFromTheWorkplanTreeRefusesANonNumericField()
         Dim refused As List(Of String) = Nothing
         Dim openAfterRefusal As Boolean, setupAfterRefusal As Integer
-        Dim setup As String = Nothing, icon As Integer, button As String = Nothing
+        Dim setup As String = Nothing, icon As Integer, button As String = Nothing, deleted As String = Nothing
         Ui.RunProgram(Sub(m)
                           Ui.Item(m, "mnu_file_new").PerformClick()
                           Dim plan As TreeNode = PlanNodes(m).Nodes(0).Nodes(0)
@@ -533,7 +533,8 @@ Public Class WorkpieceViewTests
                           EditSetup(m)
                           dlg = Application.OpenForms.OfType(Of DlgSetup)().Single()
                           button = Ui.Field(Of Button)(dlg, "cmdOK").Text & " " & Fields(dlg)
-                          dlg.Close()
+                          Ui.Press(dlg, "Delete")
+                          deleted = CStr(plan.Tag) & " " & (plan.ImageIndex <= 2) & " " & m.ctlExplore.Data.oFind.IsWorkplanWithSetup(Ui.Id(plan))
                       End Sub)
         Assert.Equal(1, refused.Count)
         Assert.True(openAfterRefusal)
@@ -541,6 +542,7 @@ Public Class WorkpieceViewTests
         Assert.Equal("1 2 3 0 0 1 1 0 0", setup)
         Assert.Contains(icon, {53, 54}) ' the workplan-with-setup icon, closed or open
         Assert.Equal("Modify 1 2 3 0 0 1 1 0 0", button)
+        Assert.Equal("WORKPLAN True 0", deleted) ' Delete takes the setup icon (53, 54) away at once
     End Sub
 
 End Class

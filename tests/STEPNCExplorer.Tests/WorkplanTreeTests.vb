@@ -95,15 +95,19 @@ Public Class WorkplanTreeTests
                           Dim find As STEPNCLib.Finder = m.ctlExplore.Data.oFind
                           afterDelete = String.Join(",", Enumerable.Range(0, find.GetNestedExecutableCount(Ui.Id(plan))) _
                                                     .Select(Function(i) find.GetExecutableName(find.GetNestedExecutableNext(Ui.Id(plan), i))))
+                          afterDelete &= "|" & String.Join(",", plan.Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text))
                           Ui.Item(Tree(m), "tb_enable").PerformClick()
                           plan.Nodes(0).Checked = False
-                          enabled = m.ctlExplore.Data.oApt.GetCNCexportExecIsEnabled(Ui.Id(plan.Nodes(0)))
+                          ' Leaving enable mode writes no enable state.
+                          Ui.Item(Tree(m), "tb_enable").PerformClick()
+                          enabled = m.ctlExplore.Data.oApt.GetCNCexportExecIsEnabled(Ui.Id(plan.Nodes(0))) * 10 +
+                                    m.ctlExplore.Data.oApt.GetCNCexportExecIsEnabled(Ui.Id(plan.Nodes(1)))
                           Popup(m, plan.Nodes(0), "pop_base_feed")
                           profile = m.ctlExplore.Data.oApt.GetCNCexportExecSpeedprofileActive(Ui.Id(plan.Nodes(0)))
                       End Sub)
         Assert.Equal("Pocket,Face top,Check the clamps", afterMoves)
-        Assert.Equal("Pocket,Face top", afterDelete)
-        Assert.Equal(0, enabled)
+        Assert.Equal("Pocket,Face top|Pocket,Face top", afterDelete)
+        Assert.Equal(1, enabled)
         Assert.Equal(1, profile)
     End Sub
 
@@ -185,7 +189,7 @@ Public Class WorkplanTreeTests
         Dim link As String = Nothing
         Dim paths, diameter As Double
         Dim followed As String = Nothing, typed As String = Nothing
-        Dim blank As List(Of String) = Nothing
+        Dim blank As List(Of String) = Nothing, selected As New List(Of Boolean)
         Ui.RunProgram(Sub(m)
                           Dim data As StpData = m.ctlExplore.Data
                           Ui.Item(m, "mnu_file_new").PerformClick()
@@ -205,9 +209,11 @@ Public Class WorkplanTreeTests
                                                         End Sub)
                           Popup(m, Tree(m).FindExec(id), "pop_import_workstep")
                           paths = data.oFind.GetWorkingstepPathCount(id)
+                          selected.Add(Ui.Id(Nodes(m).SelectedNode) = id)
                           Popup(m, Tree(m).FindExec(id), "pop_import_toolparams")
                           Dim set_ As Integer
                           diameter = data.oFind.GetToolDiameter(data.oFind.GetWorkingstepTool(id), set_)
+                          selected.Add(Ui.Id(Ui.Field(Of TreeView)(ToolTests.Tree(m), "treeVals").SelectedNode) = data.oFind.GetWorkingstepTool(id))
                           Popup(m, Tree(m).FindExec(id), "pop_follow_strl")
                           followed = data.strFileName
                           Ui.Item(m, "mnu_file_new").PerformClick()
@@ -220,9 +226,54 @@ Public Class WorkplanTreeTests
         Assert.StartsWith("STRL:" & source & "#", link)
         Assert.Equal(4, paths)
         Assert.Equal(0.75, diameter)
+        Assert.Equal({True, True}, selected) ' the imported workingstep, then its tool
         Assert.Equal(source, followed)
         Assert.Equal(source, typed)
         Assert.Equal(1, blank.Count)
+    End Sub
+
+    <Fact>
+    Public Sub PopupOfAWorkingstepOffersDeleteAndFeatureProperties()
+        Dim offered As String = Nothing, grid As String = Nothing
+        Ui.RunProgram(Sub(m)
+                          m.OpenFile(Ui.DataFile("features.stp"))
+                          Popup(m, Nodes(m).Nodes(0).Nodes(0).Nodes(0), "pop_properties")
+                          offered = Ui.Item(Tree(m), "pop_delete").Available & " " & Ui.Item(Tree(m), "pop_properties").Text
+                          Dim info As DlgFeatureInfo = Application.OpenForms.OfType(Of DlgFeatureInfo)().Single()
+                          grid = CStr(Ui.Field(Of DataGridView)(info, "grid_pos").Rows(0).Cells(1).Value)
+                          info.Close()
+                      End Sub)
+        Assert.Equal("True Feature Properties", offered)
+        Assert.Equal("pocket1", grid)
+    End Sub
+
+    ''' <summary>
+    ''' Add Nearby Faces of one workingstep (Manage Faces), then Add Faces to All Workingsteps of
+    ''' the workplan: the box faces the toolpaths run along (bottom, front, left) join each feature.
+    ''' </summary>
+    <Fact>
+    Public Sub NearbyFacesJoinTheWorkingsteps()
+        Dim added As New List(Of String)
+        Ui.RunProgram(Sub(m)
+                          Ui.Item(m, "mnu_file_new").PerformClick()
+                          Ui.WithModals(Sub() Ui.Item(m, "mnu_import_workpiece").PerformClick(), Ui.ChooseFile(Ui.DataFile("box.stp")))
+                          Nodes(m).SelectedNode = Nodes(m).Nodes(0)
+                          Dim box As List(Of Integer) = ToleranceTests.Faces(m)
+                          Ui.WithModals(Sub() Ui.Item(m, "mnu_import_fanuc").PerformClick(), Ui.ChooseFile(Ui.DataFile("part.nc")))
+                          Dim plan As TreeNode = Nodes(m).Nodes(0).Nodes(0).Nodes(0)
+                          Dim find As STEPNCLib.Finder = m.ctlExplore.Data.oFind
+                          Dim faces As Func(Of TreeNode, String) = Function(n) String.Join(",", Enumerable.Range(0, find.GetFeatureFaceCount(Ui.Id(n))) _
+                                                                       .Select(Function(i) box.IndexOf(find.GetFeatureFaceNext(Ui.Id(n), i))))
+                          Popup(m, plan.Nodes(0), "pop_edit_faces")
+                          Dim dlg As DlgFaceManage = Application.OpenForms.OfType(Of DlgFaceManage)().Single()
+                          Ui.Item(dlg.lstFace, "cmdAddNearby").PerformClick()
+                          dlg.Close()
+                          added.Add(faces(plan.Nodes(0)) & "|" & faces(plan.Nodes(1)))
+                          Popup(m, plan, "pop_edit_faces")
+                          added.Add(faces(plan.Nodes(0)) & "|" & faces(plan.Nodes(1)))
+                      End Sub)
+        ' Faces of box.stp: 0 bottom, 2 front, 4 left.
+        Assert.Equal({"0,2,4|", "0,2,4|0,2,4"}, added)
     End Sub
 
     <Fact>
