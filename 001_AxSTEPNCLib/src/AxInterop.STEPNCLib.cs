@@ -598,16 +598,15 @@ namespace AxSTEPNCLib
         }
 
         /// <summary>
-        /// Every argument here is an out parameter, as in GetView. The caller gets back whatever
-        /// the control writes and cannot hand values in through them.
+        /// Hands the centre, the x and y axes and the zoom in to the control.
         /// </summary>
-        public virtual void SetView(out double ctr_x, out double ctr_y, out double ctr_z, out double xax_i, out double xax_j, out double xax_k, out double yax_i, out double yax_j, out double yax_k, out double zoom)
+        public virtual void SetView(ref double ctr_x, ref double ctr_y, ref double ctr_z, ref double xax_i, ref double xax_j, ref double xax_k, ref double yax_i, ref double yax_j, ref double yax_k, ref double zoom)
         {
             if (this.ocx == null)
             {
                 throw new AxHost.InvalidActiveXStateException("SetView", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
-            this.ocx.SetView(out ctr_x, out ctr_y, out ctr_z, out xax_i, out xax_j, out xax_k, out yax_i, out yax_j, out yax_k, out zoom);
+            this.ocx.SetView(ref ctr_x, ref ctr_y, ref ctr_z, ref xax_i, ref xax_j, ref xax_k, ref yax_i, ref yax_j, ref yax_k, ref zoom);
         }
 
         public virtual int GetCurrentContactState()

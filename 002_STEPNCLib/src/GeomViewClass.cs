@@ -346,16 +346,16 @@ int display);
         [MethodImpl(MethodImplOptions.InternalCall)]
         [DispId(41)]
         public virtual extern void SetView(
-                    out double ctr_x, 
-                    out double ctr_y, 
-                    out double ctr_z, 
-                    out double xax_i, 
-                    out double xax_j, 
-                    out double xax_k, 
-                    out double yax_i, 
-                    out double yax_j, 
-                    out double yax_k, 
-                    out double zoom);
+                    ref double ctr_x, 
+                    ref double ctr_y, 
+                    ref double ctr_z, 
+                    ref double xax_i, 
+                    ref double xax_j, 
+                    ref double xax_k, 
+                    ref double yax_i, 
+                    ref double yax_j, 
+                    ref double yax_k, 
+                    ref double zoom);
         
         /// <summary>
         ///    Wrapper Method for geomview.GetCurrentContactState()

@@ -157,12 +157,11 @@ namespace STEPNCLib
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void GetView(out double ctr_x, out double ctr_y, out double ctr_z, out double xax_i, out double xax_j, out double xax_k, out double yax_i, out double yax_j, out double yax_k, out double zoom);
         /// <summary>
-        /// Declared with out parameters like GetView, so the values are written back by the server
-        /// rather than sent to it; changing them to In would alter the dispatch signature.
+        /// Hands the centre, the x and y axes and the zoom in to the view.
         /// </summary>
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         [DispId(0x29)]
-        void SetView(out double ctr_x, out double ctr_y, out double ctr_z, out double xax_i, out double xax_j, out double xax_k, out double yax_i, out double yax_j, out double yax_k, out double zoom);
+        void SetView(ref double ctr_x, ref double ctr_y, ref double ctr_z, ref double xax_i, ref double xax_j, ref double xax_k, ref double yax_i, ref double yax_j, ref double yax_k, ref double zoom);
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         [DispId(0x2b)]
         int GetCurrentContactState();

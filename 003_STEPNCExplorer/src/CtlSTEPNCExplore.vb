@@ -674,6 +674,7 @@ Public Class CtlSTEPNCExplore
         Me.nWP_tobe = 0
         Me.nWP_delta = 0
         Me.nWP_fixture = 0
+        Me.nWP_other = 0
 
         Me.ctlView.Reload()
         Me.LoadExtraGeometry()
@@ -686,6 +687,7 @@ Public Class CtlSTEPNCExplore
         Me.RefreshRunControls()
         Me.RefreshPartCheckboxes()
         Me.RefreshDatumCheckboxes()
+        Me.TabsNotifySelected()
 
         Me.DoDefaultCursor()
 

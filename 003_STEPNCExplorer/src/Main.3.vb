@@ -418,9 +418,9 @@ Partial Public Class Main
     End Sub
 
     Private Sub AlignFace_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_setup_placement_alignface.Click
+        ' Modeless like Define Datum, so that faces picked in the view reach it.
         Dim dlg As New DlgAlignByFace
-        If dlg.Initialize(ctlExplore) Then dlg.ShowDialog(Me)
-        dlg.Dispose()
+        If dlg.Initialize(ctlExplore) Then dlg.Show(Me) Else dlg.Dispose()
     End Sub
 
     Private Sub AlignDatum_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_setup_placement_aligndatum.Click

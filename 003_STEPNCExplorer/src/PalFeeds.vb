@@ -720,6 +720,8 @@ Public Class PalFeeds
         ' Only edits typed by the user reach the server. Rows filled by Rows.Add or by code
         ' outside an edit also raise CellValueChanged and are ignored here.
         If (dv.IsCurrentCellInEditMode = False) Then Exit Sub
+        ' A reload that clears the rows while the cell still edits commits it again (Mono).
+        If bUpdating Then Exit Sub
         If (e.RowIndex < 0 Or e.ColumnIndex < 0) Then Exit Sub
         Try
             Dim nID As Integer

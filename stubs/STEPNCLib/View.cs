@@ -58,7 +58,7 @@ namespace STEPNCLib.StandIn
         private bool annotations = true;
         private double zoomValue = 1;
         private int mouseMode, perspectiveValue;
-        private Vec center;
+        private Vec center, xAxis = new Vec(1, 0, 0), yAxis = new Vec(0, 1, 0);
         private string machineMode = "default";
         private Vec offset;
         private readonly double[] axes = new double[3];
@@ -228,16 +228,14 @@ namespace STEPNCLib.StandIn
 
         public void CenterToolPosition() { center = position; Changed(); }
 
-        /// <summary>
-        /// Declared with out arguments, so the values come back from the view rather than go to it
-        /// (see IGeomView): it gives the centre and zoom it keeps and its axes, which never turn.
-        /// </summary>
-        public void SetView(out double ctr_x, out double ctr_y, out double ctr_z, out double xax_i, out double xax_j, out double xax_k, out double yax_i, out double yax_j, out double yax_k, out double zoom)
+        /// <summary>Keeps the centre, the x and y axes of the screen in the model and the zoom it is given.</summary>
+        public void SetView(ref double ctr_x, ref double ctr_y, ref double ctr_z, ref double xax_i, ref double xax_j, ref double xax_k, ref double yax_i, ref double yax_j, ref double yax_k, ref double zoom)
         {
-            ctr_x = center.X; ctr_y = center.Y; ctr_z = center.Z;
-            xax_i = 1; xax_j = 0; xax_k = 0;
-            yax_i = 0; yax_j = 1; yax_k = 0;
-            zoom = zoomValue;
+            center = new Vec(ctr_x, ctr_y, ctr_z);
+            xAxis = new Vec(xax_i, xax_j, xax_k);
+            yAxis = new Vec(yax_i, yax_j, yax_k);
+            zoomValue = zoom;
+            Changed();
         }
 
         // Machine ----------------------------------------------------------------------------
@@ -371,8 +369,19 @@ namespace STEPNCLib.StandIn
 
         public System.UInt32 GetCurrentCrossSection(int width, int height) { return 0; }
 
-        /// <summary>Collision is not computed: never in contact.</summary>
-        public int GetCurrentContactState() { return 0; }
+        /// <summary>The number of workpieces, rawpieces and fixtures on show whose box (through its placement) holds the tool position; 0 is no contact.</summary>
+        public int GetCurrentContactState()
+        {
+            int count = 0;
+            foreach (var wp in Workpieces.All.Where(w => w.Get("type") != "tool" && Shown(w.Id, true)))
+            {
+                double x, y, z, l, w, h;
+                var p = Workpieces.Placement(wp).Inverse().Point(position);
+                if (Workpieces.Box(wp.Id, out x, out y, out z, out l, out w, out h) != 0
+                    && p.X >= x && p.X <= x + l && p.Y >= y && p.Y <= y + w && p.Z >= z && p.Z <= z + h) count++;
+            }
+            return count;
+        }
 
         public void GetCurrentPos(out int ws, out double t, out double x, out double y, out double z, out double i, out double j, out double k, out double feed, out double @override, out double speed)
         {

@@ -206,10 +206,12 @@ Public Class ToolTests
                           Dim pal As PalFeeds = Ui.Field(Of PalFeeds)(m, "oFeeds")
                           Dim grid As DataGridView = pal.dv
                           Dim row As DataGridViewRow = grid.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CDbl(r.Cells("Feed").Value) = 20)
-                          ' What a typed feed cell calls: under Mono ending a cell edit re-enters CellValueChanged
-                          ' from the grid's own Rows.Clear and overflows the stack, so the edit is not typed.
-                          GetType(PalFeeds).GetMethod("ChangeFeed", BindingFlags.Instance Or BindingFlags.NonPublic) _
-                              .Invoke(pal, New Object() {CInt(row.Cells("ID").Value), 5.0})
+                          ' A feed typed in the cell, then Enter.
+                          grid.CurrentCell = row.Cells("Feed")
+                          grid.BeginEdit(True)
+                          grid.EditingControl.Text = "5"
+                          GetType(DataGridView).GetMethod("ProcessDialogKey", BindingFlags.Instance Or BindingFlags.NonPublic) _
+                              .Invoke(grid, New Object() {Keys.Enter})
                           feeds = grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CDbl(r.Cells("Feed").Value)).ToArray()
                           Mouse(t1, "OnMouseMove", MouseButtons.None)
                           tip = t1.ToolTipText

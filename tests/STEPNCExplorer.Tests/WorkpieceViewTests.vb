@@ -197,20 +197,23 @@ Public Class WorkpieceViewTests
 
     <Fact>
     Public Sub WorkpiecePlacementSetInTheDialogReadsBack()
-        Dim reopened As String = Nothing, placed As String = Nothing
+        Dim reopened As String = Nothing, placed As String = Nothing, onShow As New List(Of Integer)
         Ui.RunProgram(Sub(m)
                           ImportBox(m)
+                          onShow.Add(Tiles(m).Count)
                           Ui.WithModals(Sub() Ui.Item(m, "mnu_setup_placement_workpiece").PerformClick(),
                                         Sub(f)
                                             Fill(f, "1.5 -2 3 0 0 1 0 1 0")
                                             Ui.Press(f, "OK")
                                         End Sub)
+                          onShow.Add(Tiles(m).Count)
                           Ui.WithModals(Sub() Ui.Item(m, "mnu_setup_placement_workpiece").PerformClick(),
                                         Sub(f) reopened = Fields(f))
                           placed = Placement(m, m.ctlExplore.Data.oFind.GetWorkpieceToBeOfMain())
                       End Sub)
         Assert.Equal("1.5 -2 3 0 0 1 0 1 0", reopened)
         Assert.Equal("1.5 -2 3 0 0 1 0 1 0", placed)
+        Assert.Equal({6, 6}, onShow) ' the shape still on show after the placement
     End Sub
 
     <Fact>
@@ -250,6 +253,25 @@ Public Class WorkpieceViewTests
                       End Sub)
         Assert.Equal({"0.0 in|0.0 in|0.2 in", "0.0 in|0.0 in|-0.1 in", "2.0 in|0.0 in|-0.1 in", "2.0 in|1.0 in|0.2 in"}, seen)
         Assert.Equal("FINISH POCKET", lastStep)
+    End Sub
+
+    <Fact>
+    Public Sub PartContactPaletteReportsTheToolInsideAShownWorkpiece()
+        Dim seen As New List(Of String)
+        Ui.RunProgram(Sub(m)
+                          ImportPart(m)
+                          SelectFirstWorkingstep(m)
+                          ' The box 0..10, 0..20, 0..5 as the workingstep's shape: the cuts at z = -0.1 run below it.
+                          Import(m, "mnu_import_tobe", "box.stp")
+                          Ui.Item(m, "tb_view_collide").PerformClick()
+                          Dim contact As Label = Ui.Field(Of Label)(m.OwnedForms.OfType(Of PalContact)().Single(), "txtContact")
+                          For i As Integer = 1 To 4
+                              Ui.Field(Of Button)(m.ctlExplore, "cmd_fwd").PerformClick()
+                              seen.Add(contact.Text)
+                          Next
+                      End Sub)
+        ' (0, 0, -0.1), (2, 0, -0.1), (2, 1, -0.1) below the box, (2, 1, 0.2) inside it
+        Assert.Equal({"No", "No", "No", "CONTACT: 1"}, seen)
     End Sub
 
     <Fact>
@@ -298,8 +320,8 @@ Public Class WorkpieceViewTests
     End Sub
 
     <Fact>
-    Public Sub OrthoAndPerspectiveButtonsSwitchTheViewAndStandardViewsKeepTheZoom()
-        Dim persp As New List(Of Integer), zooms As New List(Of Double)
+    Public Sub OrthoAndPerspectiveButtonsSwitchTheViewAndStandardViewsTurnItAtTheSameZoom()
+        Dim persp As New List(Of Integer), zooms As New List(Of Double), axes As New List(Of String)
         Dim checks As String = Nothing
         Ui.RunProgram(Sub(m)
                           ImportBox(m)
@@ -314,14 +336,21 @@ Public Class WorkpieceViewTests
                           Ui.Item(m, "tb_view_perspect").PerformClick()
                           persp.Add(v.perspective)
                           Ui.Item(m, "tb_zoomin").PerformClick()
+                          ' The x and y axes the view was given.
+                          Dim axis = Function(name As String)
+                                         Dim a As Object = Ui.Field(Of Object)(Ui.Field(Of Object)(v, "ocx"), name)
+                                         Return String.Join(" ", {a.X, a.Y, a.Z}.Select(Function(c) Math.Round(c, 2)))
+                                     End Function
                           For Each item As String In {"tb_view_top", "tb_view_bottom", "tb_view_front", "tb_view_back", "tb_view_left", "tb_view_right", "tb_view_iso"}
                               Ui.Item(m, item).PerformClick()
                               zooms.Add(v.zoom)
+                              axes.Add(axis("xAxis") & "|" & axis("yAxis"))
                           Next
                       End Sub)
         Assert.Equal({0, 1}, persp)
         Assert.Equal("True,False", checks)
         Assert.All(zooms, Sub(z) Assert.Equal(2.0, z))
+        Assert.Equal({"1 0 0|0 1 0", "1 0 0|0 -1 0", "0 0 1|1 0 0", "0 0 -1|-1 0 0", "1 0 0|0 0 -1", "-1 0 0|0 0 1", "-0.71 -0.41 0.58|0.71 -0.41 0.58"}, axes)
     End Sub
 
     <Fact>
@@ -434,31 +463,31 @@ Public Class WorkpieceViewTests
 
     <Fact>
     Public Sub AlignByFacesMovesTheChosenWorkpieceOntoTheTargetFaces()
-        Dim refused As List(Of String) = Nothing
-        Dim before As String = Nothing, placed As String = Nothing
+        Dim before As String = Nothing, placed As String = Nothing, usable As Boolean
         Ui.RunProgram(Sub(m)
                           ImportBox(m)
                           Import(m, "mnu_import_rawpiece", "box.stp")
                           ShowTab(m, "tabWorkplans")
                           Dim raw As Integer = m.ctlExplore.Data.oFind.GetWorkpieceAsIsOfMain()
                           before = Placement(m, raw)
-                          Ui.WithModals(Sub() Ui.Item(m, "mnu_setup_placement_alignface").PerformClick(),
-                                        Sub(f)
-                                            Dim moved = Tiles(m).Where(Function(t) t.Workpiece = raw).ToList()
-                                            Dim target = Tiles(m).Where(Function(t) t.Workpiece <> raw).ToList()
-                                            ' Bottom, front and left of the rawpiece onto top, back and right of the workpiece.
-                                            For Each i As Integer In {0, 2, 4}
-                                                ClickTile(m, moved(i))
-                                            Next
-                                            For Each i As Integer In {1, 3, 5}
-                                                ClickTile(m, target(i))
-                                            Next
-                                            Dim pick As CtlWorkpiecePick = CType(f, DlgAlignByFace).lstWorkpieces
-                                            pick.SelectedItem = pick.Items.Cast(Of Object)().Single(Function(o) o.ToString() = "Main Rawpiece - box")
-                                            Ui.Press(f, "OK")
-                                        End Sub)
+                          Ui.Item(m, "mnu_setup_placement_alignface").PerformClick()
+                          ' Modeless, so that the main window and its view still take the picks.
+                          Dim f As DlgAlignByFace = Application.OpenForms.OfType(Of DlgAlignByFace)().Single()
+                          usable = m.Enabled AndAlso Not f.Modal
+                          Dim moved = Tiles(m).Where(Function(t) t.Workpiece = raw).ToList()
+                          Dim target = Tiles(m).Where(Function(t) t.Workpiece <> raw).ToList()
+                          ' Bottom, front and left of the rawpiece onto top, back and right of the workpiece.
+                          For Each i As Integer In {0, 2, 4}
+                              ClickTile(m, moved(i))
+                          Next
+                          For Each i As Integer In {1, 3, 5}
+                              ClickTile(m, target(i))
+                          Next
+                          f.lstWorkpieces.SelectedItem = f.lstWorkpieces.Items.Cast(Of Object)().Single(Function(o) o.ToString() = "Main Rawpiece - box")
+                          Ui.Press(f, "OK")
                           placed = Placement(m, raw)
                       End Sub)
+        Assert.True(usable)
         Assert.Equal("0 0 0 0 0 1 1 0 0", before)
         Assert.Equal("10 20 5 0 0 -1 1 0 0", placed)
     End Sub
