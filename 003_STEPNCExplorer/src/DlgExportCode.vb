@@ -239,7 +239,7 @@ Friend Class DlgExportCode
         Cursor = System.Windows.Forms.Cursors.WaitCursor
         Refresh()
 
-        If lblStyle.Enabled Then
+        If Not lblStyle.ReadOnly Then
             If lblStyle.Text = "" Or lblStyle.Text = "Specify Export Style" Then
                 MsgBox("Please specify an export style", MsgBoxStyle.OKOnly Or MsgBoxStyle.Exclamation)
                 Exit Sub 'exit routine

@@ -4,6 +4,8 @@
 // In: APT/CL files (GOTO/x,y,z, GODLTA, RAPID, FEDRAT, SPINDL, LOADTL or LOAD/TOOL, UNITS) and
 // G-code of Fanuc, Haas and Siemens (G0 G1 G2 G3 with X Y Z, F, S with M3 M4 M5, T with M6,
 // G90/G91, G20/G21 or Siemens G70/G71; arcs are read as straight moves to their end point).
+// Spindle speeds keep the program's sign both ways: negative is clockwise (M3, SPINDL/..,CLW),
+// positive counter-clockwise (M4, SPINDL/..,CCLW).
 // Each import adds to the main workplan a workplan named after the file, with one workingstep per
 // tool change. A tool change's workingstep takes its name from a comment-only line just before
 // it, its tool's identifier from a comment on the tool change itself. ReplaceMax5APTclfile puts
@@ -97,7 +99,7 @@ namespace STEPNCLib.StandIn
                     case "FEDRAT": if (nums.Count > 0) b.Feed = nums[0] * b.Scale; break;
                     case "SPINDL":
                         if (st.Args.Contains("OFF")) b.Speed = 0;
-                        else if (nums.Count > 0) b.Speed = st.Args.Contains("CCLW") ? -nums[0] : nums[0];
+                        else if (nums.Count > 0) b.Speed = st.Args.Contains("CCLW") ? nums[0] : -nums[0];
                         break;
                     case "RAPID": rapid = true; break;
                     case "GOTO":
@@ -173,7 +175,7 @@ namespace STEPNCLib.StandIn
                         case 'S': s = v; break;
                         case 'T': tool = (int)v; break;
                         case 'M':
-                            if (n == 3 || n == 4) { spindle = true; dir = n == 3 ? 1 : -1; }
+                            if (n == 3 || n == 4) { spindle = true; dir = n == 3 ? -1 : 1; }
                             else if (n == 5) spindle = false;
                             else if (n == 6) m6 = true;
                             break;
@@ -389,7 +391,7 @@ namespace STEPNCLib.StandIn
                 case Family.Heidenhain:
                     Line("TOOL CALL " + number + " Z" + (s != 0 ? " S" + Rate(s) : "") + note);
                     speed = s;
-                    spindleOn = s == 0 ? "" : s < 0 ? " M4" : " M3";
+                    spindleOn = s == 0 ? "" : s < 0 ? " M3" : " M4";
                     return;
                 case Family.Apt: Line("LOADTL/" + number + note); break;
                 case Family.Dmis: if (CommentLevel >= 1) Comment("T" + number + (identifier == "" ? "" : " " + identifier)); break;
@@ -402,9 +404,9 @@ namespace STEPNCLib.StandIn
             speed = s;
             switch (family)
             {
-                case Family.Fanuc: case Family.Siemens: Line("S" + Rate(s) + (s < 0 ? " M4" : " M3")); break;
+                case Family.Fanuc: case Family.Siemens: Line("S" + Rate(s) + (s < 0 ? " M3" : " M4")); break;
                 case Family.Heidenhain: Line("TOOL CALL Z S" + Rate(s)); break;
-                case Family.Apt: Line("SPINDL/" + Rate(s) + (s < 0 ? ",CCLW" : ",CLW")); break;
+                case Family.Apt: Line("SPINDL/" + Rate(s) + (s < 0 ? ",CLW" : ",CCLW")); break;
             }
         }
 

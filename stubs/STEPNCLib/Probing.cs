@@ -161,8 +161,24 @@ namespace STEPNCLib.StandIn
             if (p != null) Probes.PutPoint(p, x, y, z);
         }
 
-        /// <summary>Evaluating a tolerance from probe points is probing math the stand-in does not do: nothing changes.</summary>
-        public void EvaluateToleranceUsingProbeResults(int tol_id) { }
+        /// <summary>
+        /// Gives the tolerance its measured value from the deviations (measured - expected) of the probes
+        /// with results on its faces: a size or distance its nominal value moved by the mean deviation
+        /// of the probes on its target faces (on all its faces when it names none), any other tolerance
+        /// the spread of the deviations. Without such results nothing changes.
+        /// </summary>
+        public void EvaluateToleranceUsingProbeResults(int tol_id)
+        {
+            var t = Callouts.Of(tol_id, "TOLERANCE");
+            if (t == null) return;
+            bool sized = t.Get("type").EndsWith("_size") || t.Get("type").EndsWith("_distance");
+            var faces = new HashSet<int>(sized && Callouts.Ids(t.Get("target")).Count > 0 ? Callouts.Ids(t.Get("target")) : Callouts.Faces(tol_id));
+            var dev = Probes.All().Select(Probes.Of).Where(p => p.Has("result") && Callouts.Faces(p.Id).Any(faces.Contains))
+                .Select(p => p.GetDouble("result") - Probes.Expected(p)).ToList();
+            if (dev.Count == 0) return;
+            t.Set("measured", sized ? t.GetDouble("value") + dev.Average() : dev.Max() - dev.Min());
+            Store.Touch();
+        }
 
         /// <summary>Completing the workpiece probing is probing math the stand-in does not do: nothing changes.</summary>
         public void WorkpieceCompleteProbing() { }

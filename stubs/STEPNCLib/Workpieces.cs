@@ -319,11 +319,34 @@ namespace STEPNCLib.StandIn
             return Store.Design.Entities.Values.Count(e => e.Type != "PROJECT" && Workpieces.Roles.Any(r => e.Has(r) && e.GetInt(r) == wp_id));
         }
 
-        /// <summary>Depth estimation is geometry the stand-in does not compute: every depth and face is 0.</summary>
+        /// <summary>
+        /// For each side of the shape's box (top +z, bottom -z, front -y, back +y, left -x, right +x) the
+        /// planar face that faces that side and lies deepest below it, and that depth; 0 where none faces it.
+        /// </summary>
         public void EstimateDepths(int wp_or_sh_id, out double top, out double bot, out double front, out double back, out double Left, out double Right, out int top_id, out int bot_id, out int front_id, out int back_id, out int left_id, out int right_id)
         {
-            top = bot = front = back = Left = Right = 0;
-            top_id = bot_id = front_id = back_id = left_id = right_id = 0;
+            var sides = new[] { new Vec(0, 0, 1), new Vec(0, 0, -1), new Vec(0, -1, 0), new Vec(0, 1, 0), new Vec(-1, 0, 0), new Vec(1, 0, 0) };
+            var depth = new double[6];
+            var face = new int[6];
+            var e = Store.Get(wp_or_sh_id);
+            var shapes = e == null ? new List<Entity>() : e.Type == "SHAPE" ? new List<Entity> { e } : e.Children.Select(Store.Get).ToList();
+            foreach (var shape in shapes.Where(s => s != null && s.Type == "SHAPE" && s.Has("box")))
+            {
+                var b = shape.GetNumbers("box", 6);
+                foreach (var f in shape.Children.Select(Store.Get).Where(f => f != null && f.Has("plane")))
+                {
+                    var v = f.GetNumbers("plane", 6);
+                    for (int i = 0; i < 6; i++)
+                    {
+                        var n = sides[i];
+                        if (new Vec(v[3], v[4], v[5]).Dot(n) < 0.999) continue;
+                        double d = n.Dot(n.X + n.Y + n.Z > 0 ? new Vec(b[3], b[4], b[5]) : new Vec(b[0], b[1], b[2])) - n.Dot(new Vec(v[0], v[1], v[2]));
+                        if (face[i] == 0 || d > depth[i]) { depth[i] = d; face[i] = f.Id; }
+                    }
+                }
+            }
+            top = depth[0]; bot = depth[1]; front = depth[2]; back = depth[3]; Left = depth[4]; Right = depth[5];
+            top_id = face[0]; bot_id = face[1]; front_id = face[2]; back_id = face[3]; left_id = face[4]; right_id = face[5];
         }
     }
 

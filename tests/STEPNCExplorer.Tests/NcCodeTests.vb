@@ -122,6 +122,22 @@ Public Class NcCodeTests
     End Sub
 
     <Fact>
+    Public Sub SpindleDirectionsOfAnAptFileShowInTheSetupSheetAndTheCode()
+        Dim file As String = Ui.TempFile(".fanuc")
+        Dim sheet As String() = Nothing
+        Ui.RunProgram(Sub(m)
+                          Ui.Item(m, "mnu_file_new").PerformClick()
+                          Choose(m, "mnu_import_catia", Ui.DataFile("part.apt"))
+                          Ui.WithModals(Sub() Ui.Item(m, "mnu_setup_sheet_show").PerformClick(),
+                                        Sub(f) sheet = CType(f, DlgTextView).txtView.Text.Split({vbCrLf}, StringSplitOptions.None))
+                          Export(m, "mnu_code_fanuc", file, Options(0, -1, -1, False, 2, False))
+                      End Sub)
+        ' SPINDL/1500,CLW and SPINDL/2500,CCLW
+        Assert.Equal({"1500rpm CW", "2500rpm CCW"}, sheet.Where(Function(l) l.Contains("Speed: ")).Select(Function(l) l.Split({"Speed: "}, StringSplitOptions.None)(1)).ToArray())
+        Assert.Equal({"S1500 M3", "S2500 M4"}, Blocks(file).Where(Function(l) l.StartsWith("S")).ToArray())
+    End Sub
+
+    <Fact>
     Public Sub ScriptImportBuildsItsStructureAndTheExportedScriptBuildsItAgain()
         Dim script As String = Ui.TempFile(".xml"), exported As String = Ui.TempFile(".xml")
         IO.File.WriteAllText(script, "<script design=''><tool number='4' identifier='DRILL 6MM'/>" &
@@ -203,7 +219,7 @@ Public Class NcCodeTests
     <Fact>
     Public Sub CustomStyleLeftEmptyOrUnknownIsRefusedWithAMessageAndATypedOneIsUsed()
         Dim empty As String = Ui.TempFile(".txt"), unknown As String = Ui.TempFile(".txt"), typed As String = Ui.TempFile(".txt")
-        Dim said As New List(Of String)
+        Dim said As New List(Of String), offered As String = Nothing
         Ui.RunProgram(Sub(m)
                           NewWithFanuc(m)
                           For Each t As Tuple(Of String, String) In {Tuple.Create("", empty), Tuple.Create("no-such-control", unknown), Tuple.Create("haas", typed)}
@@ -213,11 +229,19 @@ Public Class NcCodeTests
                                                        Ui.Field(Of TextBox)(f, "lblStyle").Text = t.Item1
                                                    End Sub))
                           Next
+                          ' A named export leaves the custom style as it was typed.
+                          Export(m, "mnu_code_fanuc", Ui.TempFile(".fanuc"), Options(0, -1, -1, False, 1, False))
+                          Ui.WithModals(Sub() Ui.Item(m, "mnu_code_custom").PerformClick(),
+                                        Sub(f)
+                                            If f.Text = "Export Code As" Then Ui.ChooseFile(Ui.TempFile(".txt"))(f)
+                                            If TypeOf f Is DlgExportCode Then offered = Ui.Field(Of TextBox)(f, "lblStyle").Text
+                                        End Sub)
                       End Sub)
         Assert.Equal({"Please specify an export style", "Problems exporting code for file"}, said)
         Assert.False(IO.File.Exists(empty))
         Assert.False(IO.File.Exists(unknown))
         Assert.Contains("T1 M6 (FLAT END MILL 0.5)", IO.File.ReadAllLines(typed))
+        Assert.Equal("haas", offered)
     End Sub
 
     <Fact>

@@ -448,6 +448,38 @@ Public Class ToleranceTests
         Assert.Equal(Color.Green, colors(1))
     End Sub
 
+    <Fact>
+    Public Sub ProbingTabEvaluateMeasuresTheTolerancesFromTheProbeResults()
+        Dim rows As String = Nothing
+        Ui.RunProgram(Sub(m)
+                          NewBox(m)
+                          Dim f As List(Of Integer) = Faces(m)
+                          ' 5 +/-0.1 from the bottom to the top, and the flatness of the top.
+                          Dim dlg As DlgMakeTol = Open(Of DlgMakeTol)(m, "mnu_tol_mktol")
+                          Ui.Field(Of ContextMenuStrip)(dlg, "mnu_tols").Items("Linear Distance").PerformClick()
+                          ClickFace(m, f(0))
+                          ClickFace(m, f(1))
+                          Ui.Field(Of TextBox)(dlg, "txtValue").Text = "5"
+                          Ui.Field(Of TextBox)(dlg, "txtPlus").Text = "0.1"
+                          Ui.Field(Of TextBox)(dlg, "txtMinus").Text = "-0.1"
+                          Ui.Press(dlg, "OK")
+                          MakeTolerance(m, "Flatness Tolerance", "0.01", "", f(1))
+                          Dim probe As TreeNode = MakeProbe(m, f(1))
+                          Dim results As String = Ui.TempFile(".csv")
+                          System.IO.File.WriteAllText(results, Ui.Id(probe) & ",5.012" & vbLf)
+                          Ui.WithModals(Sub() Ui.Item(m, "mnu_probe_import_result").PerformClick(), Ui.ChooseFile(results))
+                          ShowTab(m, "tabsProg", "tabWorkplans")
+                          ShowTab(m, "tabsMain", "tabProbe")
+                          WorkplanTreeTests.Nodes(m).SelectedNode = probe
+                          Dim details As CtlProbeDetails = Ui.Field(Of CtlProbeDetails)(m.ctlExplore, "lstProbe")
+                          Ui.Press(details, "Evaluate")
+                          rows = ToleranceTests.Rows(Ui.Field(Of ListView)(details.lstTols, "lstTols"))
+                      End Sub)
+        ' The distance moves with its probed target face; one probe gives no spread.
+        Assert.Contains("5 inch +0.1 -0.1 (5.012)", rows)
+        Assert.Contains("0.01 inch (0)", rows)
+    End Sub
+
     ' J55 -----------------------------------------------------------------------------------------
 
     <Fact>

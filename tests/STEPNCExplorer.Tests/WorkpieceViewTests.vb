@@ -414,7 +414,10 @@ Public Class WorkpieceViewTests
         Dim name As String = Nothing, text As String = Nothing
         Dim sides As List(Of String) = Nothing
         Ui.RunProgram(Sub(m)
-                          ImportBox(m)
+                          Ui.Item(m, "mnu_file_new").PerformClick()
+                          Import(m, "mnu_import_workpiece", "pocket.stp")
+                          ' Faces of pocket.stp: 0 bottom, 1 top, 2 front, 3 back, 4 left, 5 right, 6 the pocket floor.
+                          Dim faces As List(Of Integer) = Tiles(m).Select(Function(t) t.Face).ToList()
                           Dim tv As TreeView = PartNodes(m)
                           Dim node As TreeNode = tv.Nodes(0)
                           tv.SelectedNode = node
@@ -428,13 +431,14 @@ Public Class WorkpieceViewTests
                           Ui.Field(Of ToolStripMenuItem)(tree, "pop_depth").PerformClick()
                           Ui.Field(Of ContextMenuStrip)(tree, "mnu_pop").Close()
                           Dim dlg As DlgFaceDepth = Application.OpenForms.OfType(Of DlgFaceDepth)().Single()
-                          sides = Ui.Field(Of ListView)(dlg, "lstFaces").Items.Cast(Of ListViewItem)().Select(Function(i) i.Text).ToList()
+                          sides = Ui.Field(Of ListView)(dlg, "lstFaces").Items.Cast(Of ListViewItem)() _
+                                  .Select(Function(i) i.Text.Replace(i.Name, "#f" & faces.IndexOf(Integer.Parse(i.Name.TrimStart("#"c))))).ToList()
                           dlg.Close()
                       End Sub)
         Assert.Equal("Bracket", name)
         Assert.EndsWith("Bracket", text)
-        Assert.Equal({"Top <no face>, Depth = 0", "Bottom <no face>, Depth = 0", "Front <no face>, Depth = 0",
-                      "Back <no face>, Depth = 0", "Left <no face>, Depth = 0", "Right <no face>, Depth = 0"}, sides)
+        Assert.Equal({"Top Face #f6, Depth = 5", "Bottom Face #f0, Depth = 0", "Front Face #f2, Depth = 0",
+                      "Back Face #f3, Depth = 0", "Left Face #f4, Depth = 0", "Right Face #f5, Depth = 0"}, sides)
     End Sub
 
     <Fact>
