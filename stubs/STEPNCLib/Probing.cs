@@ -172,7 +172,8 @@ namespace STEPNCLib.StandIn
             var t = Callouts.Of(tol_id, "TOLERANCE");
             if (t == null) return;
             bool sized = t.Get("type").EndsWith("_size") || t.Get("type").EndsWith("_distance");
-            var faces = new HashSet<int>(sized && Callouts.Ids(t.Get("target")).Count > 0 ? Callouts.Ids(t.Get("target")) : Callouts.Faces(tol_id));
+            var targets = Callouts.Ids(t.Get("target"));
+            var faces = new HashSet<int>(sized && targets.Count > 0 ? targets : Callouts.Faces(tol_id));
             var dev = Probes.All().Select(Probes.Of).Where(p => p.Has("result") && Callouts.Faces(p.Id).Any(faces.Contains))
                 .Select(p => p.GetDouble("result") - Probes.Expected(p)).ToList();
             if (dev.Count == 0) return;

@@ -116,18 +116,11 @@ namespace STEPNCLib.StandIn
             Store.Touch();
         }
 
-        public static Entity WorkpieceOfFace(int face)
-        {
-            var d = Store.Design;
-            var shape = d.Entities.Values.FirstOrDefault(e => e.Type == "SHAPE" && e.Children.Contains(face));
-            return shape == null ? null : d.Entities.Values.FirstOrDefault(e => e.Type == "WORKPIECE" && e.Children.Contains(shape.Id));
-        }
-
         public static int WorkpieceOf(Entity callout)
         {
             if (callout == null) return 0;
             if (callout.GetInt("workpiece") != 0) return callout.GetInt("workpiece");
-            var wp = Faces(callout.Id).Select(WorkpieceOfFace).FirstOrDefault(w => w != null);
+            var wp = Faces(callout.Id).Select(Workpieces.WorkpieceOfFace).FirstOrDefault(w => w != null);
             return wp == null ? 0 : wp.Id;
         }
 
@@ -320,8 +313,9 @@ namespace STEPNCLib.StandIn
                         && q.X <= box[3] + limit && q.Y <= box[4] + limit && q.Z <= box[5] + limit).ToList();
                     foreach (var face in shape.Children.Select(Store.Get).Where(f => f != null && f.Has("plane")))
                     {
-                        var v = face.GetNumbers("plane", 6);
-                        if (near.Any(q => Math.Abs((q - new Vec(v[0], v[1], v[2])).Dot(new Vec(v[3], v[4], v[5]))) <= limit))
+                        Vec point, normal;
+                        Workpieces.LocalPlane(face, out point, out normal);
+                        if (near.Any(q => Math.Abs((q - point).Dot(normal)) <= limit))
                             Callouts.AddFace(Callouts.Holder(ws.Id), face.Id);
                     }
                 }

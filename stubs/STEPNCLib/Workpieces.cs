@@ -183,12 +183,12 @@ namespace STEPNCLib.StandIn
             return 1;
         }
 
+        /// <summary>The WORKPIECE whose SHAPE holds the face (tolerances and features hold faces too), or null.</summary>
         public static Entity WorkpieceOfFace(int face_id)
         {
             var d = Store.Design;
-            var shape = d == null ? null : d.ParentOf(face_id);
-            var wp = shape == null ? null : d.ParentOf(shape.Id);
-            return wp != null && wp.Type == "WORKPIECE" ? wp : null;
+            var shape = d == null ? null : d.Entities.Values.FirstOrDefault(e => e.Type == "SHAPE" && e.Children.Contains(face_id));
+            return shape == null ? null : d.Entities.Values.FirstOrDefault(e => e.Type == "WORKPIECE" && e.Children.Contains(shape.Id));
         }
 
         public static Frame Placement(Entity wp) { return wp == null ? Frame.Identity : Frame.Parse(wp.Get("placement")); }
@@ -199,11 +199,19 @@ namespace STEPNCLib.StandIn
             point = normal = new Vec();
             var f = Store.Get(face_id);
             if (f == null || f.Type != "ADVANCED_FACE" || !f.Has("plane")) return false;
-            var v = f.GetNumbers("plane", 6);
             var p = Placement(WorkpieceOfFace(face_id));
-            point = p.Point(new Vec(v[0], v[1], v[2]));
-            normal = p.Dir(new Vec(v[3], v[4], v[5])).Unit;
+            LocalPlane(f, out point, out normal);
+            point = p.Point(point);
+            normal = p.Dir(normal).Unit;
             return true;
+        }
+
+        /// <summary>The plane of a face that has one (a point and the normal), in the coordinates of its shape.</summary>
+        public static void LocalPlane(Entity face, out Vec point, out Vec normal)
+        {
+            var v = face.GetNumbers("plane", 6);
+            point = new Vec(v[0], v[1], v[2]);
+            normal = new Vec(v[3], v[4], v[5]);
         }
 
         /// <summary>The frame three planar faces give (see the top of this file); false without it.</summary>
@@ -335,12 +343,13 @@ namespace STEPNCLib.StandIn
                 var b = shape.GetNumbers("box", 6);
                 foreach (var f in shape.Children.Select(Store.Get).Where(f => f != null && f.Has("plane")))
                 {
-                    var v = f.GetNumbers("plane", 6);
+                    Vec point, normal;
+                    Workpieces.LocalPlane(f, out point, out normal);
                     for (int i = 0; i < 6; i++)
                     {
                         var n = sides[i];
-                        if (new Vec(v[3], v[4], v[5]).Dot(n) < 0.999) continue;
-                        double d = n.Dot(n.X + n.Y + n.Z > 0 ? new Vec(b[3], b[4], b[5]) : new Vec(b[0], b[1], b[2])) - n.Dot(new Vec(v[0], v[1], v[2]));
+                        if (normal.Dot(n) < 0.999) continue;
+                        double d = n.Dot(n.X + n.Y + n.Z > 0 ? new Vec(b[3], b[4], b[5]) : new Vec(b[0], b[1], b[2])) - n.Dot(point);
                         if (face[i] == 0 || d > depth[i]) { depth[i] = d; face[i] = f.Id; }
                     }
                 }
