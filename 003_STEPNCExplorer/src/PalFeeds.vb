@@ -718,11 +718,14 @@ Public Class PalFeeds
 
     Private Sub ToolValChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dv.CellValueChanged
         ' Only edits typed by the user reach the server. Rows filled by Rows.Add or by code
-        ' outside an edit also raise CellValueChanged and are ignored here.
+        ' outside an edit also raise CellValueChanged and are ignored here. The server call and its
+        ' reload, which rebuilds the rows, wait until the grid has ended the edit (Enter moves on).
         If (dv.IsCurrentCellInEditMode = False) Then Exit Sub
-        ' A reload that clears the rows while the cell still edits commits it again (Mono).
+        ' A reload that clears the rows while the cell still edits commits it again (Mono), and so
+        ' do the Dir and Spindle values written below.
         If bUpdating Then Exit Sub
         If (e.RowIndex < 0 Or e.ColumnIndex < 0) Then Exit Sub
+        bUpdating = True
         Try
             Dim nID As Integer
 
@@ -732,7 +735,7 @@ Public Class PalFeeds
                 '  change Feed
                 Dim feed As Double
                 feed = dv.Rows(e.RowIndex).Cells(e.ColumnIndex).Value
-                ChangeFeed(nID, feed)
+                BeginInvoke(New MethodInvoker(Sub() ChangeFeed(nID, feed)))
 
             ElseIf dv.Columns(e.ColumnIndex).Name = "Spindle" Then
                 'change spindle
@@ -776,7 +779,7 @@ Public Class PalFeeds
                 End Select
                 dv.Rows(e.RowIndex).Cells("Dir").Value = Dir
                 dv.Rows(e.RowIndex).Cells("Spindle").Value = Abs(Speed)
-                ChangeSpindle(nID, Speed)
+                BeginInvoke(New MethodInvoker(Sub() ChangeSpindle(nID, Speed)))
 
             ElseIf dv.Columns(e.ColumnIndex).Name = "Dir" Then
                 Dim sDir As String
@@ -788,19 +791,20 @@ Public Class PalFeeds
                 Select Case sDir
                     Case "CCW"
                         dv.Rows(e.RowIndex).Cells("Spindle").Value = Abs(Speed)
-                        ChangeSpindle(nID, Abs(Speed))
+                        BeginInvoke(New MethodInvoker(Sub() ChangeSpindle(nID, Abs(Speed))))
                     Case "CW"
                         dv.Rows(e.RowIndex).Cells("Spindle").Value = Abs(Speed)
-                        ChangeSpindle(nID, -Abs(Speed))
+                        BeginInvoke(New MethodInvoker(Sub() ChangeSpindle(nID, -Abs(Speed))))
                     Case "off"
                         dv.Rows(e.RowIndex).Cells("Spindle").Value = 0
-                        ChangeSpindle(nID, 0)
+                        BeginInvoke(New MethodInvoker(Sub() ChangeSpindle(nID, 0)))
                 End Select
             End If
 
         Catch ex As Exception
 
         End Try
+        bUpdating = False
 
     End Sub
 

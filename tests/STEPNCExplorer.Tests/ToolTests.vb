@@ -197,6 +197,8 @@ Public Class ToolTests
     <Fact>
     Public Sub FeedsEditedInTheFeedsPaletteShowInTheToolTree()
         Dim feeds As Double() = Nothing
+        Dim dirs As String() = Nothing
+        Dim design As New List(Of String)
         Dim tip As String = Nothing
         Ui.RunProgram(Sub(m)
                           ImportPart(m)
@@ -205,20 +207,31 @@ Public Class ToolTests
                           Nodes(m).SelectedNode = t1
                           Dim pal As PalFeeds = Ui.Field(Of PalFeeds)(m, "oFeeds")
                           Dim grid As DataGridView = pal.dv
-                          Dim row As DataGridViewRow = grid.Rows.Cast(Of DataGridViewRow)().Single(Function(r) CDbl(r.Cells("Feed").Value) = 20)
-                          ' A feed typed in the cell, then Enter.
-                          grid.CurrentCell = row.Cells("Feed")
-                          grid.BeginEdit(True)
-                          grid.EditingControl.Text = "5"
-                          GetType(DataGridView).GetMethod("ProcessDialogKey", BindingFlags.Instance Or BindingFlags.NonPublic) _
-                              .Invoke(grid, New Object() {Keys.Enter})
+                          ' A feed, then a negative spindle speed, typed in the first of the two rows, each ended by Enter.
+                          For Each edit As String() In {New String() {"Feed", "5"}, New String() {"Spindle", "-1200"}}
+                              grid.CurrentCell = grid.Rows(0).Cells(edit(0))
+                              grid.BeginEdit(True)
+                              grid.EditingControl.Text = edit(1)
+                              GetType(DataGridView).GetMethod("ProcessDialogKey", BindingFlags.Instance Or BindingFlags.NonPublic) _
+                                  .Invoke(grid, New Object() {Keys.Enter})
+                              Application.DoEvents()
+                          Next
                           feeds = grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CDbl(r.Cells("Feed").Value)).ToArray()
+                          dirs = grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) String.Format("{0} {1}", r.Cells("Spindle").Value, r.Cells("Dir").Value)).ToArray()
+                          For i As Integer = 0 To m.ctlExplore.Data.oFind.GetTechnologyAllCount() - 1
+                              Dim feed, speed As Double
+                              m.ctlExplore.Data.oFind.GetTechnologyAllNext(i, feed, speed)
+                              design.Add(feed & " " & speed)
+                          Next
                           Mouse(t1, "OnMouseMove", MouseButtons.None)
                           tip = t1.ToolTipText
                       End Sub)
-        Assert.Equal({10.0, 5.0}, feeds)
-        ' 0.3 in at 10 in/min and 3 in at 5 in/min
-        Assert.Contains("Base Time: 38 sec", tip)
+        Assert.Equal({5.0, 20.0}, feeds)
+        ' A negative entry on a CW row turns it CCW, a positive speed in the design.
+        Assert.Equal({"5 1200", "20 -1200"}, design.Take(2))
+        Assert.Equal({"1200 CCW", "1200 CW"}, dirs)
+        ' 0.3 in at 5 in/min and 3 in at 20 in/min
+        Assert.Contains("Base Time: 13 sec", tip)
     End Sub
 
     <Fact>
