@@ -97,6 +97,14 @@ Public Module Ui
     ''' </summary>
     Public Function ChooseFile(ByVal path As String) As Action(Of Form)
         Return Sub(f)
+                   ' Mono lists the folder on a thread of its own, which ends the process if the
+                   ' dialog is gone by the time it hands the list on; the answer waits for it.
+                   Dim view As Control = f.Controls.Cast(Of Control)().First(Function(c) c.GetType().Name = "MWFFileView")
+                   Dim lister As Threading.Thread = Field(Of Threading.Thread)(Field(Of Object)(view, "vfs"), "worker")
+                   While lister IsNot Nothing AndAlso lister.IsAlive
+                       Application.DoEvents()
+                   End While
+                   Application.DoEvents()
                    Dim name As ComboBox = f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList)
                    name.Text = path
                    If Not Press(f, "Open") Then Press(f, "Save")
