@@ -10,6 +10,10 @@ Public Module Ui
     Private ReadOnly answers As New Stack(Of Action(Of Form))
     Private ReadOnly seen As New Stack(Of List(Of String))
     Private WithEvents modalTimer As New Timer With {.Interval = 50}
+    Private ReadOnly answering As New List(Of Form)
+    ' What failed inside a message loop. Thrown through Mono's loop, it would leave the loop's
+    ' state behind for the next run of the program, so it is thrown once the loop has ended.
+    Private failure As Runtime.ExceptionServices.ExceptionDispatchInfo
 
     ''' <summary>
     ''' Runs the action and hands every modal window it opens to answer, which may read it or
@@ -26,14 +30,31 @@ Public Module Ui
             answers.Pop()
             If answers.Count = 0 Then modalTimer.Stop()
         End Try
+        ThrowFailure()
         Return seen.Pop()
     End Function
 
+    Private Sub ThrowFailure()
+        Dim f As Runtime.ExceptionServices.ExceptionDispatchInfo = failure
+        failure = Nothing
+        If f IsNot Nothing Then f.Throw()
+    End Sub
+
     Private Sub modalTimer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles modalTimer.Tick
         For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
-            If f.Modal AndAlso f.Visible Then
+            ' A window being answered is not answered again while its answer pumps messages.
+            If f.Modal AndAlso f.Visible AndAlso Not answering.Contains(f) Then
+                answering.Add(f)
                 seen.Peek().Add(f.Text)
-                If answers.Peek() IsNot Nothing Then answers.Peek()(f)
+                Try
+                    If answers.Peek() IsNot Nothing Then answers.Peek()(f)
+                Catch ex As Exception
+                    If failure Is Nothing Then failure = Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex)
+                    ' The window's loop looks at Close only once a message comes; this one brings it.
+                    f.BeginInvoke(New MethodInvoker(AddressOf f.Close))
+                Finally
+                    answering.Remove(f)
+                End Try
                 If f.Visible Then f.Close()
             End If
         Next
@@ -55,6 +76,8 @@ Public Module Ui
                                t.Stop()
                                Try
                                    check(m)
+                               Catch ex As Exception
+                                   If failure Is Nothing Then failure = Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex)
                                Finally
                                    m.Close()
                                End Try
@@ -97,14 +120,6 @@ Public Module Ui
     ''' </summary>
     Public Function ChooseFile(ByVal path As String) As Action(Of Form)
         Return Sub(f)
-                   ' Mono lists the folder on a thread of its own, which ends the process if the
-                   ' dialog is gone by the time it hands the list on; the answer waits for it.
-                   Dim view As Control = f.Controls.Cast(Of Control)().First(Function(c) c.GetType().Name = "MWFFileView")
-                   Dim lister As Threading.Thread = Field(Of Threading.Thread)(Field(Of Object)(view, "vfs"), "worker")
-                   While lister IsNot Nothing AndAlso lister.IsAlive
-                       Application.DoEvents()
-                   End While
-                   Application.DoEvents()
                    Dim name As ComboBox = f.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle <> ComboBoxStyle.DropDownList)
                    name.Text = path
                    If Not Press(f, "Open") Then Press(f, "Save")
