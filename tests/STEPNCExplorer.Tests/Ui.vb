@@ -30,9 +30,15 @@ Public Module Ui
             answers.Pop()
             If answers.Count = 0 Then modalTimer.Stop()
         End Try
+        Dim met As List(Of String) = seen.Pop()
         ThrowFailure()
-        Return seen.Pop()
+        Return met
     End Function
+
+    ''' <summary>Keeps the first failure met inside a message loop.</summary>
+    Private Sub KeepFailure(ByVal ex As Exception)
+        If failure Is Nothing Then failure = Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex)
+    End Sub
 
     Private Sub ThrowFailure()
         Dim f As Runtime.ExceptionServices.ExceptionDispatchInfo = failure
@@ -49,7 +55,7 @@ Public Module Ui
                 Try
                     If answers.Peek() IsNot Nothing Then answers.Peek()(f)
                 Catch ex As Exception
-                    If failure Is Nothing Then failure = Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex)
+                    KeepFailure(ex)
                     ' The window's loop looks at Close only once a message comes; this one brings it.
                     f.BeginInvoke(New MethodInvoker(AddressOf f.Close))
                 Finally
@@ -77,7 +83,7 @@ Public Module Ui
                                Try
                                    check(m)
                                Catch ex As Exception
-                                   If failure Is Nothing Then failure = Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(ex)
+                                   KeepFailure(ex)
                                Finally
                                    m.Close()
                                End Try
