@@ -1418,7 +1418,7 @@ Public Class CtlExecTree
         Dim WPNode As TreeNode = Nothing, stpidx As Integer = 0, WPID As Integer = 0, nodeidx As Integer = 0
         FindInsertLocation(treeVals.SelectedNode, WPNode, WPID, stpidx, nodeidx)
         If WPID = 0 Or WPNode Is Nothing Then Exit Sub
-        Dim WPNew As Integer = oStp.oApt.WorkingstepAfter("New Workplan", stpidx, WPID)
+        Dim WPNew As Integer = oStp.oApt.WorkingstepAfter("New Workingstep", stpidx, WPID)
         Dim n As New TreeNode
         n.Name = "#" & WPNew
         n.Tag = "WORKINGSTEP"
