@@ -226,7 +226,7 @@ Public Class CtlFaceManager
             Case Callout.Tolerance
                 oCtl.DoWaitCursor()
                 oStp.oTol.AddFaceToCalloutAdd(nCalloutID, nID)
-                If Err.Number Then Return False
+                If Err.Number Then oCtl.DoDefaultCursor() : Return False
                 oStp.Changed()
                 oCtl.ViewCtl.ClearSelection()
                 oCtl.RefreshFaceForTolerance(nCalloutID)
@@ -234,7 +234,7 @@ Public Class CtlFaceManager
             Case Callout.Datum
                 oCtl.DoWaitCursor()
                 oStp.oTol.AddFaceToCalloutAdd(nCalloutID, nID)
-                If Err.Number Then Return False
+                If Err.Number Then oCtl.DoDefaultCursor() : Return False
                 oStp.Changed()
                 oCtl.ViewCtl.ClearSelection()
                 oCtl.ResetWorkpieceFaces()
@@ -242,7 +242,7 @@ Public Class CtlFaceManager
             Case Callout.Workingstep
                 oCtl.DoWaitCursor()
                 oStp.oTol.AddFaceToCalloutAdd(nCalloutID, nID)
-                If Err.Number Then Return False
+                If Err.Number Then oCtl.DoDefaultCursor() : Return False
                 oStp.Changed()
                 oCtl.ViewCtl.ClearSelection()
                 oStp.NotifyExecChangeFaces(Me, nCalloutID)
@@ -373,6 +373,9 @@ Public Class CtlFaceManager
 
     Private Sub lstFaces_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lstFaces.DragDrop
         ' Reordering changes only the list. No library call is made.
+        scrollTimer.Enabled = False
+        ClearLVHighlight(lstFaces)
+        mintSavedHoverIndex = -1
         If lstFaces.SelectedItems.Count = 0 Then Exit Sub
         Dim liSelItems(), liSelItem, liNewItem As ListViewItem
         Dim intIndex As Integer
@@ -397,7 +400,7 @@ Public Class CtlFaceManager
             intNewIndex = intIndex
             ' Dropping onto one of the dragged rows stops the move.
             If intNewIndex = liSelItem.Index Then
-                Exit Sub
+                Exit For
             ElseIf liSelItem.Index < intNewIndex Then
                 intNewIndex += 1
             Else
@@ -405,9 +408,11 @@ Public Class CtlFaceManager
             End If
             ' A clone is inserted because a ListView item cannot be in the collection twice.
             liNewItem = liSelItem.Clone
+            liNewItem.Name = liSelItem.Name
             lstFaces.Items.Insert(intNewIndex, liNewItem)
             lstFaces.Items.Remove(liSelItem)
         Next
+        If lstFaces.Items.ContainsKey("PICKNEW") Then AddPickReminder()
     End Sub
 
     Private mobjHoverItem As ListViewItem
@@ -438,7 +443,11 @@ Public Class CtlFaceManager
             scrollTimer.Enabled = False
         End If
 
-        e.Effect = DragDropEffects.Move
+        If e.Data.GetDataPresent("System.Windows.Forms.ListView+SelectedListViewItemCollection") Then
+            e.Effect = DragDropEffects.Move
+        Else
+            e.Effect = DragDropEffects.None
+        End If
 
         ptsFirst.X = e.X
         ptsFirst.Y = e.Y
@@ -470,6 +479,7 @@ Public Class CtlFaceManager
                 ' After the faces are added, the list is reloaded from the model and the listeners
                 ' are notified. Tolerances do nothing here.
                 oStp.oTol.AddFacesWithinThresholdToWorkingstep(nCalloutID, -1)
+                oStp.Changed()
                 LoadWorkingstep(nCalloutID)
                 oStp.NotifyExecChangeFaces(Me, nCalloutID)
                 oCtl.RefreshFaceForExec(nCalloutID)
