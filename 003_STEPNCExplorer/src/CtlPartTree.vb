@@ -701,6 +701,7 @@ hell:
                 Try
                     oStp.oApt.ExportWorkpiece(nID, oSave.FileName)
                 Catch ex As Exception
+                    MessageBox.Show(Me, ex.Message, "Save Workpiece as STEP File", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 End Try
             End If
         End If
