@@ -1770,10 +1770,10 @@ Public Class CtlSTEPNCExplore
             If strPath = "" Then Exit Sub
 
             Try
-                ' Export failures are ignored without any message.
+                ' Export failures are reported to the user.
                 Me.oStp.oApt.ExportToolGeometry(Me.oStp.oFind.GetToolIdentifier(nTool), strPath)
             Catch ex As Exception
-                'do nothing
+                MsgBox("Problems exporting tool shape." & ControlChars.CrLf & ex.Message, MsgBoxStyle.Exclamation, "Export Tool Shape")
             End Try
 
         End If
