@@ -74,7 +74,9 @@ Friend Class DlgCustomTools
         ' planned count.
         If bDirtyTool Then
             For Each dgRow In toolprops.Rows
-                oStp.oApt.SetCNCexportActualFlutes(CInt(dgRow.Cells("id").Value), CInt(dgRow.Cells("act_flutes").Value))
+                If Not IsDBNull(dgRow.Cells("act_flutes").Value) Then
+                    oStp.oApt.SetCNCexportActualFlutes(CInt(dgRow.Cells("id").Value), CInt(dgRow.Cells("act_flutes").Value))
+                End If
             Next
         End If
         Me.Cursor = System.Windows.Forms.Cursors.Default
