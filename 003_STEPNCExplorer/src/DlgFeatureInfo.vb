@@ -208,7 +208,7 @@ Friend Class DlgFeatureInfo
                     grid_pos.Rows.Add("Diameter", width)
                     grid_pos.Rows.Add("Sweep Angle", sweep_angle)
                 ElseIf (oStp.oFind.GetFeatureOutsideProfileOpenLinear(nId, nProfId, depth, length, corner_x, corner_y, corner_z)) Then
-                    AddGroup("Circular Profile")
+                    AddGroup("Linear Profile")
                     grid_pos.Rows.Add("Depth", depth)
                     grid_pos.Rows.Add("Length", length)
                 ElseIf (oStp.oFind.GetFeatureOutsideProfileClosedGeneral(nId, nProfId, depth, corner_x, corner_y, corner_z)) Then
