@@ -160,7 +160,12 @@ Friend Class DlgMachineAxis
         Try
             oCtl.ViewCtl.SetWorkpieceOffset(posx.Value, posy.Value, posz.Value)
         Catch ex As Exception
-
+            ' Puts back the offset the view still holds.
+            Dim x, y, z, range As Double
+            oCtl.ViewCtl.GetWorkpieceOffset(x, y, z, range)
+            posx.Value = x
+            posy.Value = y
+            posz.Value = z
         End Try
     End Sub
 End Class
