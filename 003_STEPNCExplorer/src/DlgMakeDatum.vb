@@ -114,6 +114,11 @@ Friend Class DlgMakeDatum
             Else
                 out_lngToltype = oStp.oTol.AddDatum(strLabel, lngEid)
             End If
+            If out_lngToltype = 0 Then
+                Me.Cursor = System.Windows.Forms.Cursors.Default
+                MsgBox("Could not create the datum", MsgBoxStyle.Exclamation)
+                Exit Sub
+            End If
         End If
 
         ' All other faces, but first face to add more faces to the datum polyline

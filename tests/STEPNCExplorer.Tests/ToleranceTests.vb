@@ -198,6 +198,7 @@ Public Class ToleranceTests
     Public Sub DefinitionDialogsRefuseMissingFacesLabelsAndValues()
         Dim shown As New List(Of String)
         Dim stillOpen As Integer, tree As String = Nothing
+        Dim sameLabel As List(Of String) = Nothing, sameLabelOpen As Boolean
         Ui.RunProgram(Sub(m)
                           NewBox(m)
                           Dim f As List(Of Integer) = Faces(m)
@@ -233,6 +234,15 @@ Public Class ToleranceTests
                           For Each d As Form In {datum, tol, tex}
                               Ui.Press(d, "Cancel")
                           Next
+
+                          ' A label already in use makes no datum: the dialog says so and stays open.
+                          MakeDatum(m, f(0))
+                          Dim again As DlgMakeDatum = Open(Of DlgMakeDatum)(m, "mnu_tol_mkdatum")
+                          ClickFace(m, f(1))
+                          Ui.Field(Of RadioButton)(again, "optDatumA").Checked = True
+                          sameLabel = Messages(Sub() Ui.Press(again, "OK"))
+                          sameLabelOpen = Application.OpenForms.Cast(Of Form)().Contains(again)
+                          Ui.Press(again, "Cancel")
                       End Sub)
         Assert.Equal({"Please pick a face for the datum", "Please specify a label for the datum",
                       "Please pick a face for the tolerance", "Please pick a target face for the tolerance",
@@ -240,6 +250,8 @@ Public Class ToleranceTests
                       "Please pick a face for the surface texture", "Please specify a numeric value for the surface texture"}, shown)
         Assert.Equal(3, stillOpen)
         Assert.Equal("Workpiece - box" & vbLf, tree)
+        Assert.Equal({"Could not create the datum"}, sameLabel)
+        Assert.True(sameLabelOpen)
     End Sub
 
     ' DlgMakeTol: "Linear Distance (directed)" makes its tolerance (its case was numbered 921) -----
