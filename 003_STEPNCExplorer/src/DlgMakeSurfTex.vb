@@ -138,6 +138,12 @@ Friend Class DlgMakeSurfTex
         On Error Resume Next
 
         id = oStp.oTol.AddSurfaceTextureParameter(face, label, value, txtMethod.Text)
+        If id = 0 Then
+            MsgBox("Could not create the surface texture", MsgBoxStyle.Exclamation)
+            Cursor = System.Windows.Forms.Cursors.Default
+            Exit Sub
+        End If
+        Err.Clear()
         ' If there is more than one face selected then add those faces to the
         ' new surface texture
         If lstFace.Count > 1 Then
