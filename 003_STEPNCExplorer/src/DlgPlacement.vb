@@ -49,17 +49,17 @@ Friend Class DlgPlacement
 		
 		data.oApt.GetWorkpiecePlacement(wp, x, y, z, rotX, rotY, rotZ, refX, refY, refZ)
 		
-		txtStockLocationX.Text = CStr(x)
-		txtStockLocationY.Text = CStr(y)
-		txtStockLocationZ.Text = CStr(z)
+		txtStockLocationX.Text = x.ToString(CultureInfo.InvariantCulture)
+		txtStockLocationY.Text = y.ToString(CultureInfo.InvariantCulture)
+		txtStockLocationZ.Text = z.ToString(CultureInfo.InvariantCulture)
 		
-		txtAxisX.Text = CStr(rotX)
-		txtAxisY.Text = CStr(rotY)
-		txtAxisZ.Text = CStr(rotZ)
+		txtAxisX.Text = rotX.ToString(CultureInfo.InvariantCulture)
+		txtAxisY.Text = rotY.ToString(CultureInfo.InvariantCulture)
+		txtAxisZ.Text = rotZ.ToString(CultureInfo.InvariantCulture)
 		
-		txtRefX.Text = CStr(refX)
-		txtRefY.Text = CStr(refY)
-		txtRefZ.Text = CStr(refZ)
+		txtRefX.Text = refX.ToString(CultureInfo.InvariantCulture)
+		txtRefY.Text = refY.ToString(CultureInfo.InvariantCulture)
+		txtRefZ.Text = refZ.ToString(CultureInfo.InvariantCulture)
 	End Sub
 	
 	''' <summary>

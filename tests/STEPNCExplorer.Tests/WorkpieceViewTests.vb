@@ -198,6 +198,7 @@ Public Class WorkpieceViewTests
     <Fact>
     Public Sub WorkpiecePlacementSetInTheDialogReadsBack()
         Dim reopened As String = Nothing, placed As String = Nothing, onShow As New List(Of Integer)
+        Dim commaLocale As String = Nothing
         Ui.RunProgram(Sub(m)
                           ImportBox(m)
                           onShow.Add(Tiles(m).Count)
@@ -210,9 +211,19 @@ Public Class WorkpieceViewTests
                           Ui.WithModals(Sub() Ui.Item(m, "mnu_setup_placement_workpiece").PerformClick(),
                                         Sub(f) reopened = Fields(f))
                           placed = Placement(m, m.ctlExplore.Data.oFind.GetWorkpieceToBeOfMain())
+                          ' Under a locale with a decimal comma, OK on the untouched fields keeps the fractions.
+                          Dim culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+                          Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("de-DE")
+                          Try
+                              Ui.WithModals(Sub() Ui.Item(m, "mnu_setup_placement_workpiece").PerformClick(), Sub(f) Ui.Press(f, "OK"))
+                          Finally
+                              Threading.Thread.CurrentThread.CurrentCulture = culture
+                          End Try
+                          commaLocale = Placement(m, m.ctlExplore.Data.oFind.GetWorkpieceToBeOfMain())
                       End Sub)
         Assert.Equal("1.5 -2 3 0 0 1 0 1 0", reopened)
         Assert.Equal("1.5 -2 3 0 0 1 0 1 0", placed)
+        Assert.Equal("1.5 -2 3 0 0 1 0 1 0", commaLocale)
         Assert.Equal({6, 6}, onShow) ' the shape still on show after the placement
     End Sub
 
