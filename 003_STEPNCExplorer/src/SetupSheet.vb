@@ -13,16 +13,19 @@ Module SetupSheet
         ' it if it exists.
         Dim f As Integer = FreeFile()
         FileOpen(f, FileName, OpenMode.Output)
-        Dim nWpID As Integer = oFind.GetWorkpieceToBeOfMain()
-        PrintLine(f, "STEP-NC SETUP SHEET: " & oFind.GetWorkpieceName(nWpID))
-        PrintLine(f, "------------------------------------------------")
-        ' Sections are written in this order: stock, then tools, then operations. FileClose runs
-        ' only if all three finish. The only return value is True, so failures reach the caller as
-        ' exceptions.
-        WriteStock(f)
-        WriteTools(f)
-        WriteOperations(f)
-        FileClose(f)
+        Try
+            Dim nWpID As Integer = oFind.GetWorkpieceToBeOfMain()
+            PrintLine(f, "STEP-NC SETUP SHEET: " & oFind.GetWorkpieceName(nWpID))
+            PrintLine(f, "------------------------------------------------")
+            ' Sections are written in this order: stock, then tools, then operations. FileClose runs
+            ' even if one of them throws. The only return value is True, so failures reach the caller as
+            ' exceptions.
+            WriteStock(f)
+            WriteTools(f)
+            WriteOperations(f)
+        Finally
+            FileClose(f)
+        End Try
         Return True
     End Function
     Private Sub WriteStock(ByRef dst As Integer)
