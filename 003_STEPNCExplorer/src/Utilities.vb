@@ -202,6 +202,10 @@ Friend Module Utilities
         ' Keeps up to six decimals, so 0.0125 stays "0.0125".
         Dim sFeed As String = Format(dFeed, "0.######")
 
+        If sUnit <> "" Then
+            sFeed &= " " & sUnit
+        End If
+
         Return sFeed
 
     End Function
@@ -750,8 +754,10 @@ Friend Module Utilities
         End If
 
         ' Centered text vertically
-        e.Graphics.DrawString(e.Node.Text, thisFont, New SolidBrush(textColor),
-                              e.Bounds.Left, CInt(e.Bounds.Top + (e.Bounds.Height - textSize.Height) / 2))
+        Using textBrush As New SolidBrush(textColor)
+            e.Graphics.DrawString(e.Node.Text, thisFont, textBrush,
+                                  e.Bounds.Left, CInt(e.Bounds.Top + (e.Bounds.Height - textSize.Height) / 2))
+        End Using
 
     End Sub
 
