@@ -196,7 +196,7 @@ Partial Public Class Main
         dlgSave.Filter = "XML Files (*.xml)|*.xml|All Files (*.*)|*.*"
         If dlgSave.ShowDialog() = DialogResult.OK Then
             Refresh()
-            CType(ctlExplore.Data.oTol, STEPNCLib.ITolerance).ExportToolStatus(dlgSave.FileName)
+            ctlExplore.Data.oTol.ExportToolStatus(dlgSave.FileName)
         End If
     End Sub
 
@@ -206,7 +206,7 @@ Partial Public Class Main
         dlgBrowse.SelectedPath = ctlExplore.Data.strISO13399Dir
         If dlgBrowse.ShowDialog() = DialogResult.OK Then
             Refresh()
-            CType(ctlExplore.Data.oApt, STEPNCLib.IAptStepMaker).SaveISO13399Data(dlgBrowse.SelectedPath)
+            ctlExplore.Data.oApt.SaveISO13399Data(dlgBrowse.SelectedPath)
         End If
     End Sub
 
@@ -216,7 +216,7 @@ Partial Public Class Main
         If dlgSave.ShowDialog() = DialogResult.OK Then
             Refresh()
             ' The script names the design file and the directory its parts are written to.
-            CType(ctlExplore.Data.oTol, STEPNCLib.ITolerance).ExportConfiguration(dlgSave.FileName, ctlExplore.Data.strFileName, Path.GetDirectoryName(dlgSave.FileName))
+            ctlExplore.Data.oTol.ExportConfiguration(dlgSave.FileName, ctlExplore.Data.strFileName, Path.GetDirectoryName(dlgSave.FileName))
         End If
     End Sub
 
@@ -224,7 +224,7 @@ Partial Public Class Main
         Utilities.ConfigSave(dlgSave, "stepnc", "Export AP238 CC1 As")
         If dlgSave.ShowDialog() = DialogResult.OK Then
             Refresh()
-            CType(ctlExplore.Data.oApt, STEPNCLib.IAptStepMaker).ExportAP238CC1(dlgSave.FileName)
+            ctlExplore.Data.oApt.ExportAP238CC1(dlgSave.FileName)
         End If
     End Sub
 
@@ -613,7 +613,7 @@ Partial Public Class Main
             Me.Refresh()
             ' The library reads the file directly, so the full reload notification afterwards is
             ' what brings the views up to date.
-            CType(ctlExplore.Data.oApt, STEPNCLib.IAptStepMaker).ReadCatiaAPTclfile(dlgOpen.FileName)
+            ctlExplore.Data.oApt.ReadCatiaAPTclfile(dlgOpen.FileName)
             ctlExplore.Data.NotifyCompleteReload(Me, True, True)
         End If
 
@@ -626,7 +626,7 @@ Partial Public Class Main
 
         If (dlgOpen.ShowDialog() = DialogResult.OK) Then
             Me.Refresh()
-            CType(ctlExplore.Data.oApt, STEPNCLib.IAptStepMaker).ReadCatiaAptPlateClfile(dlgOpen.FileName)
+            ctlExplore.Data.oApt.ReadCatiaAptPlateClfile(dlgOpen.FileName)
             ctlExplore.Data.NotifyCompleteReload(Me, True, True)
         End If
 
@@ -638,7 +638,7 @@ Partial Public Class Main
 
         If (dlgOpen.ShowDialog() = DialogResult.OK) Then
             Me.Refresh()
-            CType(ctlExplore.Data.oApt, STEPNCLib.IAptStepMaker).ReadProeAPTclfile(dlgOpen.FileName)
+            ctlExplore.Data.oApt.ReadProeAPTclfile(dlgOpen.FileName)
             ctlExplore.Data.NotifyCompleteReload(Me, True, True)
         End If
     End Sub
@@ -649,7 +649,7 @@ Partial Public Class Main
 
         If (dlgOpen.ShowDialog() = DialogResult.OK) Then
             Me.Refresh()
-            CType(ctlExplore.Data.oApt, STEPNCLib.IAptStepMaker).ReadUgsAPTclfile(dlgOpen.FileName)
+            ctlExplore.Data.oApt.ReadUgsAPTclfile(dlgOpen.FileName)
             ctlExplore.Data.NotifyCompleteReload(Me, True, True)
         End If
     End Sub
@@ -660,7 +660,7 @@ Partial Public Class Main
 
         If (dlgOpen.ShowDialog() = DialogResult.OK) Then
             Me.Refresh()
-            CType(ctlExplore.Data.oApt, STEPNCLib.IAptStepMaker).ImportFanuc(dlgOpen.FileName)
+            ctlExplore.Data.oApt.ImportFanuc(dlgOpen.FileName)
             ctlExplore.Data.NotifyCompleteReload(Me, True, True)
         End If
     End Sub
@@ -671,7 +671,7 @@ Partial Public Class Main
 
         If (dlgOpen.ShowDialog() = DialogResult.OK) Then
             Me.Refresh()
-            CType(ctlExplore.Data.oApt, STEPNCLib.IAptStepMaker).ImportHaas(dlgOpen.FileName)
+            ctlExplore.Data.oApt.ImportHaas(dlgOpen.FileName)
             ctlExplore.Data.NotifyCompleteReload(Me, True, True)
         End If
     End Sub
@@ -682,7 +682,7 @@ Partial Public Class Main
 
         If (dlgOpen.ShowDialog() = DialogResult.OK) Then
             Me.Refresh()
-            CType(ctlExplore.Data.oApt, STEPNCLib.IAptStepMaker).ImportSiemens(dlgOpen.FileName)
+            ctlExplore.Data.oApt.ImportSiemens(dlgOpen.FileName)
             ctlExplore.Data.NotifyCompleteReload(Me, True, True)
         End If
     End Sub
@@ -706,8 +706,8 @@ Partial Public Class Main
             ' the load fails.
             UserSettings.SaveString("ISO 13399 Tool Data", "Database Path", dlgBrowse.SelectedPath)
             ctlExplore.Data.strISO13399Dir = dlgBrowse.SelectedPath
-            CType(ctlExplore.Data.oApt, STEPNCLib.IAptStepMaker).LoadISO13399Data(dlgBrowse.SelectedPath)
-            CType(ctlExplore.Data.oTol, STEPNCLib.ITolerance).ResetTool() 'force tool selection
+            ctlExplore.Data.oApt.LoadISO13399Data(dlgBrowse.SelectedPath)
+            ctlExplore.Data.oTol.ResetTool() 'force tool selection
             ctlExplore.Data.NotifyToolsReload(Me, True)
             DoStatus("")
 
@@ -721,7 +721,7 @@ Partial Public Class Main
 
         If (dlgOpen.ShowDialog() = DialogResult.OK) Then
             Me.Refresh()
-            CType(ctlExplore.Data.oTol, STEPNCLib.ITolerance).ImportUsingConfiguration(dlgOpen.FileName)
+            ctlExplore.Data.oTol.ImportUsingConfiguration(dlgOpen.FileName)
             ctlExplore.Data.NotifyCompleteReload(Me, True, True)
         End If
     End Sub
@@ -760,7 +760,7 @@ Partial Public Class Main
     Private Sub ResetTolerance_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_reset_tols.Click
         If Not ctlExplore.HasData Then Exit Sub
         Me.DoStatus("Clearing tolerance current values")
-        CType(ctlExplore.Data.oTol, STEPNCLib.ITolerance).ResetTolerance()
+        ctlExplore.Data.oTol.ResetTolerance()
         ctlExplore.Data.NotifyToleranceRefreshValues(Me, False)
         Me.DoStatus("")
     End Sub
@@ -768,7 +768,7 @@ Partial Public Class Main
     Private Sub ResetToolProp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_reset_toolprop.Click
         If Not ctlExplore.HasData Then Exit Sub
         Me.DoStatus("Clearing tool property current values")
-        CType(ctlExplore.Data.oTol, STEPNCLib.ITolerance).ResetTool()
+        ctlExplore.Data.oTol.ResetTool()
         ctlExplore.Data.NotifyToolsRefreshValues(Me, False)
         Me.DoStatus("")
     End Sub
@@ -776,7 +776,7 @@ Partial Public Class Main
     Private Sub ApplyToolAdvice_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnu_tol_apply_advice.Click
         If Not ctlExplore.HasData Then Exit Sub
         Me.DoStatus("Applying tool advice")
-        CType(ctlExplore.Data.oTol, STEPNCLib.ITolerance).TakeToolAdvice()
+        ctlExplore.Data.oTol.TakeToolAdvice()
         ctlExplore.Data.NotifyToolsRefreshValues(Me, False)
         Me.DoStatus("")
     End Sub
@@ -833,7 +833,7 @@ Partial Public Class Main
         If (dlgSave.ShowDialog() = DialogResult.OK) Then
             Me.Refresh()
 
-            CType(ctlExplore.Data.oTol, STEPNCLib.ITolerance).ExportProbeInitialData(dlgSave.FileName, ProbeUnitString())
+            ctlExplore.Data.oTol.ExportProbeInitialData(dlgSave.FileName, ProbeUnitString())
         End If
     End Sub
 
@@ -845,7 +845,7 @@ Partial Public Class Main
         If (dlgOpen.ShowDialog() = DialogResult.OK) Then
             Me.Refresh()
 
-            CType(ctlExplore.Data.oTol, STEPNCLib.ITolerance).ImportProbeResultData(dlgOpen.FileName, ProbeUnitString())
+            ctlExplore.Data.oTol.ImportProbeResultData(dlgOpen.FileName, ProbeUnitString())
             ' Only the import changes the design, so only it marks the data as changed; the
             ' exports leave it unmarked.
             ctlExplore.Data.Changed()
@@ -860,7 +860,7 @@ Partial Public Class Main
         If (dlgSave.ShowDialog() = DialogResult.OK) Then
             Me.Refresh()
 
-            CType(ctlExplore.Data.oTol, STEPNCLib.ITolerance).ExportProbeResultData(dlgSave.FileName, ProbeUnitString())
+            ctlExplore.Data.oTol.ExportProbeResultData(dlgSave.FileName, ProbeUnitString())
         End If
     End Sub
 
@@ -1158,13 +1158,13 @@ Partial Public Class Main
 
         'update items list
         nav_designs.DropDownItems.Clear()
-        For i As Integer = 0 To CType(qData.oFind, STEPNCLib.IFinder).CursorDesignCount() - 1
-            Dim node As String = CType(qData.oFind, STEPNCLib.IFinder).CursorDesignNameAt(i)
+        For i As Integer = 0 To qData.oFind.CursorDesignCount() - 1
+            Dim node As String = qData.oFind.CursorDesignNameAt(i)
             nav_designs.DropDownItems.Add(New System.Windows.Forms.ToolStripMenuItem(node, Nothing, AddressOf NavItem_Click))
         Next
 
         'udpate checked
-        Dim tsr As System.Windows.Forms.ToolStripItem = nav_designs.DropDownItems(CType(qData.oFind, STEPNCLib.IFinder).CursorDesignAt())
+        Dim tsr As System.Windows.Forms.ToolStripItem = nav_designs.DropDownItems(qData.oFind.CursorDesignAt())
         If TypeOf tsr Is System.Windows.Forms.ToolStripMenuItem Then
             CType(tsr, System.Windows.Forms.ToolStripMenuItem).Checked = True
         End If
