@@ -18,7 +18,7 @@ Friend Class DlgAlignByFace
 		End If
 			
 		saved_viewmode = oCtl.ViewMode
-		oCtl.ViewMode = 146
+		oCtl.ViewMode = CtlSTEPNCExplore.VIEW_PICK_FACE
 		' The handler is not attached yet, so the toolbar is synced once by hand.
 		ViewModeChanged(Me)
 		
@@ -120,33 +120,33 @@ Friend Class DlgAlignByFace
 	Private Sub lstOrigin_EnablePickClick(ByVal sender As Object) Handles lstOrigin.EnablePickClick
 		lstOrigin.EnablePick = True
 		lstTarget.EnablePick = False
-		oCtl.ViewMode = 146
+		oCtl.ViewMode = CtlSTEPNCExplore.VIEW_PICK_FACE
 	End Sub
 	
 	Private Sub lstTarget_EnablePickClick(ByVal sender As Object) Handles lstTarget.EnablePickClick
 		lstOrigin.EnablePick = False
 		lstTarget.EnablePick = True
-		oCtl.ViewMode = 146
+		oCtl.ViewMode = CtlSTEPNCExplore.VIEW_PICK_FACE
 	End Sub
 	
 	Private Sub ViewModeChanged(ByVal sender As Object)
 		Dim mode As Integer = oCtl.ViewMode
 		
 		' Any mode other than these three leaves every button unchecked.
-		tb_rotate.Checked = (mode = 17)
-		tb_pan.Checked = (mode = 33)
-		tb_pickface.Checked = (mode = 146)
+		tb_rotate.Checked = (mode = CtlSTEPNCExplore.VIEW_ROTATE)
+		tb_pan.Checked = (mode = CtlSTEPNCExplore.VIEW_PAN)
+		tb_pickface.Checked = (mode = CtlSTEPNCExplore.VIEW_PICK_FACE)
 	End Sub
 	
 	Private Sub Orbit_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tb_rotate.Click
-		oCtl.ViewMode = 17
+		oCtl.ViewMode = CtlSTEPNCExplore.VIEW_ROTATE
 	End Sub
 	
 	Private Sub Pan_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tb_pan.Click
-		oCtl.ViewMode = 33
+		oCtl.ViewMode = CtlSTEPNCExplore.VIEW_PAN
 	End Sub
 	
 	Private Sub PickFace_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tb_pickface.Click
-		oCtl.ViewMode = 146
+		oCtl.ViewMode = CtlSTEPNCExplore.VIEW_PICK_FACE
 	End Sub
 End Class

@@ -27,7 +27,7 @@ Friend Class DlgFaceManage
 
         ' Save the old viewmode.  Set the new viewmode.
         saved_viewmode = oCtl.ViewMode
-        oCtl.ViewMode = 146
+        oCtl.ViewMode = CtlSTEPNCExplore.VIEW_PICK_FACE
         ' Called directly because the handler is not attached yet. This brings the toolbar checks
         ' in line with pick mode.
         Call ViewModeChanged(Me)
@@ -113,7 +113,7 @@ Friend Class DlgFaceManage
 
     Private Sub lstFace_EnablePickClick(ByVal sender As Object) Handles lstFace.EnablePickClick
         ' Now we want to pick faces :)
-        oCtl.ViewMode = 146
+        oCtl.ViewMode = CtlSTEPNCExplore.VIEW_PICK_FACE
     End Sub
 
     ' --------------------------------------------------------
@@ -125,21 +125,21 @@ Friend Class DlgFaceManage
         m = oCtl.ViewMode
         ' These mode values must match the ones set by the toolbar click handlers. Any other mode
         ' leaves all three buttons unchecked.
-        tb_rotate.Checked = (m = 17)
-        tb_pan.Checked = (m = 33)
-        tb_pickface.Checked = (m = 146)
+        tb_rotate.Checked = (m = CtlSTEPNCExplore.VIEW_ROTATE)
+        tb_pan.Checked = (m = CtlSTEPNCExplore.VIEW_PAN)
+        tb_pickface.Checked = (m = CtlSTEPNCExplore.VIEW_PICK_FACE)
     End Sub
 
     Private Sub Orbit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tb_rotate.Click
-        oCtl.ViewMode = 17
+        oCtl.ViewMode = CtlSTEPNCExplore.VIEW_ROTATE
     End Sub
 
     Private Sub Pan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tb_pan.Click
-        oCtl.ViewMode = 33
+        oCtl.ViewMode = CtlSTEPNCExplore.VIEW_PAN
     End Sub
 
     Private Sub PickFace_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tb_pickface.Click
-        oCtl.ViewMode = 146
+        oCtl.ViewMode = CtlSTEPNCExplore.VIEW_PICK_FACE
     End Sub
 
 #End Region

@@ -353,7 +353,7 @@ Friend Class DlgFeatureInfo
     End Sub
 
     Private Sub Done_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles OKButton.Click
-        oCtl.ViewMode = 17
+        oCtl.ViewMode = CtlSTEPNCExplore.VIEW_ROTATE
         Me.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.Close()
     End Sub

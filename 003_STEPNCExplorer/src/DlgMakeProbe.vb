@@ -20,7 +20,7 @@ Friend Class DlgMakeProbe
 
         ' FormClosing puts the caller's view mode back and removes both handlers.
         saved_viewmode = oCtl.ViewMode
-        oCtl.ViewMode = 146
+        oCtl.ViewMode = CtlSTEPNCExplore.VIEW_PICK_FACE
         ViewModeChanged(Me)
         AddHandler oCtl.ViewCtl.PickFace, AddressOf Me.ViewPickFace
         AddHandler oCtl.ViewModeChanged, AddressOf Me.ViewModeChanged
@@ -125,25 +125,25 @@ Friend Class DlgMakeProbe
     End Sub
 
     Private Sub lstFace_EnablePickClick(ByVal sender As Object) Handles lstFace.EnablePickClick
-        oCtl.ViewMode = 146
+        oCtl.ViewMode = CtlSTEPNCExplore.VIEW_PICK_FACE
     End Sub
 
     Private Sub ViewModeChanged(ByVal sender As Object)
         Dim vm As Integer = oCtl.ViewMode
-        tb_rotate.Checked = (vm = 17)
-        tb_pan.Checked = (vm = 33)
-        tb_pickface.Checked = (vm = 146)
+        tb_rotate.Checked = (vm = CtlSTEPNCExplore.VIEW_ROTATE)
+        tb_pan.Checked = (vm = CtlSTEPNCExplore.VIEW_PAN)
+        tb_pickface.Checked = (vm = CtlSTEPNCExplore.VIEW_PICK_FACE)
     End Sub
 
     Private Sub Orbit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tb_rotate.Click
-        oCtl.ViewMode = 17
+        oCtl.ViewMode = CtlSTEPNCExplore.VIEW_ROTATE
     End Sub
 
     Private Sub Pan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tb_pan.Click
-        oCtl.ViewMode = 33
+        oCtl.ViewMode = CtlSTEPNCExplore.VIEW_PAN
     End Sub
 
     Private Sub PickFace_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tb_pickface.Click
-        oCtl.ViewMode = 146
+        oCtl.ViewMode = CtlSTEPNCExplore.VIEW_PICK_FACE
     End Sub
 End Class

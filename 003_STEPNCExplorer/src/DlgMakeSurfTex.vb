@@ -32,7 +32,7 @@ Friend Class DlgMakeSurfTex
         saved_viewmode = oCtl.ViewMode
         ' Pick-face mode; the same value checks tb_pickface in ViewModeChanged, so the picking
         ' handler below only gets faces while this mode is set.
-        oCtl.ViewMode = 146
+        oCtl.ViewMode = CtlSTEPNCExplore.VIEW_PICK_FACE
         ' Called once by hand so the toolbar matches the mode before any ViewModeChanged event
         ' arrives.
         ViewModeChanged(Me)
@@ -173,20 +173,20 @@ Friend Class DlgMakeSurfTex
         ' new view mode
         Dim mode As Integer = oCtl.ViewMode
         ' At most one button is checked; any other mode leaves all three unchecked.
-        tb_rotate.Checked = (mode = 17)
-        tb_pan.Checked = (mode = 33)
-        tb_pickface.Checked = (mode = 146)
+        tb_rotate.Checked = (mode = CtlSTEPNCExplore.VIEW_ROTATE)
+        tb_pan.Checked = (mode = CtlSTEPNCExplore.VIEW_PAN)
+        tb_pickface.Checked = (mode = CtlSTEPNCExplore.VIEW_PICK_FACE)
     End Sub
 
     Private Sub Orbit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tb_rotate.Click
-        oCtl.ViewMode = 17
+        oCtl.ViewMode = CtlSTEPNCExplore.VIEW_ROTATE
     End Sub
 
     Private Sub Pan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tb_pan.Click
-        oCtl.ViewMode = 33
+        oCtl.ViewMode = CtlSTEPNCExplore.VIEW_PAN
     End Sub
 
     Private Sub PickFace_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tb_pickface.Click
-        oCtl.ViewMode = 146
+        oCtl.ViewMode = CtlSTEPNCExplore.VIEW_PICK_FACE
     End Sub
 End Class

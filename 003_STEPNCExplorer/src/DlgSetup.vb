@@ -18,7 +18,7 @@ Friend Class DlgSetup
         ' Saved here so that FormClosing can put the viewer back into the mode it had before the
         ' dialog opened.
         Me.saved_viewmode = oCtl.ViewMode
-        oCtl.ViewMode = 146
+        oCtl.ViewMode = CtlSTEPNCExplore.VIEW_PICK_FACE
         ' Called directly because the ViewModeChanged handler is not attached yet, so the toolbar
         ' would not show the pick mode just set.
         Me.ViewModeChanged(Me)
@@ -88,26 +88,26 @@ Friend Class DlgSetup
         Me.Focus()          ' grab back focus 
     End Sub
     Private Sub lstFace_EnablePickClick(ByVal sender As System.Object) Handles lstFace.EnablePickClick
-        oCtl.ViewMode = 146
+        oCtl.ViewMode = CtlSTEPNCExplore.VIEW_PICK_FACE
     End Sub
     Private Sub ViewModeChanged(ByVal sender As Object)
         Dim vm As Integer
         vm = oCtl.ViewMode
         ' control view mode toolbar/menu
-        tb_rotate.Checked = (vm = 17)
-        tb_pan.Checked = (vm = 33)
-        tb_pickface.Checked = (vm = 146)
+        tb_rotate.Checked = (vm = CtlSTEPNCExplore.VIEW_ROTATE)
+        tb_pan.Checked = (vm = CtlSTEPNCExplore.VIEW_PAN)
+        tb_pickface.Checked = (vm = CtlSTEPNCExplore.VIEW_PICK_FACE)
     End Sub
 
     Private Sub Orbit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tb_rotate.Click
-        oCtl.ViewMode = 17
+        oCtl.ViewMode = CtlSTEPNCExplore.VIEW_ROTATE
     End Sub
 
     Private Sub Pan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tb_pan.Click
-        oCtl.ViewMode = 33
+        oCtl.ViewMode = CtlSTEPNCExplore.VIEW_PAN
     End Sub
     Private Sub PickFace_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tb_pickface.Click
-        oCtl.ViewMode = 146
+        oCtl.ViewMode = CtlSTEPNCExplore.VIEW_PICK_FACE
     End Sub
     Private Sub optCoords_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optCoords.CheckedChanged, optFaces.CheckedChanged
         SetOptionEnable()
