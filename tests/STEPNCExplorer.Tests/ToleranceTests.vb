@@ -140,8 +140,6 @@ Public Class ToleranceTests
         Return dlg
     End Function
 
-    ' J52, J53, J42 -------------------------------------------------------------------------------
-
     <Fact>
     Public Sub DatumAndToleranceOnPickedFacesAreListedGradedSavedAndReopened()
         Dim file As String = Ui.TempFile(".stp")
@@ -171,8 +169,6 @@ Public Class ToleranceTests
         Assert.Equal({&H33CCCC, &HFF00}, colors)
         Assert.Equal(edited, reopened)
     End Sub
-
-    ' J54 -----------------------------------------------------------------------------------------
 
     <Fact>
     Public Sub SurfaceTextureIsAddedToThePickedFace()
@@ -254,7 +250,7 @@ Public Class ToleranceTests
         Assert.True(sameLabelOpen)
     End Sub
 
-    ' DlgMakeTol: "Linear Distance (directed)" makes its tolerance (its case was numbered 921) -----
+    ' DlgMakeTol: "Linear Distance (directed)" makes its tolerance ---------------------------------
 
     <Fact>
     Public Sub DirectedLinearDistanceIsMadeFromOriginToTargetFace()
@@ -285,8 +281,6 @@ Public Class ToleranceTests
         Assert.Equal({f(0), f(1)}, tolFaces)
     End Sub
 
-    ' J37 -----------------------------------------------------------------------------------------
-
     <Fact>
     Public Sub WorkingstepFacesAreManagedAndItsTolerancesListed()
         Dim faceList, tols As String
@@ -313,8 +307,6 @@ Public Class ToleranceTests
         Assert.Equal({f(1)}, stepFaces)
         Assert.Matches("^\|flatness_tolerance\|0\.01 inch\|\|#\d+$", tols)
     End Sub
-
-    ' J43 -----------------------------------------------------------------------------------------
 
     <Fact>
     Public Sub FacesOfToleranceAndDatumAreEditedFromThePartTree()
@@ -352,8 +344,6 @@ Public Class ToleranceTests
         Assert.Equal({f(4)}, datFaces)
     End Sub
 
-    ' J44 -----------------------------------------------------------------------------------------
-
     <Fact>
     Public Sub ToleranceDatumAndWorkpieceAreDeletedFromThePartTree()
         Dim trees As New List(Of String)
@@ -375,8 +365,6 @@ Public Class ToleranceTests
                       "<no workpieces present>" & vbLf,
                       "0 tolerances, 0 faces"}, trees)
     End Sub
-
-    ' J49 -----------------------------------------------------------------------------------------
 
     <Fact>
     Public Sub FeatureTreeTakesTheMeasuredValueOfATolerance()
@@ -404,8 +392,6 @@ Public Class ToleranceTests
         Assert.Equal("tolerance red", grade)
     End Sub
 
-    ' J50 -----------------------------------------------------------------------------------------
-
     <Fact>
     Public Sub FeatureListDoubleClickShowsTheFeature()
         Dim title As String = Nothing, grid As String = Nothing
@@ -427,8 +413,6 @@ Public Class ToleranceTests
         Assert.Equal("Name=pocket1;Origin=1, 1, 0;Z Direction=0, 0, 1;X Direction=1, 0, 0;Depth=0.5;Length=2;Width=1;Corner Radius=0.25;" &
                      "Bottom Condition=Flat;Bottom Radius=0", grid)
     End Sub
-
-    ' J51 -----------------------------------------------------------------------------------------
 
     <Fact>
     Public Sub ProbingTabEvaluateGradesTheToleranceOfTheProbedFace()
@@ -492,8 +476,6 @@ Public Class ToleranceTests
         Assert.Contains("0.01 inch (0)", rows)
     End Sub
 
-    ' J55 -----------------------------------------------------------------------------------------
-
     <Fact>
     Public Sub ResetTolerancesClearsTheMeasuredValues()
         Dim texts As New List(Of String)
@@ -513,8 +495,6 @@ Public Class ToleranceTests
         Assert.Equal({"0.01 inch (0.03)", "0.01 inch"}, texts)
         Assert.Equal(0, current)
     End Sub
-
-    ' J57 -----------------------------------------------------------------------------------------
 
     <Fact>
     Public Sub ProbeInitialDataAndResultsAreExportedAndImported()
