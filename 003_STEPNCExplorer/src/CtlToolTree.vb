@@ -589,19 +589,19 @@ Canceled:
         ' Tag, so selecting them raises SelectOther.
         If oStp.strISO13399Dir <> "" Then
             ' Insert the ISO 13399 parameters, if they exist
-            Dim sPropName As String = ""
-            Dim sPropVal As String = ""
+            Dim sPropValue As String = ""
+            Dim sPropType As String = ""
             Dim tool13399Root As TreeNode = TreeInsertCategory("ISO 13399 Parameters", "iso13399-props", toolNode)
 
             For i As Integer = 0 To oStp.oFind.GetToolISO13399NumericAttributeCount(nID, oStp.strISO13399Dir) - 1
-                strID = oStp.oFind.GetToolISO13399NumericAttributeNext(nID, i, oStp.strISO13399Dir, sPropName, sPropVal)
+                strID = oStp.oFind.GetToolISO13399NumericAttributeNext(nID, i, oStp.strISO13399Dir, sPropValue, sPropType)
                 ' The key has no "#" prefix, so entity-id lookups never match these nodes.
-                Dim iso13399Node As TreeNode = tool13399Root.Nodes.Add(strID, strID & " = " & sPropName, 43, 43)
+                tool13399Root.Nodes.Add(strID, strID & " = " & sPropValue, 43, 43)
             Next
 
             For i As Integer = 0 To oStp.oFind.GetToolISO13399StringAttributeCount(nID, oStp.strISO13399Dir) - 1
-                strID = oStp.oFind.GetToolISO13399StringAttributeNext(nID, i, oStp.strISO13399Dir, sPropName)
-                Dim iso13399Node As TreeNode = tool13399Root.Nodes.Add(strID, strID & " = " & sPropName, 43, 43)
+                strID = oStp.oFind.GetToolISO13399StringAttributeNext(nID, i, oStp.strISO13399Dir, sPropValue)
+                tool13399Root.Nodes.Add(strID, strID & " = " & sPropValue, 43, 43)
             Next
 
         End If

@@ -16,19 +16,19 @@ Friend Class DlgMachineMount
         lblDesc.Text = "Mount Offset: " & strMachineDesc
 
         'Set the center point (current tool location increment amount)
-        Dim dX, dY, dZ, dROT As Double, dAMT As Decimal
+        Dim dX, dY, dZ, dSize As Double, dAMT As Decimal
 
         'Get the current values
         Try
-            ctl.ViewCtl.GetWorkpieceOffset(dX, dY, dZ, dROT)
+            ctl.ViewCtl.GetWorkpieceOffset(dX, dY, dZ, dSize)
         Catch ex As Exception
             numX.Enabled = False
             numY.Enabled = False
             numZ.Enabled = False
             Return
         End Try
-        ' Step is a twentieth of the rotation value, so 90 gives 4.5.
-        dAMT = dROT / 20
+        ' Step is a twentieth of the workpiece size, so 90 gives 4.5.
+        dAMT = dSize / 20
 
         ' Enable Controls
         numX.Enabled = True
