@@ -1082,7 +1082,7 @@ namespace STEPNCLib {
         string getUnit([In] int obj);
         
         [DispId(131)]
-        void hasTolerance([In] int ri);
+        int hasTolerance([In] int ri);
         
         /// <summary>
         /// ri is a handle to a value that may carry a tolerance. getUpperValue, getLowerValue and

@@ -385,10 +385,10 @@ namespace STEPNCLib
         [MethodImpl(MethodImplOptions.InternalCall), DispId(130)][return: MarshalAs(UnmanagedType.BStr)]
         public virtual extern string getUnit([In] int obj);
         /// <summary>
-        /// Returns void, so nothing about the tolerance comes back from this call.
+        /// Nonzero when the value handle ri carries a tolerance.
         /// </summary>
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0x83)]
-        public virtual extern void hasTolerance([In] int ri);
+        public virtual extern int hasTolerance([In] int ri);
         /// <summary>
         /// The ri parameter is the same handle used by getLowerValue and getPrecision.
         /// </summary>
