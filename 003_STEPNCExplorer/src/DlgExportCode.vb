@@ -356,6 +356,7 @@ Friend Class DlgExportCode
 ' Any error while applying settings or exporting lands here; the dialog closes either way.
 Oops:
         MsgBox("Problems exporting code for file")
+        DialogResult = Windows.Forms.DialogResult.Cancel 'nothing was exported
         Cursor = System.Windows.Forms.Cursors.Default
         Me.Close() 'unload
     End Sub

@@ -220,6 +220,7 @@ Public Class NcCodeTests
     Public Sub CustomStyleLeftEmptyOrUnknownIsRefusedWithAMessageAndATypedOneIsUsed()
         Dim empty As String = Ui.TempFile(".txt"), unknown As String = Ui.TempFile(".txt"), typed As String = Ui.TempFile(".txt")
         Dim said As New List(Of String), offered As String = Nothing
+        Dim results As New List(Of String), shown As Form = Nothing
         Ui.RunProgram(Sub(m)
                           NewWithFanuc(m)
                           For Each t As Tuple(Of String, String) In {Tuple.Create("", empty), Tuple.Create("no-such-control", unknown), Tuple.Create("haas", typed)}
@@ -227,7 +228,9 @@ Public Class NcCodeTests
                                                    Sub(f)
                                                        Options(0, -1, -1, False, 1, False)(f)
                                                        Ui.Field(Of TextBox)(f, "lblStyle").Text = t.Item1
+                                                       shown = f
                                                    End Sub))
+                              If t.Item1 <> "" Then results.Add(shown.DialogResult.ToString())
                           Next
                           ' A named export leaves the custom style as it was typed.
                           Export(m, "mnu_code_fanuc", Ui.TempFile(".fanuc"), Options(0, -1, -1, False, 1, False))
@@ -238,6 +241,7 @@ Public Class NcCodeTests
                                         End Sub)
                       End Sub)
         Assert.Equal({"Please specify an export style", "Problems exporting code for file"}, said)
+        Assert.Equal({"Cancel", "OK"}, results) ' the failed export is not reported as done
         Assert.False(IO.File.Exists(empty))
         Assert.False(IO.File.Exists(unknown))
         Assert.Contains("T1 M6 (FLAT END MILL 0.5)", IO.File.ReadAllLines(typed))
